@@ -29,13 +29,13 @@ Public Class common
     End Function
 
     ''' <summary>
-    ''' SPT header: 0 masa_bln1, 1 masa_bln2, 2 masa_thn, 3 and 4 the PPN and PPnBM status ("0"
-    ''' nihil, "1" kurang bayar, "2" lebih bayar), 5 rev, 6 to 9 iijmlb, iiijmlb, ivjmla and vjmlb.
+    ''' SPT header: 0 masa_bln1, 1 masa_bln2, 2 masa_thn, 3 kblb ("1" kurang bayar, "2" lebih
+    ''' bayar), 4 not used, 5 rev, 6 to 9 iijmlb, iiijmlb, ivjmla and vjmlb of the Induk.
     ''' </summary>
     Public Function getHeader(ByRef errMsg As String, ByRef header() As String, ByVal id As String) As Boolean
         Try
             errMsg = "0"
-            Dim cmd As New OleDbCommand("SELECT hd.masa_bln1, hd.masa_bln2, hd.masa_thn, hd.rev, ind.iijmld, ind.iijmlf, ind.vjmlc, ind.vjmle, ind.iijmlb, ind.iiijmlb, ind.ivjmla, ind.vjmlb " & _
+            Dim cmd As New OleDbCommand("SELECT hd.masa_bln1, hd.masa_bln2, hd.masa_thn, ind.kblb, '', hd.rev, ind.iijmlb, ind.iiijmlb, ind.ivjmla, ind.vjmlb " & _
                                         "FROM trx_header_spt hd, trx_induk ind WHERE hd.id = ? AND ind.id_spt = hd.id", V_CONN)
             cmd.Parameters.AddWithValue("@id", id)
             Dim dr As OleDbDataReader = cmd.ExecuteReader
@@ -44,16 +44,9 @@ Public Class common
                 errMsg = "SPT tidak ditemukan."
                 Return False
             End If
-            Dim isRev As Boolean = dr("rev").ToString <> "0"
-            ReDim header(9)
-            header(0) = dr("masa_bln1").ToString
-            header(1) = dr("masa_bln2").ToString
-            header(2) = dr("masa_thn").ToString
-            header(3) = statusBayar(IIf(isRev And dr("iijmlf").ToString <> "", dr("iijmlf"), dr("iijmld")))
-            header(4) = statusBayar(IIf(isRev, dr("vjmle"), dr("vjmlc")))
-            header(5) = dr("rev").ToString
-            For i As Integer = 6 To 9
-                header(i) = dr(i + 2).ToString
+            ReDim header(dr.FieldCount - 1)
+            For i As Integer = 0 To dr.FieldCount - 1
+                header(i) = dr(i).ToString
             Next
             dr.Close()
             Return True
@@ -62,11 +55,6 @@ Public Class common
             INSERT_LOG_TRACE(errMsg)
             Return False
         End Try
-    End Function
-
-    Private Function statusBayar(ByVal jumlah As Object) As String
-        Dim nilai As Double = Val(jumlah.ToString)
-        Return IIf(nilai = 0, "0", IIf(nilai > 0, "1", "2"))
     End Function
 
     ''' <summary>
