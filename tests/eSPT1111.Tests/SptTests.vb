@@ -1,0 +1,109 @@
+<Collection("database")>
+Public Class SptTests
+
+    ''' <summary>March 2013: a domestic sale, a sale to a collector, an export and a purchase.</summary>
+    Private Function PostMarch(Optional ByVal rev As String = "0") As String
+        TestDb.Open()
+        TestDb.AddProfile()
+        TestDb.AddInvoice("PK", 5, 1, 1, "010.000-13.00000001", 1000000, 100000)
+        TestDb.AddInvoice("PK", 5, 2, 1, "010.000-13.00000002", 500000, 50000)
+        TestDb.AddInvoice("PK", 4, 13, 7, "PEB-1", 2000000, 0)
+        TestDb.AddInvoice("PM", 2, 1, 1, "010.000-13.00000009", 300000, 30000)
+        Dim s As New spt, msg As String = "", id As String = "", kblb As String = ""
+        Assert.True(s.postingFaktur(msg, "3", "3", "2013", rev), msg)
+        Assert.True(s.sptExist(msg, "3", "3", "2013", rev, id, kblb))
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub PostingTurnsThePeriodsInvoicesIntoLampiranABAndInduk()
+        Dim id As String = PostMarch()
+        Assert.Equal(4, TestDb.Scalar("SELECT COUNT(1) FROM trx_bukti_potong WHERE fg_posting = 1"))
+        Assert.Equal(2000000.0, TestDb.Scalar("SELECT ia FROM trx_l1111ab WHERE id_spt = " & id))
+        Assert.Equal(1500000.0, TestDb.Scalar("SELECT ib11 FROM trx_l1111ab WHERE id_spt = " & id))
+        Assert.Equal(50000.0, TestDb.Scalar("SELECT ic22 FROM trx_l1111ab WHERE id_spt = " & id))
+        Assert.Equal(30000.0, TestDb.Scalar("SELECT iiic FROM trx_l1111ab WHERE id_spt = " & id))
+        Assert.Equal(3500000.0, TestDb.Scalar("SELECT ijmla1 FROM trx_induk WHERE id_spt = " & id))
+        Assert.Equal(100000.0, TestDb.Scalar("SELECT iijmla FROM trx_induk WHERE id_spt = " & id))
+        Assert.Equal(70000.0, TestDb.Scalar("SELECT iijmld FROM trx_induk WHERE id_spt = " & id))
+
+        Dim h(0) As String, msg As String = ""
+        Assert.True(New common().getHeader(msg, h, id))
+        Assert.Equal({"3", "3", "2013", "1"}, h.Take(4).ToArray())
+        Assert.Equal("0", h(5))
+    End Sub
+
+    <Fact>
+    Public Sub NilSptIsMadeForAPeriodWithoutInvoices()
+        TestDb.Open()
+        Dim s As New spt, msg As String = "", id As String = "", kblb As String = ""
+        Assert.False(s.sptExist(msg, "4", "4", "2013", "0", id, kblb))
+        Assert.Equal("0", msg)
+        Assert.Equal(0.0, s.cekFaktur(msg, "4", "4", "2013", "0", "-1", "-1", "-1", "-1"))
+        Assert.True(s.postingFaktur(msg, "4", "4", "2013", "0"), msg)
+        Assert.True(s.sptExist(msg, "4", "4", "2013", "0", id, kblb))
+        Assert.Equal("0", kblb)
+    End Sub
+
+    <Fact>
+    Public Sub CorrectionCopiesInvoicesSspAndEnteredValuesIntoRevisionOne()
+        Dim id As String = PostMarch()
+        TestDb.Exec("UPDATE trx_induk SET ijmlb = 7000, tempatspt = 'Bogor' WHERE id_spt = " & id)
+        TestDb.Exec("INSERT INTO trx_ssp (id_spt, jns_ssp, kdmap, kd_jns_byr, ntpn, jumbayar, tglsetor) VALUES (" & id & ", 1, '411211', '100', 'NTPN1', 70000, '10/04/2013')")
+
+        ' What frmConfirmOpen does for BUAT SPT PEMBETULAN.
+        Dim s As New spt, p As New ssp, msg As String = "", newId As String = "", kblb As String = ""
+        Assert.True(s.duplicateFaktur(msg, id), msg)
+        Dim temp() As String = Split(msg, ",")
+        Assert.True(s.postingFaktur(msg, temp(0), temp(1), temp(2), temp(5) + 1), msg)
+        Assert.True(s.sptExist(msg, temp(0), temp(1), temp(2), temp(5) + 1, newId, kblb))
+        Assert.True(s.copyManualInput(msg, id, newId, temp(5) + 1), msg)
+        Assert.True(p.duplicateSSP(msg, id, newId) And p.updateSSPInduk(msg, newId), msg)
+
+        Assert.Equal(4, TestDb.Scalar("SELECT COUNT(1) FROM trx_bukti_potong WHERE rev = 1"))
+        Assert.Equal("Bogor", TestDb.Scalar("SELECT tempatspt FROM trx_induk WHERE id_spt = " & newId))
+        Assert.Equal(3507000.0, TestDb.Scalar("SELECT ijmlc FROM trx_induk WHERE id_spt = " & newId))
+        Assert.Equal("70000", TestDb.Scalar("SELECT iijmle FROM trx_induk WHERE id_spt = " & newId))
+        Assert.Equal("0", TestDb.Scalar("SELECT iijmlf FROM trx_induk WHERE id_spt = " & newId))
+        Assert.Equal("NTPN1", TestDb.Scalar("SELECT iintpng FROM trx_induk WHERE id_spt = " & newId))
+        Assert.Equal("1", s.getMaxRev("3", "2013"))
+    End Sub
+
+    <Fact>
+    Public Sub HapusSptDeletesTheSptAndOnRequestItsInvoices()
+        Dim id As String = PostMarch()
+        Dim s As New spt, res As String = ""
+        Assert.True(s.hapusSPT(res, id), res)
+        Dim tmp() As String = Split(res, ";")
+        Assert.Equal({"3", "3", "2013", "0"}, {tmp(0), tmp(1), tmp(2), tmp(5)})
+        Assert.Equal(0, TestDb.Scalar("SELECT COUNT(1) FROM trx_induk"))
+        Assert.Equal(0, TestDb.Scalar("SELECT COUNT(1) FROM trx_header_spt"))
+        Assert.True(s.hapusAllFaktur(res, tmp(0), tmp(1), tmp(2), tmp(5)), res)
+        Assert.Equal("4", res)
+    End Sub
+
+    <Fact>
+    Public Sub LampiranABSaveUpdatesTheInduk()
+        Dim id As String = PostMarch()
+        V_ID_SPT_OPEN = id
+        ' What frmLampAB's Simpan hands over: 1B2x typed in, 1C1x and 3C recomputed, formatted.
+        Dim values() As String = {"200000", "20000", "0", "1200000", "120000", "0", "5000", "02-2013", "0", "0", "5000", "35000", ""}
+        Dim s As New spt, msg As String = ""
+        Assert.True(s.updateLampAB(msg, values, id), msg)
+        Assert.True(s.updateIndukFromAB(msg, id, "0", "1.200.000", "120.000", 0, "35.000", "0"), msg)
+        Assert.Equal("02-2013", TestDb.Scalar("SELECT iiibtgl2 FROM trx_l1111ab WHERE id_spt = " & id))
+        Assert.Equal(120000.0, TestDb.Scalar("SELECT ia22 FROM trx_induk WHERE id_spt = " & id))
+        Assert.Equal(85000.0, TestDb.Scalar("SELECT iijmld FROM trx_induk WHERE id_spt = " & id))
+    End Sub
+
+    <Fact>
+    Public Sub CsvCheckWantsTheKurangBayarPaidBySsp()
+        Dim id As String = PostMarch()
+        Dim s As New spt, msg As String = "", bayar As String = "", kurang As String = "", kbSSP As Boolean
+        Assert.False(s.sptKbSSP(msg, id, bayar, kurang, kbSSP))
+        Assert.True(kbSSP)
+        Assert.Equal("70000", kurang)
+        TestDb.Exec("INSERT INTO trx_ssp (id_spt, jns_ssp, kdmap, kd_jns_byr, ntpn, jumbayar, tglsetor) VALUES (" & id & ", 1, '411211', '100', 'NTPN1', 70000, '10/04/2013')")
+        Assert.True(s.sptKbSSP(msg, id, bayar, kurang, kbSSP))
+    End Sub
+End Class
