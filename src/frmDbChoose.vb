@@ -45,8 +45,9 @@ Public Class frmDbChoose
         V_DB_FILE = dirPath & "\" & dg.CurrentRow.Cells(0).Value
         If F_CONNECT_DB(sErr) Then
             isOk = True
-            ' btnChoose closes the form through its DialogResult. Double-click and Enter must
-            ' close it here.
+            ' Mono closes the dialog for btnChoose's DialogResult before this Click runs, so the
+            ' result is set again here. Double-click and Enter must close it here.
+            Me.DialogResult = DialogResult.OK
             If byButton = False Then Me.Close()
         Else
             MessageBox.Show(sErr, "Error", _
