@@ -60,6 +60,8 @@ Partial Public Class frmInduk
     Friend WithEvents btSSPGagal As System.Windows.Forms.Button
     Friend WithEvents btSSPKMS As System.Windows.Forms.Button
 
+    Private ms1, ms2, msTh, rev As String
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
@@ -199,4 +201,438 @@ Partial Public Class frmInduk
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' Loads the open return's trx_induk and trx_induk_lamp rows into the four tabs. Dates stored
+    ''' as 01/01/1990 mean "no date". iijmle and iijmlf are text and stay blank on rev 0, where
+    ''' II.E cannot be typed.
+    ''' </summary>
+    Private Sub getData()
+        Dim cmd As OleDbCommand
+        Dim dr As OleDbDataReader
+        Dim lamp(10) As String
+        Dim opsi() As String
+
+        Try
+            cmd = New OleDbCommand
+            cmd.Connection = V_CONN
+
+            cmd.CommandText = "SELECT * FROM trx_induk WHERE id_spt = ?"
+            cmd.Parameters.AddWithValue("@id_spt", CDbl(V_ID_SPT_OPEN))
+            dr = cmd.ExecuteReader()
+
+            If Not dr.Read() Then
+                dr.Close()
+                onError("Data Induk SPT tidak ditemukan !")
+                Exit Sub
+            End If
+
+            ia1.Text = FORMAT_RUPIAH(dr("ia11"))
+            ia21.Text = FORMAT_RUPIAH(dr("ia21"))
+            ia22.Text = FORMAT_RUPIAH(dr("ia22"))
+            ia31.Text = FORMAT_RUPIAH(dr("ia31"))
+            ia32.Text = FORMAT_RUPIAH(dr("ia32"))
+            ia41.Text = FORMAT_RUPIAH(dr("ia41"))
+            ia42.Text = FORMAT_RUPIAH(dr("ia42"))
+            ia51.Text = FORMAT_RUPIAH(dr("ia51"))
+            ia52.Text = FORMAT_RUPIAH(dr("ia52"))
+            ijmla1.Text = FORMAT_RUPIAH(dr("ijmla1"))
+            ijmla2.Text = FORMAT_RUPIAH(dr("ijmla2"))
+            ib.Text = FORMAT_RUPIAH(dr("ijmlb"))
+            ic.Text = FORMAT_RUPIAH(dr("ijmlc"))
+
+            iia.Text = FORMAT_RUPIAH(dr("iijmla"))
+            iib.Text = FORMAT_RUPIAH(dr("iijmlb"))
+            iic.Text = FORMAT_RUPIAH(dr("iijmlc"))
+            iid.Text = FORMAT_RUPIAH(dr("iijmld"))
+            iie.Text = IIf(dr("iijmle").ToString() = "", "", FORMAT_RUPIAH(dr("iijmle").ToString()))
+            tx_iif.Text = IIf(dr("iijmlf").ToString() = "", "", FORMAT_RUPIAH(dr("iijmlf").ToString()))
+            iie.ReadOnly = (rev = "0")
+            iigtgl.Text = tglSSP(dr("iitglg"))
+            iigntpn.Text = dr("iintpng").ToString()
+
+            ' Three-state options: "1" ticks the first box of the pair, "2" the second.
+            iih11.Checked = (dr("iiopth11").ToString() = "1")
+            iih12a.Checked = (dr("iiopth12").ToString() = "1")
+            iih12b.Checked = (dr("iiopth12").ToString() = "2")
+            iih21.Checked = (dr("iiopth212").ToString() = "1")
+            iih22.Checked = (dr("iiopth212").ToString() = "2")
+            iih31a.Checked = (dr("iiopth31").ToString() = "1")
+            iih31b.Checked = (dr("iiopth31").ToString() = "2")
+            iihMsKom.Text = dr("iihmspjk").ToString()
+            iih32.Checked = (dr("iiopth32").ToString() = "1")
+            iih17c.Checked = (dr("iiopth17c").ToString() = "1")
+            iih17c1.Checked = (dr("iiopth17cab").ToString() = "1")
+            iih17c2.Checked = (dr("iiopth17cab").ToString() = "2")
+            iih17d.Checked = (dr("iiopth17d").ToString() = "1")
+            iih17d1.Checked = (dr("iiopth17dab").ToString() = "1")
+            iih17d2.Checked = (dr("iiopth17dab").ToString() = "2")
+            iih94c.Checked = (dr("iiopth94c").ToString() = "1")
+
+            iiia.Text = FORMAT_RUPIAH(dr("iiijmla"))
+            iiib.Text = FORMAT_RUPIAH(dr("iiijmlb"))
+            iiictgl.Text = tglSSP(dr("iiictgl"))
+            iiicntpn.Text = dr("iiicntpn").ToString()
+
+            iva.Text = FORMAT_RUPIAH(dr("ivjmla"))
+            ivbtgl.Text = tglSSP(dr("ivbtgl"))
+            ivbntpn.Text = dr("ivbntpn").ToString()
+
+            va.Text = FORMAT_RUPIAH(dr("vjmla"))
+            vb.Text = FORMAT_RUPIAH(dr("vjmlb"))
+            vc.Text = FORMAT_RUPIAH(dr("vjmlc"))
+            vd.Text = FORMAT_RUPIAH(dr("vjmld"))
+            ve.Text = FORMAT_RUPIAH(dr("vjmle"))
+            vftgl.Text = tglSSP(dr("vftgl"))
+            vfntpn.Text = dr("vfntpn").ToString()
+
+            kota.Text = dr("tempatspt").ToString()
+            ' With no date stored the statement is dated today, as the report prints it.
+            If CDate(dr("tglspt")) = #1/1/1990# Then
+                tglSPT.Value = Date.Now
+            Else
+                tglSPT.Value = CDate(dr("tglspt"))
+            End If
+            ' optkuasa "0": the taxpayer signs; any other value: the proxy signs.
+            pkp.Checked = (dr("optkuasa").ToString() = "0")
+            kuasa.Checked = Not pkp.Checked
+            dr.Close()
+
+            ' Each opsiN holds "ticked,sheets" for the ref_lamp row with id N.
+            cmd.CommandText = "SELECT * FROM trx_induk_lamp WHERE id_spt = ?"
+            dr = cmd.ExecuteReader()
+            dr.Read()
+            For i As Integer = 1 To 10
+                lamp(i) = dr("opsi" & i).ToString()
+            Next
+            dr.Close()
+
+            cmd.Parameters.Clear()
+            cmd.CommandText = "SELECT id, nm_ref FROM ref_lamp ORDER BY id"
+            dr = cmd.ExecuteReader()
+            dgLamp.Rows.Clear()
+            While dr.Read()
+                opsi = Split(lamp(dr("id")), ",")
+                dgLamp.Rows.Add(opsi(0) = "1", dr("nm_ref"), opsi(1), dr("id"))
+            End While
+            dr.Close()
+
+            ' On a revision, the amount to pay of the return it corrects (its II.F, or II.D when
+            ' II.F is blank) is shown beside II.E.
+            lbLKBNPrev.Text = "0"
+            If rev <> "0" Then
+                cmd.CommandText = "SELECT ind.iijmld, ind.iijmlf FROM trx_header_spt hd, trx_induk ind " & _
+                    "WHERE hd.masa_bln1 = ? AND hd.masa_bln2 = ? AND hd.masa_thn = ? AND hd.rev = ? AND ind.id_spt = hd.id"
+                cmd.Parameters.AddWithValue("@masa_bln1", CDbl(ms1))
+                cmd.Parameters.AddWithValue("@masa_bln2", CDbl(ms2))
+                cmd.Parameters.AddWithValue("@masa_thn", CDbl(msTh))
+                cmd.Parameters.AddWithValue("@rev", CDbl(rev) - 1)
+                dr = cmd.ExecuteReader()
+                If dr.Read() Then
+                    lbLKBNPrev.Text = FORMAT_RUPIAH(IIf(dr(1).ToString() = "", dr(0), dr(1)))
+                End If
+                dr.Close()
+            End If
+        Catch ex As Exception
+            onError("Failed (get_data). Message : " & ex.Message)
+            INSERT_LOG_TRACE("Failed (get_data). Message : " & ex.Message, "")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' An SSP date for its box: 01/01/1990 (no SSP) gives the box's "dd-MM-yyyy" hint back.
+    ''' </summary>
+    Private Function tglSSP(ByVal tgl As Object) As String
+        If CDate(tgl) = #1/1/1990# Then Return "dd-MM-yyyy"
+        Return Format(CDate(tgl), "dd-MM-yyyy")
+    End Function
+
+    Private Function nilai(ByVal tx As TextBox) As Double
+        Return Double.Parse(PENGHILANG_TITIK(tx.Text))
+    End Function
+
+    ''' <summary>
+    ''' I.A Jumlah = I.A.1 + ... + I.A.5 (DPP and PPN), I.C = I.A + I.B, II.A = PPN of I.A.2,
+    ''' II.D = II.A - II.B - II.C, II.F = II.D - II.E (blank on rev 0 or while II.E is blank),
+    ''' V.C = V.A - V.B, V.E = V.C - V.D.
+    ''' </summary>
+    Private Sub hitung()
+        ijmla1.Text = FORMAT_RUPIAH(nilai(ia1) + nilai(ia21) + nilai(ia31) + nilai(ia41) + nilai(ia51))
+        ijmla2.Text = FORMAT_RUPIAH(nilai(ia22) + nilai(ia32) + nilai(ia42) + nilai(ia52))
+        ic.Text = FORMAT_RUPIAH(nilai(ijmla1) + nilai(ib))
+
+        iia.Text = ia22.Text
+        iid.Text = FORMAT_RUPIAH(nilai(iia) - nilai(iib) - nilai(iic))
+        If rev = "0" Or iie.Text.Trim() = "" Then
+            tx_iif.Text = ""
+        Else
+            tx_iif.Text = FORMAT_RUPIAH(nilai(iid) - nilai(iie))
+        End If
+
+        vc.Text = FORMAT_RUPIAH(nilai(va) - nilai(vb))
+        ve.Text = FORMAT_RUPIAH(nilai(vc) - nilai(vd))
+    End Sub
+
+    Private Sub ib_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Click
+        ib.SelectAll()
+    End Sub
+
+    Private Sub ib_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Enter
+        ib.Text = PENGHILANG_TITIK(ib.Text)
+        ib.SelectAll()
+    End Sub
+
+    Private Sub ib_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ib.KeyPress
+        NUMBER_ONLY(e)
+        If e.KeyChar = Chr(13) Then
+            TabControl1.SelectedIndex = 1
+        End If
+    End Sub
+
+    Private Sub ib_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Leave
+        Try
+            If ib.Text.Trim() = "" Then ib.Text = "0"
+            ib.Text = FORMAT_RUPIAH(ib.Text)
+            hitung()
+        Catch ex As Exception
+            onError("ib failed. Message : " & ex.Message)
+            INSERT_LOG_TRACE("ib failed. Message : " & ex.Message, "")
+        End Try
+    End Sub
+
+    Private Sub vb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vb.Click
+        vb.SelectAll()
+    End Sub
+
+    Private Sub vb_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles vb.Enter
+        vb.Text = PENGHILANG_TITIK(vb.Text)
+        vb.SelectAll()
+    End Sub
+
+    Private Sub vb_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles vb.KeyPress
+        NUMBER_ONLY(e)
+        If e.KeyChar = Chr(13) Then
+            vd.Focus()
+            vd.SelectAll()
+        End If
+    End Sub
+
+    Private Sub vb_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles vb.Leave
+        Try
+            If vb.Text.Trim() = "" Then vb.Text = "0"
+            vb.Text = FORMAT_RUPIAH(vb.Text)
+            hitung()
+        Catch ex As Exception
+            onError("vb failed. Message : " & ex.Message)
+            INSERT_LOG_TRACE("vb failed. Message : " & ex.Message, "")
+        End Try
+    End Sub
+
+    Private Sub vd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vd.Click
+        vd.SelectAll()
+    End Sub
+
+    Private Sub vd_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles vd.Enter
+        vd.Text = PENGHILANG_TITIK(vd.Text)
+        vd.SelectAll()
+    End Sub
+
+    ''' <summary>
+    ''' V.D may be a lebih bayar, so a minus is let through.
+    ''' </summary>
+    Private Sub vd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles vd.KeyPress
+        NUMBER_ONLY(e, True)
+        If e.KeyChar = Chr(13) Then
+            TabControl1.SelectedIndex = 3
+        End If
+    End Sub
+
+    Private Sub vd_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles vd.Leave
+        Try
+            If vd.Text.Trim() = "" Then vd.Text = "0"
+            vd.Text = FORMAT_RUPIAH(vd.Text)
+            hitung()
+        Catch ex As Exception
+            onError("vd failed. Message : " & ex.Message)
+            INSERT_LOG_TRACE("vd failed. Message : " & ex.Message, "")
+        End Try
+    End Sub
+
+    Private Sub vftgl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles vftgl.KeyPress
+        If e.KeyChar = Chr(13) Then
+            TabControl1.SelectedIndex = 3
+        End If
+    End Sub
+
+    Private Sub dgLamp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgLamp.KeyPress
+        If e.KeyChar = Chr(13) Then
+            kota.Focus()
+            kota.SelectAll()
+        End If
+    End Sub
+
+    Private Sub kota_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles kota.KeyPress
+        If e.KeyChar = Chr(13) Then
+            tglSPT.Focus()
+        End If
+    End Sub
+
+    Private Sub tglSPT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tglSPT.KeyPress
+        If e.KeyChar = Chr(13) Then
+            pkp.Focus()
+        End If
+    End Sub
+
+    Private Sub pkp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles pkp.KeyPress
+        If e.KeyChar = Chr(13) Then
+            kuasa.Focus()
+        End If
+    End Sub
+
+    Private Sub kuasa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles kuasa.KeyPress
+        If e.KeyChar = Chr(13) Then
+            btSimpan.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' pkp and kuasa are one choice of signer: exactly one stays ticked.
+    ''' </summary>
+    Private Sub pkp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pkp.Click
+        kuasa.Checked = Not pkp.Checked
+    End Sub
+
+    Private Sub kuasa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles kuasa.Click
+        pkp.Checked = Not kuasa.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Saves the typed figures, the totals, the options and the statement into trx_induk and the
+    ''' attachment list into trx_induk_lamp. kblb is "1" (kurang bayar) when the PPN to pay is
+    ''' above 0, "2" (lebih bayar) below 0 and "0" otherwise; the PPN to pay is II.D on rev 0 and
+    ''' II.F (II.D while II.F is blank) on a revision, as in the CSV's status field.
+    ''' </summary>
+    Private Sub btSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSimpan.Click
+        Try
+            Dim cmd As New OleDbCommand
+            Dim sqlStr As String
+            Dim bayar As Double
+            Dim kblb As Integer
+
+            hitung()
+
+            If rev = "0" Or tx_iif.Text.Trim() = "" Then
+                bayar = nilai(iid)
+            Else
+                bayar = nilai(tx_iif)
+            End If
+            If bayar > 0 Then
+                kblb = 1
+            ElseIf bayar < 0 Then
+                kblb = 2
+            Else
+                kblb = 0
+            End If
+
+            cmd.Connection = V_CONN
+            sqlStr = "UPDATE trx_induk SET ijmla1 = ?, ijmla2 = ?, ijmlb = ?, ijmlc = ?, " & _
+                "iijmla = ?, iijmlb = ?, iijmld = ?, iijmle = ?, iijmlf = ?, kblb = ?, " & _
+                "iiopth11 = ?, iiopth12 = ?, iiopth212 = ?, iiopth31 = ?, iihmspjk = ?, iiopth32 = ?, " & _
+                "iiopth17c = ?, iiopth17cab = ?, iiopth17d = ?, iiopth17dab = ?, iiopth94c = ?, " & _
+                "vjmlb = ?, vjmlc = ?, vjmld = ?, vjmle = ?, tempatspt = ?, tglspt = ?, optkuasa = ? " & _
+                "WHERE id_spt = ?"
+            cmd.CommandText = sqlStr
+            cmd.Parameters.AddWithValue("@ijmla1", nilai(ijmla1))
+            cmd.Parameters.AddWithValue("@ijmla2", nilai(ijmla2))
+            cmd.Parameters.AddWithValue("@ijmlb", nilai(ib))
+            cmd.Parameters.AddWithValue("@ijmlc", nilai(ic))
+            cmd.Parameters.AddWithValue("@iijmla", nilai(iia))
+            cmd.Parameters.AddWithValue("@iijmlb", nilai(iib))
+            cmd.Parameters.AddWithValue("@iijmld", nilai(iid))
+            cmd.Parameters.AddWithValue("@iijmle", PENGHILANG_TITIK(iie.Text.Trim()))
+            cmd.Parameters.AddWithValue("@iijmlf", PENGHILANG_TITIK(tx_iif.Text.Trim()))
+            cmd.Parameters.AddWithValue("@kblb", kblb)
+            cmd.Parameters.AddWithValue("@iiopth11", IIf(iih11.Checked, 1, 0))
+            cmd.Parameters.AddWithValue("@iiopth12", IIf(iih12a.Checked, 1, IIf(iih12b.Checked, 2, 0)))
+            cmd.Parameters.AddWithValue("@iiopth212", IIf(iih21.Checked, 1, IIf(iih22.Checked, 2, 0)))
+            cmd.Parameters.AddWithValue("@iiopth31", IIf(iih31a.Checked, 1, IIf(iih31b.Checked, 2, 0)))
+            ' The period is kept as the mask's text, "MM-YYYY".
+            cmd.Parameters.AddWithValue("@iihmspjk", iihMsKom.Text)
+            cmd.Parameters.AddWithValue("@iiopth32", IIf(iih32.Checked, 1, 0))
+            cmd.Parameters.AddWithValue("@iiopth17c", IIf(iih17c.Checked, 1, 0))
+            cmd.Parameters.AddWithValue("@iiopth17cab", IIf(iih17c1.Checked, 1, IIf(iih17c2.Checked, 2, 0)))
+            cmd.Parameters.AddWithValue("@iiopth17d", IIf(iih17d.Checked, 1, 0))
+            cmd.Parameters.AddWithValue("@iiopth17dab", IIf(iih17d1.Checked, 1, IIf(iih17d2.Checked, 2, 0)))
+            cmd.Parameters.AddWithValue("@iiopth94c", IIf(iih94c.Checked, 1, 0))
+            cmd.Parameters.AddWithValue("@vjmlb", nilai(vb))
+            cmd.Parameters.AddWithValue("@vjmlc", nilai(vc))
+            cmd.Parameters.AddWithValue("@vjmld", nilai(vd))
+            cmd.Parameters.AddWithValue("@vjmle", nilai(ve))
+            cmd.Parameters.AddWithValue("@tempatspt", kota.Text)
+            cmd.Parameters.AddWithValue("@tglspt", tglSPT.Value.ToString("dd/MM/yyyy"))
+            cmd.Parameters.AddWithValue("@optkuasa", IIf(kuasa.Checked, 1, 0))
+            cmd.Parameters.AddWithValue("@id_spt", CDbl(V_ID_SPT_OPEN))
+            cmd.ExecuteNonQuery()
+
+            ' One "opsiN = ?" per attachment row, N being the row's ref_lamp id.
+            cmd.Parameters.Clear()
+            sqlStr = ""
+            For Each row As DataGridViewRow In dgLamp.Rows
+                sqlStr &= ", opsi" & row.Cells("id").Value & " = ?"
+                cmd.Parameters.AddWithValue("@opsi" & row.Cells("id").Value, IIf(row.Cells("no").Value, "1", "0") & "," & row.Cells("jmlLembar").Value)
+            Next
+            cmd.CommandText = "UPDATE trx_induk_lamp SET " & Mid(sqlStr, 3) & " WHERE id_spt = ?"
+            cmd.Parameters.AddWithValue("@id_spt", CDbl(V_ID_SPT_OPEN))
+            cmd.ExecuteNonQuery()
+
+            onError("Data berhasil disimpan.", "info")
+
+            ' Re-enables the buttons that the success message above just disabled through onError.
+            btSimpan.Enabled = True
+            btCetak.Enabled = True
+        Catch ex As Exception
+            onError("Failed (save_data). Message : " & ex.Message)
+            INSERT_LOG_TRACE("Failed (save_data). Message : " & ex.Message, "")
+        End Try
+    End Sub
+
+    Private Sub btCetak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCetak.Click
+        Dim oReport As New frmReportContainer
+        oReport.MdiParent = Me.MdiParent
+        oReport.WindowState = FormWindowState.Maximized
+        oReport.Show("induk", V_ID_SPT_OPEN)
+    End Sub
+
+    Private Sub btHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btHelp.Click
+        Dim oComm As New common
+        oComm.openHelp("")
+    End Sub
+
+    ''' <summary>
+    ''' Opens the SSP input of one kind, as frmMain's SSP menu does: "1" PPN (II.G), "2" PPnBM
+    ''' (V.F), "3" membangun sendiri (III.C), "4" PKP gagal berproduksi (IV.B). A saved slip's date
+    ''' and NTPN reach trx_induk through ssp.updateSSPInduk, so the form is reloaded when the input
+    ''' closes.
+    ''' </summary>
+    Private Sub inputSSP(ByVal jnsSSP As String)
+        Dim f As New frmInputSSP
+        f.ShowDialog(jnsSSP)
+        getData()
+    End Sub
+
+    Private Sub btSSPLKBN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSSPLKBN.Click
+        inputSSP("1")
+    End Sub
+
+    Private Sub btSSPPPnBM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSSPPPnBM.Click
+        inputSSP("2")
+    End Sub
+
+    Private Sub btSSPKMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSSPKMS.Click
+        inputSSP("3")
+    End Sub
+
+    Private Sub btSSPGagal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSSPGagal.Click
+        inputSSP("4")
+    End Sub
 End Class
