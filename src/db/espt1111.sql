@@ -3,7 +3,7 @@
 
 CREATE TABLE ref_versi (versi VARCHAR(10));
 
-CREATE TABLE ref_user (uname VARCHAR(50), upwd VARCHAR(50), uaktif VARCHAR(1), nm_user VARCHAR(100),
+CREATE TABLE ref_user (uname VARCHAR(50) COLLATE NOCASE, upwd VARCHAR(50), uaktif VARCHAR(1), nm_user VARCHAR(100),
   nip_user VARCHAR(50), kdgroup VARCHAR(2));
 
 CREATE TABLE ref_profile (npwp VARCHAR(15), nppkp VARCHAR(15), nama_wp_profile VARCHAR(100),
