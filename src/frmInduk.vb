@@ -204,8 +204,8 @@ Partial Public Class frmInduk
 
     ''' <summary>
     ''' Loads the open return's trx_induk and trx_induk_lamp rows into the four tabs. Dates stored
-    ''' as 01/01/1990 mean "no date". iijmle and iijmlf are text and stay blank on rev 0, where
-    ''' II.E cannot be typed.
+    ''' as 01/01/1990 mean "no date". II.E, II.F, V.D and V.E belong to a revision: on rev 0 II.E
+    ''' and V.D cannot be typed.
     ''' </summary>
     Private Sub getData()
         Dim cmd As OleDbCommand
@@ -248,6 +248,7 @@ Partial Public Class frmInduk
             iie.Text = IIf(dr("iijmle").ToString() = "", "", FORMAT_RUPIAH(dr("iijmle").ToString()))
             tx_iif.Text = IIf(dr("iijmlf").ToString() = "", "", FORMAT_RUPIAH(dr("iijmlf").ToString()))
             iie.ReadOnly = (rev = "0")
+            vd.ReadOnly = (rev = "0")
             iigtgl.Text = tglSSP(dr("iitglg"))
             iigntpn.Text = dr("iintpng").ToString()
 
@@ -317,11 +318,10 @@ Partial Public Class frmInduk
             End While
             dr.Close()
 
-            ' On a revision, the amount to pay of the return it corrects (its II.F, or II.D when
-            ' II.F is blank) is shown beside II.E.
+            ' On a revision, II.D of the return it corrects is shown beside II.E.
             lbLKBNPrev.Text = "0"
             If rev <> "0" Then
-                cmd.CommandText = "SELECT ind.iijmld, ind.iijmlf FROM trx_header_spt hd, trx_induk ind " & _
+                cmd.CommandText = "SELECT ind.iijmld FROM trx_header_spt hd, trx_induk ind " & _
                     "WHERE hd.masa_bln1 = ? AND hd.masa_bln2 = ? AND hd.masa_thn = ? AND hd.rev = ? AND ind.id_spt = hd.id"
                 cmd.Parameters.AddWithValue("@masa_bln1", CDbl(ms1))
                 cmd.Parameters.AddWithValue("@masa_bln2", CDbl(ms2))
@@ -329,7 +329,7 @@ Partial Public Class frmInduk
                 cmd.Parameters.AddWithValue("@rev", CDbl(rev) - 1)
                 dr = cmd.ExecuteReader()
                 If dr.Read() Then
-                    lbLKBNPrev.Text = FORMAT_RUPIAH(IIf(dr(1).ToString() = "", dr(0), dr(1)))
+                    lbLKBNPrev.Text = FORMAT_RUPIAH(dr(0))
                 End If
                 dr.Close()
             End If
@@ -354,7 +354,7 @@ Partial Public Class frmInduk
     ''' <summary>
     ''' I.A Jumlah = I.A.1 + ... + I.A.5 (DPP and PPN), I.C = I.A + I.B, II.A = PPN of I.A.2,
     ''' II.D = II.A - II.B - II.C, II.F = II.D - II.E (blank on rev 0 or while II.E is blank),
-    ''' V.C = V.A - V.B, V.E = V.C - V.D.
+    ''' V.C = V.A - V.B, V.E = V.C - V.D (0 on rev 0).
     ''' </summary>
     Private Sub hitung()
         ijmla1.Text = FORMAT_RUPIAH(nilai(ia1) + nilai(ia21) + nilai(ia31) + nilai(ia41) + nilai(ia51))
@@ -370,7 +370,11 @@ Partial Public Class frmInduk
         End If
 
         vc.Text = FORMAT_RUPIAH(nilai(va) - nilai(vb))
-        ve.Text = FORMAT_RUPIAH(nilai(vc) - nilai(vd))
+        If rev = "0" Then
+            ve.Text = "0"
+        Else
+            ve.Text = FORMAT_RUPIAH(nilai(vc) - nilai(vd))
+        End If
     End Sub
 
     Private Sub ib_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Click
