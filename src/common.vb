@@ -197,14 +197,10 @@ Public Class common
     End Function
 
     ''' <summary>
-    ''' Opens the help page that ships beside the program.
+    ''' Opens the help page that ships beside the program (under Mono in MONO_HELP_VIEWER).
     ''' </summary>
     Public Sub openHelp(Optional ByVal topik As String = "")
-        Try
-            Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "help", "bantuan.html"))
-        Catch ex As Exception
-            SHOW_ERROR("Failed (open_help). Message : " & ex.Message)
-        End Try
+        Help.ShowHelp(Nothing, IO.Path.Combine(My.Application.Info.DirectoryPath, "help", "bantuan.html"), topik)
     End Sub
 
 End Class
