@@ -1,23 +1,9 @@
 <Collection("database")>
 Public Class SptTests
 
-    ''' <summary>March 2013: a domestic sale, a sale to a collector, an export and a purchase.</summary>
-    Private Function PostMarch(Optional ByVal rev As String = "0") As String
-        TestDb.Open()
-        TestDb.AddProfile()
-        TestDb.AddInvoice("PK", 5, 1, 1, "010.000-13.00000001", 1000000, 100000)
-        TestDb.AddInvoice("PK", 5, 2, 1, "010.000-13.00000002", 500000, 50000)
-        TestDb.AddInvoice("PK", 4, 13, 7, "PEB-1", 2000000, 0)
-        TestDb.AddInvoice("PM", 2, 1, 1, "010.000-13.00000009", 300000, 30000)
-        Dim s As New spt, msg As String = "", id As String = "", kblb As String = ""
-        Assert.True(s.postingFaktur(msg, "3", "3", "2013", rev), msg)
-        Assert.True(s.sptExist(msg, "3", "3", "2013", rev, id, kblb))
-        Return id
-    End Function
-
     <Fact>
     Public Sub PostingTurnsThePeriodsInvoicesIntoLampiranABAndInduk()
-        Dim id As String = PostMarch()
+        Dim id As String = TestDb.PostMarch()
         Assert.Equal(4, TestDb.Scalar("SELECT COUNT(1) FROM trx_bukti_potong WHERE fg_posting = 1"))
         Assert.Equal(2000000.0, TestDb.Scalar("SELECT ia FROM trx_l1111ab WHERE id_spt = " & id))
         Assert.Equal(1500000.0, TestDb.Scalar("SELECT ib11 FROM trx_l1111ab WHERE id_spt = " & id))
@@ -47,7 +33,7 @@ Public Class SptTests
 
     <Fact>
     Public Sub CorrectionCopiesInvoicesSspAndEnteredValuesIntoRevisionOne()
-        Dim id As String = PostMarch()
+        Dim id As String = TestDb.PostMarch()
         TestDb.Exec("UPDATE trx_induk SET ijmlb = 7000, tempatspt = 'Bogor' WHERE id_spt = " & id)
         TestDb.Exec("INSERT INTO trx_ssp (id_spt, jns_ssp, kdmap, kd_jns_byr, ntpn, jumbayar, tglsetor) VALUES (" & id & ", 1, '411211', '100', 'NTPN1', 70000, '10/04/2013')")
 
@@ -71,7 +57,7 @@ Public Class SptTests
 
     <Fact>
     Public Sub HapusSptDeletesTheSptAndOnRequestItsInvoices()
-        Dim id As String = PostMarch()
+        Dim id As String = TestDb.PostMarch()
         Dim s As New spt, res As String = ""
         Assert.True(s.hapusSPT(res, id), res)
         Dim tmp() As String = Split(res, ";")
@@ -84,7 +70,7 @@ Public Class SptTests
 
     <Fact>
     Public Sub LampiranABSaveUpdatesTheInduk()
-        Dim id As String = PostMarch()
+        Dim id As String = TestDb.PostMarch()
         V_ID_SPT_OPEN = id
         ' What frmLampAB's Simpan hands over: 1B2x typed in, 1C1x and 3C recomputed, formatted.
         Dim values() As String = {"200000", "20000", "0", "1200000", "120000", "0", "5000", "02-2013", "0", "0", "5000", "35000", ""}
@@ -98,7 +84,7 @@ Public Class SptTests
 
     <Fact>
     Public Sub CsvCheckWantsTheKurangBayarPaidBySsp()
-        Dim id As String = PostMarch()
+        Dim id As String = TestDb.PostMarch()
         Dim s As New spt, msg As String = "", bayar As String = "", kurang As String = "", kbSSP As Boolean
         Assert.False(s.sptKbSSP(msg, id, bayar, kurang, kbSSP))
         Assert.True(kbSSP)

@@ -47,4 +47,18 @@ Public Module TestDb
         Exec("INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, npwp_or_tin, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, fg_posting) " &
              "VALUES (" & ms & ", " & ms & ", " & th & ", 0, '" & jnsTrans & "', " & idTrans & ", " & idTransDtl & ", " & jnsDok & ", 0, '011111119111000', 'CV Mitra', '" & noDok & "', '05/" & ms & "/" & th & "', " & dpp & ", " & ppn & ", 0, '', 0)")
     End Sub
+
+    ''' <summary>March 2013: a domestic sale, a sale to a collector, an export and a purchase.</summary>
+    Public Function PostMarch() As String
+        Open()
+        AddProfile()
+        AddInvoice("PK", 5, 1, 1, "010.000-13.00000001", 1000000, 100000)
+        AddInvoice("PK", 5, 2, 1, "010.000-13.00000002", 500000, 50000)
+        AddInvoice("PK", 4, 13, 7, "PEB-1", 2000000, 0)
+        AddInvoice("PM", 2, 1, 1, "010.000-13.00000009", 300000, 30000)
+        Dim s As New spt, msg As String = "", id As String = "", kblb As String = ""
+        Assert.True(s.postingFaktur(msg, "3", "3", "2013", "0"), msg)
+        Assert.True(s.sptExist(msg, "3", "3", "2013", "0", id, kblb))
+        Return id
+    End Function
 End Module
