@@ -11,7 +11,7 @@ Namespace Windows.Forms
         Inherits UserControl
 
         Private ReadOnly rows As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .Dock = DockStyle.Fill}
-        Private ReadOnly view As New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False, .ScrollBars = ScrollBars.Both, .Height = 200, .Dock = DockStyle.Top}
+        Private ReadOnly view As New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False, .ScrollBars = ScrollBars.Both, .Height = 200, .Dock = DockStyle.Top, .TabStop = False}
         Private source As Object
 
         Public Sub New()

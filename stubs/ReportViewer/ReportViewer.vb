@@ -6,7 +6,7 @@
 Public Class ReportViewer
     Inherits UserControl
 
-    Private ReadOnly view As New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill}
+    Private ReadOnly view As New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .TabStop = False}
 
     Public Sub New()
         Controls.Add(view)

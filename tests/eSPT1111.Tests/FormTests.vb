@@ -61,6 +61,14 @@ Public Class FormTests
         Dim rows As DataGridView = a2.ReportViewer1.Controls(0)
         Assert.Equal("010.000-13.00000001", CType(rows.DataSource, DataTable).Rows(0)(3))
         a2.Close()
+
+        For Each form As String() In {New String() {"A1", "2.000.000"}, New String() {"B1", "0"}}
+            Dim lamp As New frmReportContainerCry
+            Assert.Empty(Dialogs.Answer(Sub() lamp.Show(form(0), id)))
+            report = lamp.ReportViewer1.ReportSource
+            Assert.Equal(form(1), report.Section2.ReportObjects("txJumDPP").Text)
+            lamp.Close()
+        Next
     End Sub
 
     <Fact>
