@@ -72,7 +72,7 @@ Public Class csv : Implements IDisposable
             ' branches overwrite the same path. FileMode.Create truncates the file before the
             ' compressed bytes are written.
             Dim fsRead As FileStream = New FileStream(path, FileMode.Open, FileAccess.Read)
-            Dim bufferRead(fsRead.Length) As Byte
+            Dim bufferRead(fsRead.Length - 1) As Byte
             fsRead.Read(bufferRead, 0, bufferRead.Length)
             fsRead.Close()
             fsRead.Dispose()

@@ -167,7 +167,7 @@ Public Class frmImportPartner
                 ' one NPWP match.
                 cekPartnerAda = csv.cekPartnerAda(npwp_bersih, row.Cells(6).Value)
 
-                If Not csv.insertLawanTransaksi(npwp_bersih, row.Cells(2).Value, row.Cells(3).Value, row.Cells(5).Value, row.Cells(4).Value, row.Cells(6).Value, cekPartnerAda, "KOSONG", False) Then
+                If Not csv.insertLawanTransaksi(npwp_bersih, row.Cells(2).Value, row.Cells(3).Value, row.Cells(5).Value, row.Cells(4).Value, row.Cells(6).Value, cekPartnerAda, npwp_bersih, False) Then
                     total_error = total_error + 1
 
                     head_err(0) = total_error

@@ -179,7 +179,7 @@ Public Class frmInputSSP
                 orRead.Read()
 
                 If jnsSSP = "2" Then
-                    cbJnsStor.Text = orRead("kdmap")
+                    cbMapPPnBM.Text = orRead("kdmap")
                 Else
                     txtMapPPN.Text = orRead("kdmap")
                 End If
@@ -494,7 +494,7 @@ Public Class frmInputSSP
             If Not editSSP Then
                 valKolUpdate = V_ID_SPT_OPEN & ", " & _
                                kdJnsSSP & ", " & _
-                               "'" & sqlText(IIf(jnsSSP = "PPnBM", cbMapPPnBM.Text, txtMapPPN.Text)) & "', " & _
+                               "'" & sqlText(IIf(jnsSSP = "2", cbMapPPnBM.Text, txtMapPPN.Text)) & "', " & _
                                "'" & sqlText(txtJnsStor.Text) & "', " & _
                                "'" & sqlText(txtNTPN.Text) & "', " & _
                                jumByr & ", " & _
@@ -502,7 +502,7 @@ Public Class frmInputSSP
             Else
                 valKolUpdate = "id_spt=" & V_ID_SPT_OPEN & ", " & _
                                 "jns_ssp=" & kdJnsSSP & ", " & _
-                                "kdmap='" & sqlText(IIf(jnsSSP = "PPnBM", cbJnsStor.Text, txtMapPPN.Text)) & "', " & _
+                                "kdmap='" & sqlText(IIf(jnsSSP = "2", cbMapPPnBM.Text, txtMapPPN.Text)) & "', " & _
                                 "kd_jns_byr='" & sqlText(txtJnsStor.Text) & "', " & _
                                 "ntpn= '" & sqlText(txtNTPN.Text) & "', " & _
                                 "jumbayar=" & jumByr & ", " & _
@@ -512,7 +512,7 @@ Public Class frmInputSSP
             ' Matches a slip on every saved field except tglsetor.
             Dim valWhere As String = "id_spt=" & V_ID_SPT_OPEN & " AND " & _
                                      "jns_ssp=" & kdJnsSSP & " AND " & _
-                                     "kdmap='" & sqlText(IIf(jnsSSP = "PPnBM", cbJnsStor.Text, txtMapPPN.Text)) & "'" & _
+                                     "kdmap='" & sqlText(IIf(jnsSSP = "2", cbMapPPnBM.Text, txtMapPPN.Text)) & "'" & _
                                      " AND kd_jns_byr='" & sqlText(txtJnsStor.Text) & "' AND " & _
                                      "ntpn='" & sqlText(txtNTPN.Text) & "'" & _
                                      " AND jumbayar=" & jumByr

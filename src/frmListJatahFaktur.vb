@@ -38,12 +38,6 @@ Public Class frmListJatahFaktur
         End Try
     End Sub
 
-    Private Sub dgLoad_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgLoad.Sorted
-        For i As Integer = 0 To dgLoad.Rows.Count - 1
-            dgLoad.Rows(i).Cells(1).Value = i + 1
-        Next
-    End Sub
-
     Private Sub btTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btTambah.Click
         Dim fInputJatah As New frmInputJatah
 
