@@ -26,7 +26,7 @@ Public Module Dialogs
     End Function
 
     ''' <summary>Raises a form's own event handler, as its control would.</summary>
-    Public Sub Raise(ByVal target As Object, ByVal handler As String)
-        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {target, EventArgs.Empty})
+    Public Sub Raise(ByVal target As Object, ByVal handler As String, Optional ByVal args As EventArgs = Nothing)
+        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {target, If(args, EventArgs.Empty)})
     End Sub
 End Module

@@ -72,6 +72,53 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub SspSavedReachesTheIndukAndADeletedOneLeavesIt()
+        V_ID_SPT_OPEN = TestDb.PostMarch()
+        Dim f As New frmInputSSP
+        f.Show("1")
+        f.txtJnsStor.Text = "100"
+        Dialogs.Raise(f, "txtJnsStor_Leave")
+        f.txtNTPN.Text = "NTPN1"
+        f.txtJumByr.Text = "70000"
+        Assert.Equal({"Informasi: SSP Berhasil Disimpan."}, Dialogs.Answer(Sub() f.btnSimpan.PerformClick()))
+        f.Close()
+        Assert.Equal("NTPN1", TestDb.Scalar("SELECT iintpng FROM trx_induk WHERE id_spt = " & V_ID_SPT_OPEN))
+
+        Dim list As New frmDaftarSSP
+        list.Show()
+        Assert.Equal("411211", list.dg.Rows(0).Cells(3).Value)
+        list.dg.CurrentCell = list.dg.Rows(0).Cells(1)
+        Dialogs.Raise(list, "dg_CellClick", New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal({"Konfirmasi Hapus: Anda yakin ?", "Informasi: 1 record berhasil dihapus."}, Dialogs.Answer(Sub() list.btHapus.PerformClick(), DialogResult.Yes))
+        Assert.Equal(0, list.dg.Rows.Count)
+        Assert.Equal("", TestDb.Scalar("SELECT iintpng FROM trx_induk WHERE id_spt = " & V_ID_SPT_OPEN))
+        list.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SspPPnBMKeepsTheMapCodeChosenWhenSavedAndEdited()
+        V_ID_SPT_OPEN = TestDb.PostMarch()
+        Dim f As New frmInputSSP
+        f.Show("2")
+        f.cbMapPPnBM.SelectedIndex = 1
+        f.txtJnsStor.Text = "100"
+        Dialogs.Raise(f, "txtJnsStor_Leave")
+        f.txtNTPN.Text = "NTPN2"
+        f.txtJumByr.Text = "30000"
+        Assert.Equal({"Informasi: SSP Berhasil Disimpan."}, Dialogs.Answer(Sub() f.btnSimpan.PerformClick()))
+        f.Close()
+        Dim id As String = TestDb.Scalar("SELECT id FROM trx_ssp WHERE kdmap = '411222'").ToString()
+
+        f = New frmInputSSP
+        f.Show("2", True, id)
+        Assert.Equal("411222", f.cbMapPPnBM.Text)
+        f.txtJumByr.Text = "40000"
+        Assert.Equal({"Informasi: SSP Berhasil Disimpan."}, Dialogs.Answer(Sub() f.btnSimpan.PerformClick()))
+        Assert.Equal("411222", TestDb.Scalar("SELECT kdmap FROM trx_ssp WHERE jumbayar = 40000"))
+        Assert.Equal("NTPN2", TestDb.Scalar("SELECT vfntpn FROM trx_induk WHERE id_spt = " & V_ID_SPT_OPEN))
+    End Sub
+
+    <Fact>
     Public Sub BuatCsvWritesTheSptToAGzipFile()
         Dim id As String = TestDb.PostMarch()
         Dim path As String = IO.Path.GetTempFileName()
@@ -83,6 +130,7 @@ Public Class FormTests
         End Using
         Assert.Contains("<--;131;1111;60;012345674123000;03;03;2013;", text)
         Assert.Contains("<--;131;H-1111-A2;2;1500000;150000;0;-->;", text)
+        Assert.DoesNotContain(vbNullChar, text)
     End Sub
 
     <Fact>
