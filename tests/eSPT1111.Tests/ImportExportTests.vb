@@ -10,9 +10,6 @@ Public Class ImportExportTests
         TestDb.AddInvoice("PM", 2, 1, 1, "010.000-13.00000009", 300000, 30000)
         TestDb.AddInvoice("PK", 5, 1, 1, "010.000-13.00000005", 700000, 70000, 4)
         Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-        ' The form loads its icon beside the program, which xunit runs from a shadow copy.
-        Dim icons As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmCreateCSV).Assembly.Location), "icons")).FullName
-        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "icons", "Upload.ico"), IO.Path.Combine(icons, "Upload.ico"), True)
         Dim f As New frmCreateCSV
         GetType(frmCreateCSV).GetField("opsiForm", Hidden).SetValue(f, "eksporFaktur")
         f.Show()

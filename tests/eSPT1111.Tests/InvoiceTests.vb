@@ -1,33 +1,42 @@
 <Collection("database")>
 Public Class InvoiceTests
 
-    <Fact>
-    Public Sub PajakKeluaranBaruSavesTheInvoiceWithTenPercentPpnAndListsIt()
+    ''' <summary>
+    ''' Input Data > Pajak Keluaran or Masukan for March 2013: Baru opens the modal input form T, which a
+    ''' timer fills in as the user types (partner NPWP, serial number, DPP) and saves.
+    ''' </summary>
+    Private Function SaveThroughBaru(Of T As Form)(ByVal jns As String, ByVal nomor As String, ByVal dpp As String) As frmDaftarFaktur
         TestDb.Open()
         TestDb.AddProfile()
         TestDb.Exec("INSERT INTO ref_partner (npwp_partner, nama_wp_partner, npwp_or_tin) VALUES ('011111119111000', 'CV Mitra', 0)")
         Dim list As New frmDaftarFaktur, seen As List(Of String) = Nothing
-        list.Show("PK")
+        list.Show(jns)
         list.cbMsPjk1.SelectedIndex = 2
         list.txtThPjk.Text = "2013"
-        ' The Baru dialog is modal: a timer fills it in once it is up, as the user types.
         Dim fill As New Timer With {.Interval = 50}
         AddHandler fill.Tick, Sub()
-                                  Dim f As frmInputPk = Application.OpenForms.OfType(Of frmInputPk)().FirstOrDefault()
+                                  Dim f As Form = Application.OpenForms.OfType(Of T)().FirstOrDefault()
                                   If f Is Nothing Then Return
                                   fill.Stop()
-                                  f.txtNPWP.Text = "011111119111000"
+                                  Dim c As Func(Of String, Control) = Function(name) f.Controls.Find(name, True)(0)
+                                  c("txtNPWP").Text = "011111119111000"
                                   Dialogs.Raise(f, "txtNPWP_Leave")
-                                  f.txtDok3.Text = "12"
-                                  f.txtDPP.Text = "1000000"
+                                  c("txtDok3").Text = nomor
+                                  c("txtDPP").Text = dpp
                                   Dialogs.Raise(f, "txtDPP_Leave")
-                                  seen = Dialogs.Answer(Sub() f.btnSimpan.PerformClick())
+                                  seen = Dialogs.Answer(Sub() CType(c("btnSimpan"), Button).PerformClick())
                                   If f.Visible Then f.Close()
                               End Sub
         fill.Start()
         list.btBaru.PerformClick()
         fill.Stop()
         Assert.Equal({"Informasi: Data berhasil disimpan." & vbCrLf & vbCrLf & "Input lagi ?"}, seen)
+        Return list
+    End Function
+
+    <Fact>
+    Public Sub PajakKeluaranBaruSavesTheInvoiceWithTenPercentPpnAndListsIt()
+        Dim list As frmDaftarFaktur = SaveThroughBaru(Of frmInputPk)("PK", "12", "1000000")
         Assert.Equal(100000.0, TestDb.Scalar("SELECT ppn FROM trx_bukti_potong WHERE jns_trans = 'PK' AND id_trans = 5 AND masa_bln1 = 3 AND no_dok = '010.000-13.00000012' AND dpp = 1000000"))
         Dim row As DataGridViewRow = list.dg.Rows(0)
         Assert.Equal({"CV MITRA", "010.000-13.00000012", "1.000.000", "100.000"}, {row.Cells(2).Value, row.Cells(6).Value, row.Cells(8).Value, row.Cells(9).Value})
@@ -36,30 +45,7 @@ Public Class InvoiceTests
 
     <Fact>
     Public Sub PajakMasukanBaruSavesTheInvoiceWithTenPercentPpnAndListsIt()
-        TestDb.Open()
-        TestDb.AddProfile()
-        TestDb.Exec("INSERT INTO ref_partner (npwp_partner, nama_wp_partner, npwp_or_tin) VALUES ('011111119111000', 'CV Mitra', 0)")
-        Dim list As New frmDaftarFaktur, seen As List(Of String) = Nothing
-        list.Show("PM")
-        list.cbMsPjk1.SelectedIndex = 2
-        list.txtThPjk.Text = "2013"
-        Dim fill As New Timer With {.Interval = 50}
-        AddHandler fill.Tick, Sub()
-                                  Dim f As frmInputPm = Application.OpenForms.OfType(Of frmInputPm)().FirstOrDefault()
-                                  If f Is Nothing Then Return
-                                  fill.Stop()
-                                  f.txtNPWP.Text = "011111119111000"
-                                  Dialogs.Raise(f, "txtNPWP_Leave")
-                                  f.txtDok3.Text = "34"
-                                  f.txtDPP.Text = "300000"
-                                  Dialogs.Raise(f, "txtDPP_Leave")
-                                  seen = Dialogs.Answer(Sub() f.btnSimpan.PerformClick())
-                                  If f.Visible Then f.Close()
-                              End Sub
-        fill.Start()
-        list.btBaru.PerformClick()
-        fill.Stop()
-        Assert.Equal({"Informasi: Data berhasil disimpan." & vbCrLf & vbCrLf & "Input lagi ?"}, seen)
+        Dim list As frmDaftarFaktur = SaveThroughBaru(Of frmInputPm)("PM", "34", "300000")
         Assert.Equal(30000.0, TestDb.Scalar("SELECT ppn FROM trx_bukti_potong WHERE jns_trans = 'PM' AND id_trans = 2 AND masa_bln1 = 3 AND no_dok = '010.000-13.00000034' AND dpp = 300000"))
         Dim row As DataGridViewRow = list.dg.Rows(0)
         Assert.Equal({"CV MITRA", "010.000-13.00000034", "300.000", "30.000"}, {row.Cells(2).Value, row.Cells(6).Value, row.Cells(8).Value, row.Cells(9).Value})

@@ -27,6 +27,8 @@ Public Class ProgramTests
             f = New frmMain
             Assert.StartsWith("Perhatian: Format tanggal pada sistem tidak sesuai.", StartMain(f).Single())
             Assert.True(f.IsDisposed)
+            ' Closing frmMain ends the program (Application.Exit); its quit message is taken here.
+            Application.DoEvents()
         Finally
             Thread.CurrentThread.CurrentCulture = culture
         End Try

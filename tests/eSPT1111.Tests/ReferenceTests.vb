@@ -135,5 +135,6 @@ Public Class ReferenceTests
         pk.txtDok3.Text = "00000080"
         Dialogs.Answer(Sub() pk.btnSimpan.PerformClick())
         Assert.Equal(1, TestDb.Scalar("SELECT COUNT(1) FROM trx_bukti_potong WHERE no_dok = '010.000-13.00000080'"))
+        pk.Close()
     End Sub
 End Class
