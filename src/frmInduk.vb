@@ -377,13 +377,30 @@ Partial Public Class frmInduk
         End If
     End Sub
 
-    Private Sub ib_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Click
-        ib.SelectAll()
+    ''' <summary>
+    ''' The typed amounts I.B, V.B and V.D: plain digits while edited, formatted and recomputed on
+    ''' leave.
+    ''' </summary>
+    Private Sub amount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Click, vb.Click, vd.Click
+        CType(sender, TextBox).SelectAll()
     End Sub
 
-    Private Sub ib_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Enter
-        ib.Text = PENGHILANG_TITIK(ib.Text)
-        ib.SelectAll()
+    Private Sub amount_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Enter, vb.Enter, vd.Enter
+        Dim tx As TextBox = CType(sender, TextBox)
+        tx.Text = PENGHILANG_TITIK(tx.Text)
+        tx.SelectAll()
+    End Sub
+
+    Private Sub amount_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Leave, vb.Leave, vd.Leave
+        Dim tx As TextBox = CType(sender, TextBox)
+        Try
+            If tx.Text.Trim() = "" Then tx.Text = "0"
+            tx.Text = FORMAT_RUPIAH(tx.Text)
+            hitung()
+        Catch ex As Exception
+            onError(tx.Name & " failed. Message : " & ex.Message)
+            INSERT_LOG_TRACE(tx.Name & " failed. Message : " & ex.Message, "")
+        End Try
     End Sub
 
     Private Sub ib_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ib.KeyPress
@@ -391,26 +408,6 @@ Partial Public Class frmInduk
         If e.KeyChar = Chr(13) Then
             TabControl1.SelectedIndex = 1
         End If
-    End Sub
-
-    Private Sub ib_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ib.Leave
-        Try
-            If ib.Text.Trim() = "" Then ib.Text = "0"
-            ib.Text = FORMAT_RUPIAH(ib.Text)
-            hitung()
-        Catch ex As Exception
-            onError("ib failed. Message : " & ex.Message)
-            INSERT_LOG_TRACE("ib failed. Message : " & ex.Message, "")
-        End Try
-    End Sub
-
-    Private Sub vb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vb.Click
-        vb.SelectAll()
-    End Sub
-
-    Private Sub vb_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles vb.Enter
-        vb.Text = PENGHILANG_TITIK(vb.Text)
-        vb.SelectAll()
     End Sub
 
     Private Sub vb_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles vb.KeyPress
@@ -421,26 +418,6 @@ Partial Public Class frmInduk
         End If
     End Sub
 
-    Private Sub vb_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles vb.Leave
-        Try
-            If vb.Text.Trim() = "" Then vb.Text = "0"
-            vb.Text = FORMAT_RUPIAH(vb.Text)
-            hitung()
-        Catch ex As Exception
-            onError("vb failed. Message : " & ex.Message)
-            INSERT_LOG_TRACE("vb failed. Message : " & ex.Message, "")
-        End Try
-    End Sub
-
-    Private Sub vd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vd.Click
-        vd.SelectAll()
-    End Sub
-
-    Private Sub vd_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles vd.Enter
-        vd.Text = PENGHILANG_TITIK(vd.Text)
-        vd.SelectAll()
-    End Sub
-
     ''' <summary>
     ''' V.D may be a lebih bayar, so a minus is let through.
     ''' </summary>
@@ -449,17 +426,6 @@ Partial Public Class frmInduk
         If e.KeyChar = Chr(13) Then
             TabControl1.SelectedIndex = 3
         End If
-    End Sub
-
-    Private Sub vd_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles vd.Leave
-        Try
-            If vd.Text.Trim() = "" Then vd.Text = "0"
-            vd.Text = FORMAT_RUPIAH(vd.Text)
-            hitung()
-        Catch ex As Exception
-            onError("vd failed. Message : " & ex.Message)
-            INSERT_LOG_TRACE("vd failed. Message : " & ex.Message, "")
-        End Try
     End Sub
 
     Private Sub vftgl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles vftgl.KeyPress
