@@ -7,8 +7,10 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbCommand
+        Implements IDisposable
         Public Property CommandText As String
         Public Property Connection As OleDbConnection
+        Public Property Transaction As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
@@ -43,13 +45,14 @@ Namespace Global.System.Data.OleDb
             Return r(0)
         End Function
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
             Parameters.Clear()
         End Sub
 
         ''' <summary>The SQLite command: SQL rewritten, "?" values bound in the order added.</summary>
         Private Function ToSqlite() As SqliteCommand
             Dim c As New SqliteCommand(JetSql.ToSqlite(CommandText), Connection.Db)
+            If Transaction IsNot Nothing Then c.Transaction = Transaction.Db
             For Each value As Object In Parameters
                 If TypeOf value Is Date Then value = JetSql.DateText(value)
                 Dim p As New SqliteParameter

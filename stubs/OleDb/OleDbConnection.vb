@@ -6,6 +6,7 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
+        Implements IDisposable
         Public Property ConnectionString As String
         Friend Db As SqliteConnection
 
@@ -39,9 +40,13 @@ Namespace Global.System.Data.OleDb
             End If
         End Sub
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
             Close()
         End Sub
+
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(Db.BeginTransaction())
+        End Function
 
         ''' <summary>
         ''' The "Tables" collection: one row per table or view whose name equals restriction 2,
@@ -62,6 +67,23 @@ Namespace Global.System.Data.OleDb
             b.ConnectionString = connectionString
             Return CStr(b("Data Source")).Replace("\"c, "/"c)
         End Function
+    End Class
+
+    ''' <summary>A local transaction: the SQLite transaction of the connection's file.</summary>
+    Public Class OleDbTransaction
+        Friend ReadOnly Db As SqliteTransaction
+
+        Friend Sub New(ByVal tx As SqliteTransaction)
+            Db = tx
+        End Sub
+
+        Public Sub Commit()
+            Db.Commit()
+        End Sub
+
+        Public Sub Rollback()
+            Db.Rollback()
+        End Sub
     End Class
 
 End Namespace

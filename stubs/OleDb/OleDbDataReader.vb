@@ -6,6 +6,7 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbDataReader
+        Implements IDisposable
         Private ReadOnly names As New List(Of String)
         Private ReadOnly types As New List(Of Type)
         Private ReadOnly rows As New List(Of Object())
@@ -99,6 +100,10 @@ Namespace Global.System.Data.OleDb
         Public Sub Close()
             rows.Clear()
             _IsClosed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
     End Class
 
