@@ -562,7 +562,7 @@ Partial Public Class csvFaktur
                         If (arrStr(2) = "2" Or arrStr(2) = "3") And Not arrStr(3) = "3" Then
                             errParsing = "Kode Dokumen untuk Impor tidak dikenali : " & arrStr(3)
                             Return False
-                        Else
+                        ElseIf arrStr(2) = "2" Or arrStr(2) = "3" Then
                             arrSukses(8) = "Surat Setoran Pajak"
                         End If
                     ElseIf arrStr(1) = "2" Then
@@ -1156,6 +1156,7 @@ Partial Public Class csvFaktur
 
             cmd.CommandText = strSQL
             cmd.ExecuteNonQuery()
+            Return True
         Finally
             cmd.Dispose()
         End Try
@@ -1366,8 +1367,8 @@ Partial Public Class csvFaktur
             addSQL = addSQL & "?, ?, "
             addSQL = addSQL & "?, ?, "
             addSQL = addSQL & "" & PENGHILANG_TITIK(dt.Cells(22).Value) & ", " & PENGHILANG_TITIK(dt.Cells(23).Value) & ", " & PENGHILANG_TITIK(dt.Cells(24).Value) & ", ?, "
-            addSQL = addSQL & "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', ?, '"
-            addSQL = addSQL & "" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', ?, "
+            addSQL = addSQL & "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, '"
+            addSQL = addSQL & "" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, "
             addSQL = addSQL & "" & npwpOrTin & ", 0" & addFooter & ")"
 
             cmd.CommandText = addSQL
@@ -1390,15 +1391,15 @@ Partial Public Class csvFaktur
             End If
 
             Dim arrPK() As String = Split(dokFF, "/")
-            If Not revFix = "0" And dokF = "5" And Not msBlnF = arrPK(1) And Not pjkF = arrPK(2) And CDate(dokFF) < CDate("01/04/2013") Then
+            If Not revFix = "0" And dokF = "5" And (Not msBlnF = arrPK(1) Or Not pjkF = arrPK(2)) And CDate(dokFF) < CDate("01/04/2013") Then
                 cmd.CommandText = "INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, date_created, user_created, date_update, user_update, npwp_or_tin, jns_dok2, jns_dok_pengganti, fg_posting) VALUES ("
                 cmd.CommandText = cmd.CommandText & "" & Double.Parse(arrPK(1)) & ", " & Double.Parse(arrPK(1)) & ", " & Double.Parse(arrPK(2)) & ", 0, "
                 cmd.CommandText = cmd.CommandText & "'PK', " & dt.Cells(3).Value & ", " & status & ", " & dokF & ", "
                 cmd.CommandText = cmd.CommandText & "?, ?, "
                 cmd.CommandText = cmd.CommandText & "?, ?, "
                 cmd.CommandText = cmd.CommandText & "0, " & "0, 0, ?, "
-                cmd.CommandText = cmd.CommandText & "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', ?, '"
-                cmd.CommandText = cmd.CommandText & "" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', ?, "
+                cmd.CommandText = cmd.CommandText & "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, '"
+                cmd.CommandText = cmd.CommandText & "" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, "
                 cmd.CommandText = cmd.CommandText & "" & npwpOrTin & ", ?, ?, 0)"
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("?", ntpnF.Trim)
@@ -1508,8 +1509,8 @@ Partial Public Class csvFaktur
             addSQL = addSQL & "?, ?, "
             addSQL = addSQL & "?, ?, "
             addSQL = addSQL & "" & PENGHILANG_TITIK(dt.Cells(22).Value) & ", " & PENGHILANG_TITIK(dt.Cells(23).Value) & ", " & PENGHILANG_TITIK(dt.Cells(24).Value) & ", ?, "
-            addSQL = addSQL & "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', ?, '"
-            addSQL = addSQL & "" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', ?, "
+            addSQL = addSQL & "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, '"
+            addSQL = addSQL & "" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, "
             addSQL = addSQL & "" & npwpOrTin & ", 0" & addFooter & ")"
 
             cmd.CommandText = addSQL
@@ -1660,6 +1661,7 @@ Partial Public Class csvFaktur
         arr("2", "5") = "5"
         arr("2", "6") = "6"
         arr("2", "7") = "7"
+        arr("2", "8") = "8"
 
         Return arr(key1, key2)
     End Function
