@@ -249,6 +249,7 @@ Public Class faktur
             dr = c.ExecuteReader
             dr.Read()
             cekFaktur = dr(0)
+            dr.Close()
         Catch ex As Exception
             errMsg = "Failed (cek_spt). Message : " & ex.Message
             INSERT_LOG_TRACE(errMsg)
@@ -650,6 +651,7 @@ Public Class faktur
 
                 retVal = dr(0)
             End If
+            dr.Close()
             Return retVal
         Catch ex As Exception
             SHOW_ERROR("Failed (get_faktur_counter). Message : " & ex.Message)
@@ -747,6 +749,7 @@ Public Class faktur
                 ppn = 0
                 ppnbm = 0
             End If
+            dr.Close()
 
         Catch ex As Exception
             errMsg = "Failed (get_faktur_" & id_trans & "). Message : " & ex.Message
@@ -783,6 +786,7 @@ Public Class faktur
                 ppn = 0
                 ppnbm = 0
             End If
+            dr.Close()
         Catch ex As Exception
             errMsg = "Failed (get_detail_pk). Message : " & ex.Message
             INSERT_LOG_TRACE(errMsg)
