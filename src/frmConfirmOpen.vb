@@ -36,6 +36,7 @@ Public Class frmConfirmOpen
         rev = vrev
         bk1 = vbk1
         bk2 = vbk2
+        is_failed = True
 
         Return MyBase.ShowDialog()
 
@@ -63,6 +64,7 @@ Public Class frmConfirmOpen
         If rb1.Checked = True Then
 
             V_ID_SPT_OPEN = temp_id
+            is_failed = False
             frmMain.ToolStripStatusLabel2.Text = _
                 " | " & "Anda sedang membuka SPT masa " & _
                 ms1 & "-" & msTh & " Pbtl: " & rev
@@ -125,12 +127,12 @@ Public Class frmConfirmOpen
 
                             End If
 
-                            ' And evaluates both calls, so updateSSPInduk runs even when
-                            ' duplicateSSP returns False.
-                            If sspT.duplicateSSP(msg, temp_id, new_id) = True And _
+                            ' AndAlso skips updateSSPInduk when duplicateSSP returns False.
+                            If sspT.duplicateSSP(msg, temp_id, new_id) = True AndAlso _
                                sspT.updateSSPInduk(msg, new_id) = True Then
 
                                 V_ID_SPT_OPEN = new_id
+                                is_failed = False
 
                                 frmMain.LampiranToolStripMenuItem.Enabled = True
                                 frmMain.IndukToolStripMenuItem.Enabled = True
@@ -173,13 +175,16 @@ Public Class frmConfirmOpen
 
         End If
 
+        ' Mono closes the dialog for btKonfirmBuka's DialogResult before this Click runs, so the
+        ' result of an opened SPT is set here as well.
+        If is_failed = False Then Me.DialogResult = Windows.Forms.DialogResult.Yes
         Me.Close()
 
     End Sub
 
     Private Sub frmConfirmOpen_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Only Batal sets is_failed, so every other close reports Yes to the caller, even after an
-        ' error message, and this overrides the OK set by Buka.
+        ' is_failed is cleared only when an SPT is opened, so only then is Yes reported to the
+        ' caller, and this overrides the OK set by Buka.
         If is_failed = False Then
             Me.DialogResult = Windows.Forms.DialogResult.Yes
         End If
