@@ -47,9 +47,9 @@ Public Class frmCreateCSV
 
                     If .ShowDialog = DialogResult.OK Then
                         fileDir = .SelectedPath
-                        ' A drive root path already ends in a separator, so only the "C:\" root
-                        ' skips the appended backslash.
-                        If .SelectedPath.ToUpper <> "C:\" Then fileDir &= "\"
+                        ' A drive root path already ends in a separator, so any path ending in
+                        ' one skips the appended backslash.
+                        If Not .SelectedPath.EndsWith("\") Then fileDir &= "\"
 
 
                         ' For months 1 and 3, year text Y and revision "1", the name is
