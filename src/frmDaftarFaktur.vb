@@ -84,8 +84,10 @@ Public Class frmDaftarFaktur
                                                 MessageBoxIcon.Question, _
                                                 MessageBoxDefaultButton.Button1)
             If rslt = Windows.Forms.DialogResult.Yes Then
-                If tampilkanPosting() = Windows.Forms.DialogResult.Yes Then hasPosting = True
-                Me.Close()
+                If tampilkanPosting() = Windows.Forms.DialogResult.Yes Then
+                    hasPosting = True
+                    Me.Close()
+                End If
             ElseIf rslt = Windows.Forms.DialogResult.No Then
                 ' Set before Close so that the FormClosed call does not ask again.
                 hasPosting = True
@@ -243,7 +245,7 @@ Public Class frmDaftarFaktur
         Try
             Dim sql As String = "SELECT id_transaksi, no_trans, nm_transaksi FROM ref_trans WHERE jns_trans = '" + jnsFktr.ToUpper + "' ORDER BY no_trans"
             Dim cmd As New OleDb.OleDbCommand(sql, V_CONN)
-            Dim rdr As OleDb.OleDbDataReader = cmd.ExecuteReader
+            Using rdr As OleDb.OleDbDataReader = cmd.ExecuteReader
 
             cbFJTrans.Items.Clear()
             ' "0 - Semua" is added only when rows exist. With no rows the list stays empty and the
@@ -257,6 +259,7 @@ Public Class frmDaftarFaktur
             Else
                 Call onError("Missing data on DB (get_trans).")
             End If
+            End Using
         Catch ex As Exception
             Call onError("Failed (get_trans). Message : " + ex.Message)
             INSERT_LOG_TRACE("Failed (get_trans). Message : " + ex.Message)
@@ -274,7 +277,7 @@ Public Class frmDaftarFaktur
                                 " ORDER BY id_dok"
 
             Dim cmd As New OleDb.OleDbCommand(sql, V_CONN)
-            Dim rdr As OleDb.OleDbDataReader = cmd.ExecuteReader
+            Using rdr As OleDb.OleDbDataReader = cmd.ExecuteReader
 
             cbFJDok.Items.Clear()
             If rdr.HasRows Then
@@ -286,6 +289,7 @@ Public Class frmDaftarFaktur
             Else
                 Call onError("Missing data on DB (get_docs).")
             End If
+            End Using
         Catch ex As Exception
             Call onError("Failed (get_docs). Message : " + ex.Message)
             INSERT_LOG_TRACE("Failed (get_docs). Message : " + ex.Message)
@@ -330,6 +334,7 @@ Public Class frmDaftarFaktur
                 If dt.Rows.Count > 0 Or Double.Parse(txtRev.Text) > 0 Then
                     ' Page 3 at 1000 per page starts at row 2000 and ends at 2350 once clamped to
                     ' the row count, so its rows are numbered 2001 to 2350.
+                    If txtHalaman.Text > totalHalaman Then txtHalaman.Text = Math.Max(totalHalaman, 1).ToString
                     rowNo = ((txtHalaman.Text - 1) * txtMaxRec.Text)
                     endOfRow = rowNo + txtMaxRec.Text
 
@@ -500,6 +505,7 @@ Public Class frmDaftarFaktur
     ''' A click on any cell toggles that row's check and re-evaluates Edit and Delete.
     ''' </summary>
     Private Sub dg_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg.CellClick
+        If e.RowIndex < 0 Or dg.CurrentRow Is Nothing Then Exit Sub
         dg.Rows(dg.CurrentRow.Index).Selected = True
         dg.CurrentRow.Cells(0).Value = IIf(dg.CurrentRow.Cells(0).Value, False, True)
 
