@@ -138,7 +138,7 @@ Public Class frmDaftarSSP
             cmd.CommandText = "SELECT * FROM trx_ssp WHERE id_spt = ?" & _
             " ORDER BY tglsetor, id"
             cmd.Parameters.AddWithValue("?", V_ID_SPT_OPEN)
-            Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader
+            Using dr As OleDb.OleDbDataReader = cmd.ExecuteReader
 
             dg.Rows.Clear()
 
@@ -176,6 +176,7 @@ Public Class frmDaftarSSP
             Loop
 
             dr.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -188,6 +189,7 @@ Public Class frmDaftarSSP
     Private Sub dg_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg.CellClick
         ' The grid and its tick column are read-only, so clicking any cell of a row flips that
         ' row's tick here instead.
+        If e.RowIndex < 0 OrElse dg.CurrentRow Is Nothing Then Exit Sub
         dg.Rows(dg.CurrentRow.Index).Selected = True
         dg.CurrentRow.Cells(0).Value = IIf(dg.CurrentRow.Cells(0).Value, False, True)
 
@@ -285,6 +287,7 @@ Public Class frmDaftarSSP
         Dim f As New frmInputSSP
         ' The list is reloaded however the dialog was closed.
         f.ShowDialog(jnsSSPEdit, True, idSSPEdit)
+        f.Dispose()
         Dim errMsg As String = ""
         If Not getSSP(errMsg) Then
             onError(errMsg, "err")
