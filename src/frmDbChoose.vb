@@ -28,8 +28,8 @@ Public Class frmDbChoose
         End Try
     End Sub
     Private Function Allowed_Doc(ByVal file As FileInfo) As Boolean
-        ' The comparison is case-sensitive, so ".MDB" files are not listed.
-        Select Case file.Extension
+        ' The extension is lower-cased first, so ".MDB" files are listed too.
+        Select Case file.Extension.ToLower()
             Case ".mdb", ".accdb"
                 Return True
             Case Else
@@ -73,14 +73,18 @@ Public Class frmDbChoose
         pilihDb(False)
     End Sub
 
+    Dim enterRowIndex As Integer = -1
+    Private Sub dg_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles dg.PreviewKeyDown
+        If e.KeyCode = Keys.Enter AndAlso dg.CurrentRow IsNot Nothing Then enterRowIndex = dg.CurrentRow.Index
+    End Sub
+
     Private Sub dg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dg.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             If dg.Rows.Count > 0 Then
                 Dim i As Integer = dg.CurrentRow.Index
-                ' By the time KeyPress fires, Enter has already moved the current row down one, so
-                ' stepping back reselects the row Enter was pressed on. With a single row there is
-                ' nowhere to move.
-                If dg.Rows.Count > 1 Then i -= 1
+                ' By the time KeyPress fires, Enter may already have moved the current row, so
+                ' the row recorded before Enter was processed is reselected.
+                If enterRowIndex >= 0 AndAlso enterRowIndex < dg.Rows.Count Then i = enterRowIndex
                 dg.CurrentCell = dg(0, i)
                 dg.Rows(i).Selected = True
                 pilihDb(False)
@@ -102,7 +106,7 @@ Public Class frmDbChoose
                     ' built when choosing never has a doubled separator there.
                     If .SelectedPath.ToUpper <> "C:\" Then dirPath &= "\"
                     dirPath = Mid(dirPath, 1, dirPath.Length - 1)
-                    loadAccessFolder(dirPath)
+                    loadAccessFolder(dirPath & "\")
                 End If
             End With
         Catch ex As Exception
