@@ -64,8 +64,11 @@ Public Class frmImportFaktur
         Dim result As Integer
         Dim tahunBuku As String
 
-        ' This reads the first loaded row, so at least one row must be in dgLoad. Column 18 is the
-        ' period, 19 the year and 21 is passed as tahunBuku.
+        ' This reads the first loaded row, so with no rows in dgLoad it posts nothing. Column 18 is
+        ' the period, 19 the year and 21 is passed as tahunBuku.
+        If dgLoad.Rows.Count = 0 Then
+            Return Windows.Forms.DialogResult.No
+        End If
         Dim msTh_bk1 As String = dgLoad.Rows(0).Cells(18).Value
         Dim thPjk1 As String = dgLoad.Rows(0).Cells(19).Value
         tahunBuku = dgLoad.Rows(0).Cells(21).Value
@@ -303,6 +306,8 @@ Public Class frmImportFaktur
             End If
 
         Catch ex As Exception
+            btImport.Enabled = False
+            dgErr.Rows.Add(New String() {CType(dgErr.Rows.Count + 1, String), "", ex.Message})
             SHOW_ERROR("Failed (load_file). Message : " & ex.Message)
 
             INSERT_LOG_TRACE("Failed (load_file). Message : " & ex.Message, _
