@@ -100,7 +100,7 @@ Public Class frmImportPartner
                 End If
             Else 'Db 1107
                 Dim sqlDB As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=""" & stFilePath & """;Persist Security Info=True;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
-                Dim msCon_DB As New OleDbConnection
+                Using msCon_DB As New OleDbConnection
                 msCon_DB.ConnectionString = sqlDB
                 msCon_DB.Open()
 
@@ -136,6 +136,7 @@ Public Class frmImportPartner
                 btImport.Enabled = True
 
                 msCon_DB.Close()
+                End Using
             End If
         Catch ex As Exception
             SHOW_ERROR("Failed (load_file). Message : " + ex.Message)
