@@ -61,6 +61,7 @@ Partial Public Class frmInduk
     Friend WithEvents btSSPKMS As System.Windows.Forms.Button
 
     Private ms1, ms2, msTh, rev As String
+    Private infoLoaded As Boolean = False
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
@@ -101,6 +102,7 @@ Partial Public Class frmInduk
             Exit Sub
         End If
 
+        infoLoaded = True
         getData()
 
         ' Selecting tab 1 and then tab 0 makes SelectedIndexChanged fire for tab 0. Setting the
@@ -129,11 +131,11 @@ Partial Public Class frmInduk
             Case 3
                 kota.Focus()
                 kota.SelectAll()
-                ' Save and print are enabled only when this last tab is shown. Once the form is
-                ' open, reaching this tab turns them back on even if onError had switched them
-                ' off.
-                btSimpan.Enabled = True
-                btCetak.Enabled = True
+                ' Save and print are enabled only when this last tab is shown. Once the taxpayer
+                ' info and header have loaded, reaching this tab turns them back on even if
+                ' onError had switched them off.
+                btSimpan.Enabled = infoLoaded
+                btCetak.Enabled = infoLoaded
         End Select
     End Sub
 
