@@ -36,6 +36,7 @@ Public Class frmInputJatah
             ' Edit keys on idNomor, since nomor is read-only in edit mode.
             If editMode Then Call f.editJatah(idNomor, noSeri1.Text, noSeri2.Text) Else Call f.simpanJatah(nomor.Text, noSeri1.Text, noSeri2.Text)
 
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
             SHOW_WARNING("Error on update db.")
