@@ -132,8 +132,7 @@ Public Class frmInputPartnerDetail
             ' list index.
             Dim q As String = "SELECT id, nm_jns_wp FROM ref_jns_wp ORDER BY id"
             Dim cmd As New OleDbCommand(q, V_CONN)
-            Dim dr As OleDbDataReader
-            dr = cmd.ExecuteReader
+            Using dr As OleDbDataReader = cmd.ExecuteReader
             cbJnsWP.Items.Clear()
             If dr.HasRows Then
                 Dim idx As Integer = -1
@@ -145,6 +144,7 @@ Public Class frmInputPartnerDetail
                 onError("Missing data on DB (get_jns_wp).", "err")
                 Exit Sub
             End If
+            End Using
         Catch ex As Exception
             onError("Failed (get_jns_wp). Message : " & ex.Message, "err")
             INSERT_LOG_TRACE("Failed (get_jns_wp). Message : " & ex.Message, "")
@@ -165,8 +165,7 @@ Public Class frmInputPartnerDetail
                 ' The lookup key is built from the boxes that ShowDialog filled, using the same
                 ' separator removal that is used when saving.
                 cmd.Parameters.AddWithValue("@npwp", IIf(isInputTin, txtTin.Text.Trim(), Replace(Replace(txtNPWP1.Text.Trim() + txtNPWP2.Text.Trim, ".", ""), "-", "").Trim()))
-                Dim dr As OleDbDataReader
-                dr = cmd.ExecuteReader
+                Using dr As OleDbDataReader = cmd.ExecuteReader
                 If dr.HasRows Then
                     Dim idx As Integer = -1
                     dr.Read()
@@ -182,6 +181,7 @@ Public Class frmInputPartnerDetail
                     onError("Missing data on DB (get_jns_wp).", "err")
                     Exit Sub
                 End If
+                End Using
             Catch ex As Exception
                 onError("Failed (get_jns_wp). Message : " & ex.Message, "err")
                 INSERT_LOG_TRACE("Failed (get_jns_wp). Message : " & ex.Message, "")
