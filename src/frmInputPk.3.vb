@@ -21,7 +21,7 @@ Partial Public Class frmInputPk
                                 "AND tx.jns_dok = rd.id"
             Dim CMD As New OleDbCommand(SQL, V_CONN)
             CMD.Parameters.AddWithValue("?", idFK)
-            Dim dr As OleDbDataReader = CMD.ExecuteReader
+            Using dr As OleDbDataReader = CMD.ExecuteReader
             If dr.HasRows Then
                 dr.Read()
                 cbJnsTrans.Text = dr("id_trx") & " - " & dr("nm_trx")
@@ -130,6 +130,7 @@ Partial Public Class frmInputPk
                 'pesan error disini
                 onError("Missing data on DB (get_fk_edit).", "err")
             End If
+            End Using
 
         Catch ex As Exception
             onError("Failed (get_fk_edit). Message : " & ex.Message, "err")
@@ -149,18 +150,20 @@ Partial Public Class frmInputPk
             Dim SQL As String = "SELECT id_transaksi, no_trans, nm_transaksi " + _
                                 "FROM ref_trans WHERE jns_trans = 'PK' ORDER BY no_trans"
             Dim CMD As New OleDbCommand(SQL, V_CONN)
-            Dim dr As OleDbDataReader = CMD.ExecuteReader
+            Using dr As OleDbDataReader = CMD.ExecuteReader
             cbJnsTrans.Items.Clear()
             If dr.HasRows Then
                 While dr.Read
                     cbJnsTrans.Items.Add(dr("id_transaksi") & " - " & dr("nm_transaksi"))
                 End While
+                dr.Close()
                 ' Defaults to the second entry in no_trans order. The selection writes its code
                 ' into txtJnsTrans and starts the cascade.
                 cbJnsTrans.SelectedIndex = 1
             Else
                 onError("Missing data on DB (get_trans).", "err")
             End If
+            End Using
         Catch ex As Exception
             onError("Failed (get_trans). Message : " & ex.Message, "err")
             INSERT_LOG_TRACE("Failed (get_trans). Message : " & ex.Message, "")
@@ -263,23 +266,27 @@ Partial Public Class frmInputPk
                                 "WHERE mp.id_trans = ? AND id_trans_dtl = id_transaksi  ORDER BY id_trans_dtl"
             Dim CMD As New OleDbCommand(SQL, V_CONN)
             CMD.Parameters.AddWithValue("?", txtJnsTrans.Text.Trim)
-            Dim dr As OleDbDataReader = CMD.ExecuteReader
+            Using dr As OleDbDataReader = CMD.ExecuteReader
             cbDtlTrans.Items.Clear()
             If dr.HasRows Then
                 ' Export uses only the first detail row and leaves cbDtlTrans empty.
                 If txtJnsTrans.Text = "4" Then
                     dr.Read()
+                    Dim idDtlEks As String = dr("id_trans_dtl")
+                    dr.Close()
                     ' Setting this fires cekDtlTrans, which loads the export document.
-                    txtDtlTransEks.Text = dr("id_trans_dtl")
+                    txtDtlTransEks.Text = idDtlEks
                     Exit Sub
                 End If
                 While dr.Read
                     cbDtlTrans.Items.Add(dr("id_trans_dtl") & " - " & dr("nm_transaksi"))
                 End While
+                dr.Close()
                 cbDtlTrans.SelectedIndex = 0
             Else
                 onError("Missing data on DB (get_detail).", "err")
             End If
+            End Using
         Catch ex As Exception
             onError("Failed (get_detail). Message : " & ex.Message, "err")
             INSERT_LOG_TRACE("Failed (get_detail). Message : " & ex.Message, "")
@@ -385,7 +392,7 @@ Partial Public Class frmInputPk
             ' The detail code comes from the export box for transaction 4 and from the domestic
             ' box otherwise.
             CMD.Parameters.AddWithValue("?", IIf(txtJnsTrans.Text = "4", txtDtlTransEks.Text.Trim, txtDtlTrans.Text.Trim))
-            Dim dr As OleDbDataReader = CMD.ExecuteReader
+            Using dr As OleDbDataReader = CMD.ExecuteReader
             If dr.HasRows Then
                 ' Export takes only the first mapped document and leaves cbDok unchanged.
                 If txtJnsTrans.Text = "4" Then
@@ -397,11 +404,13 @@ Partial Public Class frmInputPk
                 While dr.Read
                     cbDok.Items.Add(dr("id_dok") & " - " & dr("nama_dokumen"))
                 End While
+                dr.Close()
                 ' Selecting the first document writes its code into txtDok, which runs cekDocs.
                 cbDok.SelectedIndex = 0
             Else
                 onError("Missing data on DB (get_docs).", "err")
             End If
+            End Using
         Catch ex As Exception
             onError("Failed (get_docs). Message : " & ex.Message, "err")
             INSERT_LOG_TRACE("Failed (get_docs). Message : " & ex.Message, "")
