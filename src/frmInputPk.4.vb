@@ -170,8 +170,10 @@ Partial Public Class frmInputPk
                 Do While V_READER.Read
                     cbDokC.Items.Add(V_READER("id") & " - " & V_READER("nm_dok"))
                 Loop
+                V_READER.Close()
                 cbDokC.SelectedIndex = 0
             Else
+                V_READER.Close()
                 onError("Missing data on DB (get_docs_change).", "err")
                 Exit Sub
             End If
@@ -462,7 +464,9 @@ Partial Public Class frmInputPk
                     If V_READER.HasRows Then
                         V_READER.Read()
                         txtNamaWP.Text = V_READER!nama_wp_partner
+                        V_READER.Close()
                     Else
+                        V_READER.Close()
                         ' The recursive call re-queries after the partner is saved. If the number
                         ' is still missing, the entry dialog opens again.
                         Dim oPartner As New frmInputPartner
