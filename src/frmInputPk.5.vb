@@ -170,9 +170,9 @@ Partial Public Class frmInputPk
                         End If
                         Return False
                     End If
-                    ' VB's And does not short-circuit, so noDokPKExist and getValNR below, with
-                    ' their Double.Parse arguments, run on every pass through this block, whatever
-                    ' txtDok and txtDokC hold.
+                    ' VB's And does not short-circuit, so noDokPKExist below runs on every pass
+                    ' through this block, whatever txtDok and txtDokC hold. getValNR, with its
+                    ' Double.Parse arguments, runs only for document 2 against txtDokC "1".
                     bln(0) = MONTH_TO_INT(lbBln1.Text, "short")
                     bln(1) = MONTH_TO_INT(lbBln2.Text, "short")
                     bln(2) = lbThMasa.Text
@@ -192,7 +192,7 @@ Partial Public Class frmInputPk
                     ' ahead of this line.
                     idPengganti = bln(4)
                     ' validasi dpp, ppn, ppnbm tidak boleh melebihi dok ganti
-                    If txtDok.Text = "2" And txtDokC.Text = "1" And Not f.getValNR(errMsg, noDokPK, "PK", "", Double.Parse(PENGHILANG_TITIK(txtDPP.Text)), Double.Parse(PENGHILANG_TITIK(txtPPN.Text)), Double.Parse(PENGHILANG_TITIK(txtPPnBM.Text)), "", editMode, dppEdit, ppnEdit, ppnbmEdit) Then
+                    If txtDok.Text = "2" AndAlso txtDokC.Text = "1" AndAlso Not f.getValNR(errMsg, noDokPK, "PK", "", Double.Parse(PENGHILANG_TITIK(txtDPP.Text)), Double.Parse(PENGHILANG_TITIK(txtPPN.Text)), Double.Parse(PENGHILANG_TITIK(txtPPnBM.Text)), "", editMode, dppEdit, ppnEdit, ppnbmEdit) Then
                         If Double.Parse(dokC2.Text) >= 11 Then
                             ' Matches the first 35 characters of getValNR's message exactly, so
                             ' rewording that message silently turns off this substitution.
@@ -313,7 +313,7 @@ Partial Public Class frmInputPk
             "'PK', " & Double.Parse(txtJnsTrans.Text) & ", " & dtlTrx & ", " & dok & ", '" & ADD_QUOTE_ON_SQL(tin.Trim) & "', '" & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', " & _
             "'" & ADD_QUOTE_ON_SQL(getNoDok(False)).ToUpper & "', '" & ADD_QUOTE_ON_SQL(tglDok) & "', 0, " & _
             "0, 0, '" & ADD_QUOTE_ON_SQL(ket).ToUpper & "', " & _
-            "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', '" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', " & _
+            "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', '" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', " & _
             "" & isTin & ", " & Double.Parse(txtDokC.Text) & ", " & IIf(txtGantiDok.Visible, "2", "0") & ", " & _
             "0)"
         Return sql
@@ -328,7 +328,7 @@ Partial Public Class frmInputPk
         Return "UPDATE trx_bukti_potong tx SET  id_trans = " & Double.Parse(txtJnsTrans.Text) & ", id_trans_dtl = " & dtlTrx & ", jns_dok = " & dok & ", " & _
             " npwp = '" & ADD_QUOTE_ON_SQL(tin.Trim) & "', nama = '" & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', no_dok = '" & ADD_QUOTE_ON_SQL(getNoDok(False)).ToUpper & "', " & _
             " tgl_dok = '" & ADD_QUOTE_ON_SQL(tglDok) & "', dpp = 0, ppn = 0, " & _
-            " ppnbm = 0, ket = '', date_update = '" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & _
+            " ppnbm = 0, ket = '', date_update = '" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & _
             " user_update = '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', npwp_or_tin = " & isTin & ", jns_dok2 = " & Double.Parse(txtDokC.Text) & ", " & _
             " jns_dok_pengganti = " & IIf(txtGantiDok.Visible, "2", "0") & ", fg_posting = 0 " & _
             " WHERE tx.id = " & Double.Parse(idTrx)
