@@ -43,9 +43,9 @@ Partial Public Class frmInputPk
                     PENGHILANG_TITIK(txtPPN.Text) & ", " & _
                     PENGHILANG_TITIK(txtPPnBM.Text) & ", '" & _
                     ADD_QUOTE_ON_SQL(ket).ToUpper & "', '" & _
-                    Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & _
+                    Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & _
                     V_U_NAME_LOGIN & "', '" & _
-                    Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & _
+                    Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & _
                     V_U_NAME_LOGIN & "', " & _
                     isTin & ", " & _
                     "0" & _
@@ -77,7 +77,7 @@ Partial Public Class frmInputPk
                     "ppn = " & PENGHILANG_TITIK(txtPPN.Text) & ", " & _
                     " ppnbm = " & PENGHILANG_TITIK(txtPPnBM.Text) & ", " & _
                     "ket = '" & ADD_QUOTE_ON_SQL(ket).ToUpper & "', " & _
-                    "date_update = '" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & _
+                    "date_update = '" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & _
                     " user_update = '" & V_U_NAME_LOGIN & "', " & _
                     "npwp_or_tin = " & isTin & ", " & _
                     "fg_posting = 0" & columnDokGanti & " " & _
@@ -87,6 +87,7 @@ Partial Public Class frmInputPk
     Private Sub inpPk()
         Dim id_created As String = ""
         Dim jnsTrans, dok, tglDok, pjbdn, isTin, tin, nama As String
+        Dim trans As OleDbTransaction = Nothing
         Try
             Dim pk As New faktur
             Dim Cmd As New OleDbCommand
@@ -133,9 +134,10 @@ Partial Public Class frmInputPk
                 id_created = sqlInsertPk(jnsTrans, dok, tglDok, pjbdn, tin, nama, isTin, idPengganti)
             End If
 
+            trans = V_CONN.BeginTransaction()
+            Cmd.Transaction = trans
             Cmd.CommandText = id_created
             Dim insertBp As Integer = Cmd.ExecuteNonQuery()
-            successInputEdit = True
 
 
             'UPDATE BP PENGGANTI HARUS DAPAT UBAH AWAL DARI BUKAN PENGGANTI
@@ -176,6 +178,10 @@ Partial Public Class frmInputPk
                 Cmd.ExecuteNonQuery()
             End If
 
+            trans.Commit()
+            trans = Nothing
+            successInputEdit = True
+
             If Not editMode And isFaktur() = True And V_AUTO_NUM = True Then
                 pk.updateFakturNo(IIf(chkTin.Checked = True, "6", "1"), True, "")
             End If
@@ -196,6 +202,12 @@ Partial Public Class frmInputPk
             End If
 
         Catch ex As Exception
+            If Not trans Is Nothing Then
+                Try
+                    trans.Rollback()
+                Catch
+                End Try
+            End If
             onError("DB command failed (save_pk). Message : " & ex.Message, "err")
             INSERT_LOG_TRACE("DB command failed (save_pk). Message : " & ex.Message, "")
         End Try
@@ -336,7 +348,11 @@ Partial Public Class frmInputPk
     End Sub
 
     Private Sub txtDok2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDok2.Click, txtDok0.Click
-        txtDok2.SelectAll()
+        If sender Is txtDok0 Then
+            txtDok0.SelectAll()
+        Else
+            txtDok2.SelectAll()
+        End If
     End Sub
 
     Private Sub txtDok3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDok3.Click
