@@ -86,7 +86,7 @@ Partial Class frmInputPk
             For Each sqlParam As Object In sqlParams
                 cmls.Parameters.AddWithValue("?", sqlParam)
             Next
-            Dim dtr = cmls.ExecuteReader
+            Using dtr = cmls.ExecuteReader
             ' Only the first matching row is used.
             If dtr.HasRows Then
                 dtr.Read()
@@ -103,6 +103,7 @@ Partial Class frmInputPk
                 dtDok.Focus()
                 dtDok.Select()
             End If
+            End Using
         Catch ex As Exception
             ' On any error the amount fields keep their previous values.
             SHOW_ERROR("Failed (get_ref_pengganti). Message : " & ex.Message)
