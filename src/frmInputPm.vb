@@ -112,8 +112,10 @@ Public Class frmInputPm
                                     & " WHERE tx.id = " + idFK + " AND tx.id_trans = rt.id_transaksi AND tx.id_trans_dtl = rl.id_transaksi " _
                                     & " AND tx.jns_dok = rd.id"
 
-            Dim cmd = New OleDb.OleDbCommand(sqlSelect, V_CONN)
-            Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
+            Dim tblEdit As New DataTable
+            Dim da As New OleDb.OleDbDataAdapter(sqlSelect, V_CONN)
+            da.Fill(tblEdit)
+            Dim reader As DataTableReader = tblEdit.CreateDataReader
             If reader.HasRows Then
                 reader.Read()
 
@@ -291,9 +293,11 @@ Public Class frmInputPm
                 While reader.Read
                     cbDtlTrans.Items.Add(reader.Item("id_trans_dtl") & " - " & reader.Item("nm_transaksi"))
                 End While
+                reader.Close()
 
                 cbDtlTrans.SelectedIndex = 0
             Else
+                reader.Close()
                 onError("Missing data on DB (get_detail).", "err")
             End If
 
@@ -402,9 +406,11 @@ Public Class frmInputPm
                 While reader.Read
                     cbDok.Items.Add(reader.Item("id_dok") & " - " & reader.Item("nama_dokumen"))
                 End While
+                reader.Close()
 
                 cbDok.SelectedIndex = 0
             Else
+                reader.Close()
                 onError("Missing data on DB (get_docs).", "err")
             End If
 
@@ -905,7 +911,9 @@ Public Class frmInputPm
                     rdr.Read()
 
                     txtNamaWP.Text = rdr.Item("nama_wp_partner")
+                    rdr.Close()
                 Else
+                    rdr.Close()
                     Dim inptu As New frmInputPartner()
                     If Not inptu.ShowDialog(False, txtNPWP.Text.Trim, "false", False) = Windows.Forms.DialogResult.Yes Then
                         onError("Anda belum menginput data Lawan Traksaksi.", "warn")
@@ -1134,7 +1142,7 @@ Public Class frmInputPm
                     Return False
                 ElseIf yaTidak = System.Windows.Forms.DialogResult.OK Then
                     inpDPPAwalSplit = Double.Parse(PENGHILANG_TITIK(txtDPP.Text))
-                    txtDPP.Text = Double.Parse(txtPPN.Text * 100 / V_TARIF_PPN)
+                    txtDPP.Text = Double.Parse(PENGHILANG_TITIK(txtPPN.Text)) * 100 / V_TARIF_PPN
                     inpSplitB2B3 = True
                 Else
                     inpSplitB2B3 = False
@@ -1206,9 +1214,9 @@ Public Class frmInputPm
                & ppn & ", " _
                & PENGHILANG_TITIK(txtPPnBM.Text) & ", '" _
                & ADD_QUOTE_ON_SQL(ket).ToUpper & "', " _
-               & "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" _
+               & "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" _
                & V_U_NAME_LOGIN & "', '" _
-               & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " _
+               & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " _
                & "'" & V_U_NAME_LOGIN & "', " _
                & isTin & ", " _
                & "0" & subValSQL & ")"
@@ -1248,7 +1256,7 @@ Public Class frmInputPm
                & "ppn = " & PENGHILANG_TITIK(txtPPN.Text) & ", " _
                & " ppnbm = " & PENGHILANG_TITIK(txtPPnBM.Text) & ", " _
                & "ket = '" & ADD_QUOTE_ON_SQL(ket).ToUpper & "', " _
-               & "date_update = '" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " _
+               & "date_update = '" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " _
                & " user_update = '" & V_U_NAME_LOGIN & "', " _
                & "npwp_or_tin = " & isTin & ", " _
                & "fg_posting = 0" & subSQL _
@@ -1794,7 +1802,7 @@ Public Class frmInputPm
                 sql += " AND MID(no_dok,4,16) = " + "'." + docSearch(1) + "." + docSearch(2) + "' "
             End If
 
-            sql += " AND npwp='" + Replace(Replace(txtNPWP.Text, ".", ""), "-", "") + "'"
+            sql += " AND npwp='" + ADD_QUOTE_ON_SQL(Replace(Replace(txtNPWP.Text, ".", ""), "-", "")) + "'"
 
             If txtDok.Text = "7" Then
                 sql += " AND masa_bln1 = " & MONTH_TO_INT(lbBln1.Text, "short") & " AND masa_bln2 = " & MONTH_TO_INT(lbBln2.Text, "short") _
@@ -1819,6 +1827,7 @@ Public Class frmInputPm
                 dtDok.Focus()
                 dtDok.Select()
             End If
+            rdr.Close()
 
         Catch ex As Exception
             SHOW_ERROR("Failed (get_ref_pengganti). Message : " + ex.Message)
