@@ -55,11 +55,11 @@ Public Class frmKdKPP
             Dim kdKpp() As String = Split(parts(1), ".")
             ' Keeps the part before the dash and appends the new code, e.g. "012345678" +
             ' "123456".
-            Dim strNpwpBaru As String = Replace(parts(0) & Me.txtKdKPP.Text, ".", "")
+            Dim strNpwpBaru As String = Replace(Replace(parts(0) & Me.txtKdKPP.Text, ".", ""), ",", "")
 
             parts = Split(npkpLama, "-")
             kdKpp = Split(parts(1), ".")
-            Dim strNppkpBaru As String = Replace(parts(0) & Me.txtKdKPP.Text, ".", "")
+            Dim strNppkpBaru As String = Replace(Replace(parts(0) & Me.txtKdKPP.Text, ".", ""), ",", "")
 
             Dim cmd As New OleDb.OleDbCommand
             cmd.Connection = V_CONN
