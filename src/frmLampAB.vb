@@ -208,17 +208,18 @@ Public Class frmLampAB
                 txt3A3.Text = FORMAT_RUPIAH(dr("IIIA3"))
 
                 txt3B1.Text = FORMAT_RUPIAH(dr("IIIB1"))
-
-                ' txtMsKom must be filled before getKompensasiFrom runs, because that method reads
-                ' the mask's text rather than a parameter.
-                txtMsKom.Text = dr("IIIBTGL2")
-                getKompensasiFrom(ms1.PadLeft(2, "0") & "-" & msTh)
-
                 txt3B2.Text = FORMAT_RUPIAH(dr("IIIB2"))
                 txt3B3.Text = FORMAT_RUPIAH(dr("IIIB3"))
                 txt3B4.Text = FORMAT_RUPIAH(dr("IIIB4"))
                 txt3C.Text = FORMAT_RUPIAH(dr("IIIC"))
+
+                ' txtMsKom must be filled before getKompensasiFrom runs, because that method reads
+                ' the mask's text rather than a parameter.
+                txtMsKom.Text = dr("IIIBTGL2")
+                dr.Close()
+                getKompensasiFrom(ms1.PadLeft(2, "0") & "-" & msTh)
             Else
+                dr.Close()
                 onError("Data Lampiran 1111AB tidak ditemukan !")
             End If
 
@@ -282,11 +283,10 @@ Public Class frmLampAB
                 oDr.Read()
 
                 lbKomSblm.Text = "Rp. " & FORMAT_RUPIAH(oDr(0))
-
-                oDr.Close()
             Else
                 lbKomSblm.Text = "   "
             End If
+            oDr.Close()
         Catch ex As Exception
             onError("Failed (get_kom_prev). Message : " & ex.Message)
             INSERT_LOG_TRACE("Failed (get_kom_prev). Message : " & ex.Message)
@@ -351,9 +351,8 @@ Public Class frmLampAB
                     ' iijmlf is used when it is non-empty; otherwise iijmld is used.
                     lbKomRev.Text = "Rp. " & FORMAT_RUPIAH(IIf(oDr(1) = "", oDr(0), oDr(1)))
                 End If
-
-                oDr.Close()
             End If
+            oDr.Close()
         Catch ex As Exception
             onError("Failed (get_kom_rev). Message : " & ex.Message)
             INSERT_LOG_TRACE("Failed (get_kom_rev). Message : " & ex.Message)
@@ -464,7 +463,7 @@ Public Class frmLampAB
     End Sub
 
     Private Sub txt3B1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt3B1.Enter
-        PENGHILANG_TITIK(txt3B1.Text)
+        txt3B1.Text = PENGHILANG_TITIK(txt3B1.Text)
     End Sub
 
     Private Sub txt3B1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt3B1.KeyPress
@@ -501,7 +500,7 @@ Public Class frmLampAB
     End Sub
 
     Private Sub txt3B2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt3B2.Enter
-        PENGHILANG_TITIK(txt3B2.Text)
+        txt3B2.Text = PENGHILANG_TITIK(txt3B2.Text)
     End Sub
 
     Private Sub txt3B2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt3B2.KeyPress
@@ -522,7 +521,7 @@ Public Class frmLampAB
     End Sub
 
     Private Sub txt3B3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt3B3.Enter
-        PENGHILANG_TITIK(txt3B3.Text)
+        txt3B3.Text = PENGHILANG_TITIK(txt3B3.Text)
     End Sub
 
     Private Sub txt3B3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt3B3.KeyPress
