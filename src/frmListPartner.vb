@@ -20,6 +20,7 @@ Public Class frmListPartner
             ' Cleared first so a reload replaces the rows, and a failed load leaves the grid
             ' empty.
             dgLoad.Rows.Clear()
+            btnEditDeleteEnable()
 
             Dim obj As New csvPartner
             Dim dt As New DataTable
@@ -100,7 +101,10 @@ Public Class frmListPartner
     ''' Every column is read-only, so ticking is done here by toggling the box of the clicked row.
     ''' </summary>
     Private Sub dgLoad_Click(sender As Object, e As EventArgs) Handles dgLoad.Click
-        If dgLoad.CurrentRow Is Nothing Then
+        ' A click that carries no mouse position counts as a click on a cell.
+        Dim m As MouseEventArgs = TryCast(e, MouseEventArgs)
+        Dim hit As DataGridViewHitTestType = If(m Is Nothing, DataGridViewHitTestType.Cell, dgLoad.HitTest(m.X, m.Y).Type)
+        If dgLoad.CurrentRow Is Nothing OrElse (hit <> DataGridViewHitTestType.Cell AndAlso hit <> DataGridViewHitTestType.RowHeader) Then
             Exit Sub
         End If
         dgLoad.Rows(dgLoad.CurrentRow.Index).Selected = True
