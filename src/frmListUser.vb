@@ -38,9 +38,9 @@ Public Class frmListUser
 
     Private Sub getUsers()
         Try
-            Call btnEditDeleteEnable()
-
             dgLoad.Rows.Clear()
+
+            Call btnEditDeleteEnable()
 
             Dim cm As New common
             Dim dt As New DataTable
@@ -119,6 +119,12 @@ Public Class frmListUser
     End Sub
 
     Private Sub dgLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgLoad.Click
+        Dim pt As Point = Me.dgLoad.PointToClient(Control.MousePosition)
+        If Me.dgLoad.CurrentRow Is Nothing OrElse _
+           Me.dgLoad.HitTest(pt.X, pt.Y).Type = DataGridViewHitTestType.ColumnHeader Then
+            Exit Sub
+        End If
+
         Me.dgLoad.Rows(Me.dgLoad.CurrentRow.Index).Selected = True
         ' The grid is ReadOnly, so a click on the row toggles the check box instead of editing it.
         Me.dgLoad.CurrentRow.Cells(0).Value = IIf(Me.dgLoad.CurrentRow.Cells(0).Value, False, True)
