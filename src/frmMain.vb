@@ -575,7 +575,10 @@ Public Class frmMain
                 oJetEngine.CompactDatabase(V_ON_DAO, V_ON_N4 & "Jet OLEDB:Engine Type=5")
             End If
 
+            Dim V_OLD_FILE As String = Mid(dbFrom, 1, Len(dbFrom) - Len(mArray(mArray.Length - 1))) & "Old_" & mArray(mArray.Length - 1)
+            If File.Exists(V_OLD_FILE) Then File.Delete(V_OLD_FILE)
             My.Computer.FileSystem.RenameFile(dbFrom, "Old_" & mArray(mArray.Length - 1))
+            My.Computer.FileSystem.RenameFile(V_NEW_FILE, mArray(mArray.Length - 1))
             MessageBox.Show("Finished Compacting Database!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
             MessageBox.Show("Exception Raised : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

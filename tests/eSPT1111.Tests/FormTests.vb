@@ -134,7 +134,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub CompactDatabaseWritesACompactedCopyAndKeepsTheOld()
+    Public Sub CompactDatabaseCompactsInPlaceAndKeepsTheOld()
         Dim file As String = TestDb.PostMarch()
         Dim errMsg As String = ""
         Dim name As String = IO.Path.GetFileName(V_DB_FILE)
@@ -145,7 +145,8 @@ Public Class FormTests
         Dim f As New frmMain
         Assert.Equal({"Info: Finished Compacting Database!"}, Dialogs.Answer(Sub() Dialogs.Raise(f, "CompactDatabaseToolStripMenuItem_Click")))
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "Old_" & name)))
-        V_DB_FILE = IO.Path.Combine(folder, "New_" & name)
+        Assert.False(IO.File.Exists(IO.Path.Combine(folder, "New_" & name)))
+        V_DB_FILE = IO.Path.Combine(folder, name)
         Assert.True(F_CONNECT_DB(errMsg), errMsg)
         Assert.Equal(4, TestDb.Scalar("SELECT COUNT(1) FROM trx_bukti_potong"))
     End Sub
