@@ -28,8 +28,8 @@ Public Class frmPickWP
             ' opt is appended right after the flag filter, so it must be empty or start with "
             ' AND".
             Dim myTable As String = "SELECT npwp_partner, nama_wp_partner FROM ref_partner WHERE npwp_or_tin = " & IIf(isInputTin, "1", "0") & opt & " ORDER BY nama_wp_partner"
-            Dim command As New OleDbCommand(myTable, V_CONN)
-            Dim reader As OleDbDataReader = command.ExecuteReader()
+            Using command As New OleDbCommand(myTable, V_CONN)
+            Using reader As OleDbDataReader = command.ExecuteReader()
             dgWP.Rows.Clear()
             Do While reader.Read()
                 no = no + 1
@@ -41,6 +41,8 @@ Public Class frmPickWP
                 tblData(2) = reader("nama_wp_partner")
                 Me.dgWP.Rows.Add(tblData)
             Loop
+            End Using
+            End Using
         Catch ex As Exception
             SHOW_ERROR("DB command failed (get_partner). Message : " & ex.Message)
             INSERT_LOG_TRACE("DB command failed (get_partner). Message : " & ex.Message, "")
