@@ -170,7 +170,7 @@ Public Class frmPosting
     End Sub
 
     Private Sub cbMasa2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cbMasa2.KeyPress
-        If e.KeyChar = ChrW(13) And cbMasa1.SelectedIndex <> -1 Then
+        If e.KeyChar = ChrW(13) And cbMasa2.SelectedIndex <> -1 Then
             txtTh.Focus()
             txtTh.SelectAll()
         End If
