@@ -45,8 +45,8 @@ Public Class frmPrintForm
             ' month and revision.
             Dim cmd_query As String = "SELECT id, masa_bln1, masa_bln2, masa_thn, rev FROM trx_header_spt " + opt + " ORDER BY masa_thn, masa_bln1, rev"
 
-            Dim cmd_dbread As OleDbCommand = New OleDbCommand(cmd_query, V_CONN)
-            Dim dbread As OleDbDataReader = cmd_dbread.ExecuteReader()
+            Using cmd_dbread As OleDbCommand = New OleDbCommand(cmd_query, V_CONN)
+            Using dbread As OleDbDataReader = cmd_dbread.ExecuteReader()
             Dim cntRow As Integer = 0
 
             ' Slots 0 to 9 line up with the grid columns in order: tick, form name, period,
@@ -130,6 +130,8 @@ Public Class frmPrintForm
             If cntRow > 0 Then
                 dgSPT.Rows(0).Selected = True
             End If
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show("DB command failed (get_formulir). Message : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             INSERT_LOG_TRACE("DB command failed (get_formulir). Message : " & ex.Message, "")
