@@ -412,11 +412,11 @@ Public Class frmProfile
                 v_command.Parameters.AddWithValue("?", Double.Parse(txtTh2.Text.Trim))
                 v_command.Parameters.AddWithValue("?", txtPenomoran.SelectedIndex)
                 v_command.Parameters.AddWithValue("?", V_U_NAME_LOGIN)
-                ' "hh" is the 12-hour clock and no AM/PM marker is written, so 13:05 and 01:05
-                ' come out the same. The value is passed as text, not as a date.
-                v_command.Parameters.AddWithValue("?", Date.Now.ToString("dd/MM/yyyy hh:mm:ss"))
+                ' "HH" is the 24-hour clock, so 13:05 and 01:05 are kept apart. The value is
+                ' passed as text, not as a date.
+                v_command.Parameters.AddWithValue("?", Date.Now.ToString("dd/MM/yyyy HH:mm:ss"))
                 v_command.Parameters.AddWithValue("?", V_U_NAME_LOGIN)
-                v_command.Parameters.AddWithValue("?", Date.Now.ToString("dd/MM/yyyy hh:mm:ss"))
+                v_command.Parameters.AddWithValue("?", Date.Now.ToString("dd/MM/yyyy HH:mm:ss"))
                 v_command.Parameters.AddWithValue("?", txtHP.Text.Trim)
             Else
                 ' OleDb binds "?" markers by position, not by name, so the values below must be
@@ -453,7 +453,7 @@ Public Class frmProfile
                 v_command.Parameters.AddWithValue("?", Double.Parse(txtTh2.Text.Trim))
                 v_command.Parameters.AddWithValue("?", txtPenomoran.SelectedIndex)
                 v_command.Parameters.AddWithValue("?", V_U_NAME_LOGIN)
-                v_command.Parameters.AddWithValue("?", Date.Now.ToString("dd/MM/yyyy hh:mm:ss"))
+                v_command.Parameters.AddWithValue("?", Date.Now.ToString("dd/MM/yyyy HH:mm:ss"))
             End If
             v_command.CommandText = v_str_sSql
             ' Success is judged by the affected row count. An UPDATE on a table left empty returns
@@ -647,6 +647,7 @@ Public Class frmProfile
         ' Parse calls below get a number. Enter moves on only when the text already reads 1 to 12.
         If txtTh1.Text.Trim = "" Then
             txtTh1.Text = "0"
+            txtTh1.SelectAll()
         End If
         If e.KeyChar = Chr(13) And (Double.Parse(txtTh1.Text) > 0 And Double.Parse(txtTh1.Text) < 13) Then
             txtTh2.Focus()
@@ -657,6 +658,7 @@ Public Class frmProfile
         Call NUMBER_ONLY(e, False)
         If txtTh2.Text.Trim = "" Then
             txtTh2.Text = "0"
+            txtTh2.SelectAll()
         End If
         If e.KeyChar = Chr(13) And (Double.Parse(txtTh2.Text) > 0 And Double.Parse(txtTh2.Text) < 13) Then
             txtPenomoran.Focus()
