@@ -215,7 +215,7 @@ Public Class frmReportContainer
         Dim jenis_lampiran(1) As String
         Dim tglLahir() As String
         Dim comm As OleDbCommand
-        Dim dr As OleDbDataReader
+        Dim dr As OleDbDataReader = Nothing
         Dim idx As Integer = 1
         Dim tmp(2) As String
 
@@ -531,9 +531,9 @@ Public Class frmReportContainer
                 ' than blank boxes. The day, month and year go into separate boxes.
                 If dr("TGLSPT") = "01/01/1990" Then
                     Dim d As Date = Date.Now
-                    tglLahir = Split(d.ToString("dd/MM/yyyy"), "/")
+                    tglLahir = Split(d.ToString("dd-MM-yyyy"), "-")
                 Else
-                    tglLahir = Split(Format(dr("TGLSPT"), "dd/MM/yyyy"), "/")
+                    tglLahir = Split(Format(dr("TGLSPT"), "dd-MM-yyyy"), "-")
                 End If
                 pTgl1.Values.Add(tglLahir(0))
                 pTgl2.Values.Add(tglLahir(1))
@@ -662,13 +662,15 @@ Public Class frmReportContainer
             ' refreshes whatever was set.
             SHOW_ERROR("Failed (get_data_induk). Message : " + ex.Message)
             INSERT_LOG_TRACE("Failed (get_data_induk). Message : " + ex.Message, "")
+        Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         End Try
 
     End Sub
 
     Private Sub showReportAB()
         Dim comm As New OleDbCommand
-        Dim dr As OleDbDataReader
+        Dim dr As OleDbDataReader = Nothing
         Try
             'get lampiran value
             comm.Connection = V_CONN
@@ -758,6 +760,8 @@ Public Class frmReportContainer
             ' Errors are shown and logged here and not passed back to Load.
             SHOW_ERROR("Failed (get_data_ab). Message : " + ex.Message)
             INSERT_LOG_TRACE("Failed (get_data_ab). Message : " + ex.Message, "")
+        Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         End Try
     End Sub
 
