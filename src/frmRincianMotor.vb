@@ -219,9 +219,9 @@ Public Class frmRincianMotor
     Private Sub startButton()
         Dim fk As New faktur
         Dim errMsg As String = ""
-        ' New is allowed only while no later correction has documents. CInt throws on an empty
-        ' year or correction, and the error is handled by the caller.
-        btBaru.Enabled = Not fk.adaFakturPembetulan(errMsg, cbMsPjk1.SelectedIndex + 1, cbMsPjk2.SelectedIndex + 1, CInt(txtThPjk.Text), CInt(txtRev.Text))
+        ' New is allowed only while no later correction has documents. An empty year or
+        ' correction leaves New enabled so its own checks can prompt for the value.
+        btBaru.Enabled = txtThPjk.Text.Trim = "" OrElse txtRev.Text.Trim = "" OrElse Not fk.adaFakturPembetulan(errMsg, cbMsPjk1.SelectedIndex + 1, cbMsPjk2.SelectedIndex + 1, CInt(txtThPjk.Text), CInt(txtRev.Text))
         btTampil.Enabled = True
         btFilter.Enabled = True
         btUbah.Enabled = False
@@ -231,6 +231,7 @@ Public Class frmRincianMotor
 
 #Region "DATAGRID EVENT"
     Private Sub dg_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg.CellClick
+        If e.RowIndex < 0 OrElse dg.CurrentRow Is Nothing Then Exit Sub
         dg.Rows(dg.CurrentRow.Index).Selected = True
 
         ' Any cell click toggles the row's check. An unset value reads as False, so the first
@@ -248,7 +249,7 @@ Public Class frmRincianMotor
             startButton()
             ' If a later correction already has documents, edit and delete stay disabled as
             ' startButton left them.
-            If Not fk.adaFakturPembetulan(errMsg, cbMsPjk1.SelectedIndex + 1, cbMsPjk2.SelectedIndex + 1, CInt(txtThPjk.Text), CInt(txtRev.Text)) Then
+            If txtThPjk.Text.Trim <> "" AndAlso txtRev.Text.Trim <> "" AndAlso Not fk.adaFakturPembetulan(errMsg, cbMsPjk1.SelectedIndex + 1, cbMsPjk2.SelectedIndex + 1, CInt(txtThPjk.Text), CInt(txtRev.Text)) Then
                 For i = 0 To dg.Rows.Count - 1
                     If dg.Rows(i).Cells(0).Value Then
                         countCheked += 1
@@ -316,9 +317,9 @@ Public Class frmRincianMotor
     Private Sub btHapus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btHapus.Click
         If MessageBox.Show("Anda yakin ?", "Konfirmasi Hapus", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
             Dim cnt As Integer = 0
+            Dim dr As OleDbDataReader = Nothing
             Try
                 Dim cmd As New OleDbCommand
-                Dim dr As OleDbDataReader
                 cmd.Connection = V_CONN
                 For i = 0 To dg.Rows.Count - 1
                     If dg.Rows(i).Cells(0).Value Then
@@ -368,6 +369,7 @@ Public Class frmRincianMotor
                 MessageBox.Show(cnt.ToString & " record berhasil dihapus.", "Informasi", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 getFaktur()
             Catch ex As Exception
+                If dr IsNot Nothing Then dr.Close()
                 onError("Failed (delete_fk). Message : " & ex.Message)
                 INSERT_LOG_TRACE("Failed (delete_fk). Message : " & ex.Message, "")
             End Try
