@@ -1,6 +1,7 @@
 Public Class frmSettingSPT
 
     Private isFormSetting As Boolean
+    Private enterRowIndex As Integer = -1
 
     Public Overloads Function ShowDialog(ByVal openSetting As Boolean) As DialogResult
         ' Load reads this flag to choose the title, icon and button text. True opens a return and
@@ -82,7 +83,7 @@ Public Class frmSettingSPT
             Dim query = "SELECT id, masa_bln1, masa_bln2, masa_thn, rev FROM trx_header_spt " & opt & " " & _
                         "ORDER BY masa_thn DESC, masa_bln1 DESC, rev DESC"
             Dim oleDbCmd As New OleDb.OleDbCommand(query, V_CONN)
-            Dim oleDbRead As OleDb.OleDbDataReader = oleDbCmd.ExecuteReader
+            Using oleDbRead As OleDb.OleDbDataReader = oleDbCmd.ExecuteReader
 
             Me.dgSPT.Rows.Clear()
 
@@ -117,6 +118,7 @@ Public Class frmSettingSPT
             If index > 0 Then
                 Me.dgSPT.Rows(0).Selected = True
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show("DB command failed (get_spt). Message : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             INSERT_LOG_TRACE("DB command failed (get_spt). Message : " & ex.Message, "")
@@ -245,14 +247,20 @@ Public Class frmSettingSPT
         Me.dgSPT.Rows(Me.dgSPT.CurrentRow.Index).Selected = True
     End Sub
 
+    Private Sub dgSPT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgSPT.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso Me.dgSPT.CurrentRow IsNot Nothing Then
+            enterRowIndex = Me.dgSPT.CurrentRow.Index
+        End If
+    End Sub
+
     Private Sub dgSPT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgSPT.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             If Me.dgSPT.Rows.Count > 0 Then
                 Dim row As Integer = Me.dgSPT.CurrentRow.Index
 
-                If Me.dgSPT.Rows.Count > 1 Then
+                If row > enterRowIndex Then
                     ' By the time KeyPress fires, Enter has already moved the current row down
-                    ' one, so this steps back to the row the user was on.
+                    ' one unless it was on the last row, so this steps back to the row the user was on.
                     row -= 1
                 End If
 
