@@ -44,6 +44,7 @@ Public Class frmTambahUserDetail
                     succ = cm.tambahUname(usrName.Text, pwdBaru.Text.Trim, roleStr)
                 Else
                     SHOW_WARNING("Username sudah terdaftar.")
+                    Exit Sub
                 End If
             Else
                 succ = cm.updateUser(pwdBaru.Text.Trim, usrName.Text, roleStr)
