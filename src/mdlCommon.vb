@@ -148,13 +148,13 @@ Module mdlCommon
 
 	Public Function F_LOGIN(ByVal uName As String, ByVal passWd As String, ByRef retMsg As String, ByRef errMsg As String, Optional ByVal loginFromProfile As Boolean = False) As Boolean
 		Dim appStatus As Boolean
+		Dim oAuth As OleDb.OleDbDataReader = Nothing
 		Try
 			Dim common As New common
 			errMsg = "0"
 			Dim oCmd As New System.Data.OleDb.OleDbCommand
 			oCmd.Connection = V_CONN
 			oCmd.CommandText = "SELECT upwd, uaktif, nm_user, nip_user, kdgroup FROM ref_user WHERE uname = '" & ADD_QUOTE_ON_SQL(uName) & "'"
-			Dim oAuth As OleDb.OleDbDataReader
 			oAuth = oCmd.ExecuteReader()
 			If oAuth.HasRows() Then
 				oAuth.Read()
@@ -213,6 +213,7 @@ Module mdlCommon
 		Catch ex As Exception
 			errMsg = "DB command failed. Message : " & ex.Message
 			INSERT_LOG_TRACE(errMsg)
+			If oAuth IsNot Nothing AndAlso Not oAuth.IsClosed Then oAuth.Close()
 			Return False
 		End Try
 	End Function
@@ -298,7 +299,7 @@ Module mdlCommon
       Try
 
 
-        oCommand.CommandText = "CREATE INDEX 0 ON TMP_IMPORT_FAKTUR(0)"
+        oCommand.CommandText = "CREATE INDEX [0] ON TMP_IMPORT_FAKTUR([0])"
         oCommand.ExecuteNonQuery()
       Catch ex As Exception
 
@@ -359,13 +360,13 @@ Module mdlCommon
         Try
 
           oCommand.Connection = V_CONN
-          oCommand.CommandText = "CREATE TABLE TMP_IMPORT_FAKTUR (0 varchar(255), 1 varchar(255), 2 varchar(255), 3 varchar(255), 4 varchar(255), 5 varchar(255), 6 varchar(255), 7 varchar(255), 8 varchar(255), 9 varchar(255), 10 varchar(255), 11 varchar(255), 12 varchar(255), 13 varchar(255), 14 varchar(255), 15 varchar(255), 16 varchar(255), 17 varchar(255), 18 varchar(255), 19 varchar(255), 20 varchar(255), 21 varchar(255), 22 varchar(255), 23 varchar(255), 24 varchar(255), FPS varchar(255), PK_NON_FPS varchar(255), B2B3 INTEGER)"
+          oCommand.CommandText = "CREATE TABLE TMP_IMPORT_FAKTUR ([0] varchar(255), [1] varchar(255), [2] varchar(255), [3] varchar(255), [4] varchar(255), [5] varchar(255), [6] varchar(255), [7] varchar(255), [8] varchar(255), [9] varchar(255), [10] varchar(255), [11] varchar(255), [12] varchar(255), [13] varchar(255), [14] varchar(255), [15] varchar(255), [16] varchar(255), [17] varchar(255), [18] varchar(255), [19] varchar(255), [20] varchar(255), [21] varchar(255), [22] varchar(255), [23] varchar(255), [24] varchar(255), FPS varchar(255), PK_NON_FPS varchar(255), B2B3 INTEGER)"
           oCommand.ExecuteNonQuery()
 
 
           Try
 
-            oCommand.CommandText = "CREATE INDEX 1 ON TMP_IMPORT_FAKTUR(1)"
+            oCommand.CommandText = "CREATE INDEX [1] ON TMP_IMPORT_FAKTUR([1])"
             oCommand.ExecuteNonQuery()
           Catch ex As Exception
             SHOW_INFO(ex.Message)
