@@ -131,7 +131,7 @@ Module mdlString
         Catch ex As Exception
             SHOW_ERROR("Failed (group_digit). Message : " & ex.Message)
             INSERT_LOG_TRACE("Failed (group_digit). Message : " & ex.Message, "")
-            Return False
+            Return "0"
         End Try
     End Function
 
