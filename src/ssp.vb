@@ -70,7 +70,7 @@ Public Class ssp
 
     Public Function updateSSPInduk(ByRef errMsg As String, ByVal idSPT As String) As Boolean
         Dim cmdUpd As OleDbCommand
-        Dim dtrSSP As OleDbDataReader
+        Dim dtrSSP As OleDbDataReader = Nothing
         Dim sql As String
         Try
             errMsg = "0"
@@ -139,12 +139,13 @@ Public Class ssp
                     sql &= "iiijmla=0, iiijmlb=0, iiictgl='01/01/1990', iiicntpn='', "
                 Else
                     Dim jmlPengenaan As Double = (jmlTelat * 100 / V_TARIF_PPN)
-                    sql &= "iiijmla=" & jmlPengenaan & ", iiijmlb=" & jmlTelat & ", "
+                    sql &= "iiijmla=" & jmlPengenaan.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                           ", iiijmlb=" & jmlTelat.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 End If
                 If Not hasBunga Then
                     sql &= "ivjmla=0, ivbtgl='01/01/1990', ivbntpn='', "
                 Else
-                    sql &= "ivjmla=" & jmlDenda & ", "
+                    sql &= "ivjmla=" & jmlDenda.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 End If
                 If Not hasDenda Then
                     sql &= "vftgl='01/01/1990', vfntpn='', "
@@ -166,6 +167,9 @@ Public Class ssp
 
             Return True
         Catch ex As Exception
+            If dtrSSP IsNot Nothing AndAlso Not dtrSSP.IsClosed Then
+                dtrSSP.Close()
+            End If
             errMsg = "Message : " & ex.Message
             Return False
         End Try

@@ -96,6 +96,21 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub SspOfBuildingOneselfAtAnElevenPercentRateReachesTheInduk()
+        V_ID_SPT_OPEN = TestDb.PostMarch()
+        TestDb.Exec("UPDATE setting_tarif SET tarif_ppn = 11")
+        V_TARIF_PPN = 11
+        Dim f As New frmInputSSP
+        f.Show("3")
+        f.txtNTPN.Text = "NTPN3"
+        f.txtJumByr.Text = "1000"
+        Assert.Equal({"Informasi: SSP Berhasil Disimpan."}, Dialogs.Answer(Sub() f.btnSimpan.PerformClick()))
+        f.Close()
+        Assert.Equal(1000.0, TestDb.Scalar("SELECT iiijmlb FROM trx_induk WHERE id_spt = " & V_ID_SPT_OPEN))
+        Assert.Equal(9090.91, Math.Round(TestDb.Scalar("SELECT iiijmla FROM trx_induk WHERE id_spt = " & V_ID_SPT_OPEN), 2))
+    End Sub
+
+    <Fact>
     Public Sub SspPPnBMKeepsTheMapCodeChosenWhenSavedAndEdited()
         V_ID_SPT_OPEN = TestDb.PostMarch()
         Dim f As New frmInputSSP
