@@ -40,6 +40,10 @@ Public Class InvoiceTests
         Assert.Equal(100000.0, TestDb.Scalar("SELECT ppn FROM trx_bukti_potong WHERE jns_trans = 'PK' AND id_trans = 5 AND masa_bln1 = 3 AND no_dok = '010.000-13.00000012' AND dpp = 1000000"))
         Dim row As DataGridViewRow = list.dg.Rows(0)
         Assert.Equal({"CV MITRA", "010.000-13.00000012", "1.000.000", "100.000"}, {row.Cells(2).Value, row.Cells(6).Value, row.Cells(8).Value, row.Cells(9).Value})
+        ' Shown again while a later page, which the list no longer has, is chosen.
+        list.txtHalaman.Text = "2"
+        list.btTampil.PerformClick()
+        Assert.Equal(1, list.dg.Rows.Count)
         Dialogs.Answer(Sub() list.Close())
     End Sub
 
