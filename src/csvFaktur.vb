@@ -834,7 +834,7 @@ Partial Public Class csvFaktur
 
             Dim arrValuePengganti(6 - 1) As String
             Dim msBlnF As String = Mid(dt.Cells(18).Value, 1, 2)
-            Dim msThnF As String = Mid(dt.Cells(18).Value, 3, 2)
+            Dim msBln2F As String = Mid(dt.Cells(18).Value, 3, 2)
             Dim pjkF As String = dt.Cells(19).Value
             Dim revF As String = dt.Cells(21).Value
             Dim flgCekExistByPass As Boolean = IIf(dt.Cells(12).Value = "0", True, False)
@@ -848,16 +848,16 @@ Partial Public Class csvFaktur
             If dt.Cells(1).Value = "PK" Then
                 Dim arrTgl() As String = Split(dt.Cells(16).Value, "/")
 
-                If Not clsFaktur.validasiTglPK(errMsg, dt.Cells(16).Value, msBlnF, msThnF, pjkF, dt.Cells(7).Value, revF) Then
+                If Not clsFaktur.validasiTglPK(errMsg, dt.Cells(16).Value, msBlnF, msBln2F, pjkF, dt.Cells(7).Value, revF) Then
                     Return False
-                ElseIf ((dt.Cells(7).Value = "5") And (Not msBlnF = msThnF)) Then
+                ElseIf ((dt.Cells(7).Value = "5") And (Not msBlnF = msBln2F)) Then
                     errMsg = "Pilihan Dokumen Pengganti hanya dapat dipilih untuk Bulan Masa 1 = Bulan Masa 2."
                     Return False
                 End If
 
                 If dt.Cells(7).Value = "5" Then
                     arrValuePengganti(0) = msBlnF
-                    arrValuePengganti(1) = msThnF
+                    arrValuePengganti(1) = msBln2F
                     arrValuePengganti(2) = pjkF
                     arrValuePengganti(3) = revF
 
@@ -870,25 +870,25 @@ Partial Public Class csvFaktur
                 End If
             Else
                 If (Not dt.Cells(16).Value = "") Then
-                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(16).Value, "Dokumen", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msThnF, pjkF) Then
+                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(16).Value, "Dokumen", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msBln2F, pjkF) Then
                         Return False
                     End If
                 End If
 
                 If (Not dt.Cells(17).Value = "") Then
-                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(17).Value, "SSP", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msThnF, pjkF) Then
+                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(17).Value, "SSP", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msBln2F, pjkF) Then
                         Return False
                     End If
                 End If
 
-                If ((dt.Cells(7).Value = "7") And (Not msBlnF = msThnF)) Then
+                If ((dt.Cells(7).Value = "7") And (Not msBlnF = msBln2F)) Then
                     errMsg = "Pilihan Dokumen Pengganti hanya dapat dipilih untuk Bulan Masa 1 = Bulan Masa 2."
                     Return False
                 End If
 
                 If dt.Cells(7).Value = "7" Then
                     arrValuePengganti(0) = msBlnF
-                    arrValuePengganti(1) = msThnF
+                    arrValuePengganti(1) = msBln2F
                     arrValuePengganti(2) = pjkF
                     arrValuePengganti(3) = revF
 
@@ -913,7 +913,7 @@ Partial Public Class csvFaktur
 
             Dim arrValuePengganti(6 - 1) As String
             Dim msBlnF As String = Mid(dt.Cells(18).Value, 1, 2)
-            Dim msThnF As String = Mid(dt.Cells(18).Value, 3, 2)
+            Dim msBln2F As String = Mid(dt.Cells(18).Value, 3, 2)
             Dim pjkF As String = dt.Cells(19).Value
             Dim revF As String = dt.Cells(21).Value
             Dim flgCekExistByPass As Boolean = IIf(dt.Cells(12).Value = "0", True, False)
@@ -927,26 +927,26 @@ Partial Public Class csvFaktur
             If dt.Cells(1).Value = "PK" Then
                 Dim arrTgl() As String = Split(dt.Cells(16).Value, "/")
 
-                If Not clsFaktur.validasiTglPK(errMsg, dt.Cells(16).Value, msBlnF, msThnF, pjkF, dt.Cells(7).Value, revF) Then
+                If Not clsFaktur.validasiTglPK(errMsg, dt.Cells(16).Value, msBlnF, msBln2F, pjkF, dt.Cells(7).Value, revF) Then
                     Return False
-                ElseIf ((dt.Cells(7).Value = "5") And (Not msBlnF = msThnF)) Then
+                ElseIf ((dt.Cells(7).Value = "5") And (Not msBlnF = msBln2F)) Then
                     errMsg = "Pilihan Dokumen Pengganti hanya dapat dipilih untuk Bulan Masa 1 = Bulan Masa 2."
                     Return False
                 End If
             Else
                 If (Not dt.Cells(16).Value = "") Then
-                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(16).Value, "Dokumen", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msThnF, pjkF) Then
+                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(16).Value, "Dokumen", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msBln2F, pjkF) Then
                         Return False
                     End If
                 End If
 
                 If (Not dt.Cells(17).Value = "") Then
-                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(17).Value, "SSP", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msThnF, pjkF) Then
+                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(17).Value, "SSP", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msBln2F, pjkF) Then
                         Return False
                     End If
                 End If
 
-                If ((dt.Cells(7).Value = "7") And (Not msBlnF = msThnF)) Then
+                If ((dt.Cells(7).Value = "7") And (Not msBlnF = msBln2F)) Then
                     errMsg = "Pilihan Dokumen Pengganti hanya dapat dipilih untuk Bulan Masa 1 = Bulan Masa 2."
                     Return False
                 End If
@@ -965,7 +965,7 @@ Partial Public Class csvFaktur
             Dim arrValueExist(6 - 1) As String
             Dim arrValuePengganti(6 - 1) As String
             Dim msBlnF As String = Mid(dt.Cells(18).Value, 1, 2)
-            Dim msThnF As String = Mid(dt.Cells(18).Value, 3, 2)
+            Dim msBln2F As String = Mid(dt.Cells(18).Value, 3, 2)
             Dim pjkF As String = dt.Cells(19).Value
             Dim revF As String = dt.Cells(21).Value
             Dim arrTgl() As String
@@ -992,9 +992,9 @@ Partial Public Class csvFaktur
 
                 arrTgl = Split(dt.Cells(16).Value, "/")
 
-                If Not clsFaktur.validasiTglPK(errMsg, dt.Cells(16).Value, msBlnF, msThnF, pjkF, dt.Cells(7).Value, revF) Then
+                If Not clsFaktur.validasiTglPK(errMsg, dt.Cells(16).Value, msBlnF, msBln2F, pjkF, dt.Cells(7).Value, revF) Then
                     Return False
-                ElseIf ((dt.Cells(7).Value = "5") And (Not msBlnF = msThnF)) Then
+                ElseIf ((dt.Cells(7).Value = "5") And (Not msBlnF = msBln2F)) Then
                     errMsg = "Pilihan Dokumen Pengganti hanya dapat dipilih untuk Bulan Masa 1 = Bulan Masa 2."
                     Return False
                 End If
@@ -1009,18 +1009,18 @@ Partial Public Class csvFaktur
                 End If
 
                 If (Not dt.Cells(16).Value = "") Then
-                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(16).Value, "Dokumen", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msThnF, pjkF) Then
+                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(16).Value, "Dokumen", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msBln2F, pjkF) Then
                         Return False
                     End If
                 End If
 
                 If (Not dt.Cells(17).Value = "") Then
-                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(17).Value, "SSP", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msThnF, pjkF) Then
+                    If Not clsFaktur.validasiTglPM(errMsg, dt.Cells(17).Value, "SSP", dt.Cells(3).Value, dt.Cells(5).Value, dt.Cells(7).Value, msBlnF, msBln2F, pjkF) Then
                         Return False
                     End If
                 End If
 
-                If ((dt.Cells(7).Value = "7") And (Not msBlnF = msThnF)) Then
+                If ((dt.Cells(7).Value = "7") And (Not msBlnF = msBln2F)) Then
                     errMsg = "Pilihan Dokumen Pengganti hanya dapat dipilih untuk Bulan Masa 1 = Bulan Masa 2."
                     Return False
                 End If
@@ -1120,11 +1120,11 @@ Partial Public Class csvFaktur
         Dim cmd As New OleDbCommand
         Dim strSQL As String
         Try
-            Dim no_ntpn As String
+            Dim npwpOrPaspor As String
             If dt.Cells(9).Value = "0" Then
-                no_ntpn = Replace(Replace(dt.Cells(10).Value, ".", ""), "-", "")
+                npwpOrPaspor = Replace(Replace(dt.Cells(10).Value, ".", ""), "-", "")
             Else
-                no_ntpn = dt.Cells(10).Value
+                npwpOrPaspor = dt.Cells(10).Value
             End If
 
 
@@ -1141,7 +1141,7 @@ Partial Public Class csvFaktur
 
             Dim values() As Object = {dt.Cells(0).Value, dt.Cells(1).Value, dt.Cells(2).Value, dt.Cells(3).Value, dt.Cells(4).Value, _
                                       dt.Cells(5).Value, dt.Cells(6).Value, dt.Cells(7).Value, dt.Cells(8).Value, dt.Cells(9).Value, _
-                                      no_ntpn, dt.Cells(11).Value, dt.Cells(12).Value, dt.Cells(13).Value, dt.Cells(14).Value, _
+                                      npwpOrPaspor, dt.Cells(11).Value, dt.Cells(12).Value, dt.Cells(13).Value, dt.Cells(14).Value, _
                                       dt.Cells(15).Value, dt.Cells(16).Value, dt.Cells(17).Value, dt.Cells(18).Value, dt.Cells(19).Value, _
                                       dt.Cells(20).Value, dt.Cells(21).Value, PENGHILANG_TITIK(dt.Cells(22).Value), _
                                       PENGHILANG_TITIK(dt.Cells(23).Value), PENGHILANG_TITIK(dt.Cells(24).Value), _
@@ -1303,39 +1303,39 @@ Partial Public Class csvFaktur
         Try
             Dim addSQL As String = ""
             Dim status As String
-            Dim ntpnF, dokF As String
+            Dim npwpF, dokF As String
             Dim namaF As String
             Dim insRow As Integer
-            Dim dokFF, ntpnFF As String
+            Dim tglDokF, ketF As String
             Dim npwpOrTin As String
             Dim addHeader As String = ""
             Dim addFooter As String = ""
-            Dim msBlnF, msThnF, pjkF, revFix As String
+            Dim msBlnF, msBln2F, pjkF, revFix As String
             Dim footerValues As New System.Collections.Generic.List(Of Object)
 
             Dim cmd As New OleDbCommand
             cmd.Connection = V_CONN
             dokF = dt.Cells(7).Value
-            dokFF = dt.Cells(16).Value
+            tglDokF = dt.Cells(16).Value
             namaF = dt.Cells(11).Value
             msBlnF = Mid(dt.Cells(18).Value, 1, 2)
-            msThnF = Mid(dt.Cells(18).Value, 3, 2)
+            msBln2F = Mid(dt.Cells(18).Value, 3, 2)
             pjkF = dt.Cells(19).Value
             revFix = dt.Cells(21).Value
 
             If dt.Cells(3).Value = "4" Then
                 status = "13"
-                ntpnFF = dt.Cells(5).Value
-                ntpnF = ""
+                ketF = dt.Cells(5).Value
+                npwpF = ""
                 npwpOrTin = "0"
             Else
                 status = dt.Cells(5).Value
-                ntpnFF = ""
+                ketF = ""
                 npwpOrTin = dt.Cells(9).Value
                 If npwpOrTin = "1" Then
-                    ntpnF = dt.Cells(10).Value
+                    npwpF = dt.Cells(10).Value
                 Else
-                    ntpnF = Replace(Replace(dt.Cells(10).Value, ".", ""), "-", "").Trim
+                    npwpF = Replace(Replace(dt.Cells(10).Value, ".", ""), "-", "").Trim
                 End If
 
                 If dokF = "4" Then
@@ -1347,7 +1347,7 @@ Partial Public Class csvFaktur
                     addHeader = ", jns_dok2"
                     addFooter = ", ?"
                     footerValues.Add(IIf(dt.Cells(14).Value = "0", "1", dt.Cells(14).Value))
-                    ntpnFF = dt.Cells(15).Value
+                    ketF = dt.Cells(15).Value
                     addHeader &= ", jns_dok_pengganti"
                     addFooter &= ", ?"
                     footerValues.Add(dt.Cells(14).Value)
@@ -1362,7 +1362,7 @@ Partial Public Class csvFaktur
 
 
             addSQL = "INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, date_created, user_created, date_update, user_update, npwp_or_tin, fg_posting" & addHeader & ") VALUES ("
-            addSQL = addSQL & "" & msBlnF & ", " & msThnF & ", " & pjkF & ", " & revFix & ", "
+            addSQL = addSQL & "" & msBlnF & ", " & msBln2F & ", " & pjkF & ", " & revFix & ", "
             addSQL = addSQL & "'PK', " & dt.Cells(3).Value & ", " & status & ", " & dokF & ", "
             addSQL = addSQL & "?, ?, "
             addSQL = addSQL & "?, ?, "
@@ -1372,11 +1372,11 @@ Partial Public Class csvFaktur
             addSQL = addSQL & "" & npwpOrTin & ", 0" & addFooter & ")"
 
             cmd.CommandText = addSQL
-            cmd.Parameters.AddWithValue("?", ntpnF.Trim)
+            cmd.Parameters.AddWithValue("?", npwpF.Trim)
             cmd.Parameters.AddWithValue("?", Mid(namaF.Trim, 1, 50).ToUpper)
             cmd.Parameters.AddWithValue("?", Trim(dt.Cells(13).Value).ToUpper)
-            cmd.Parameters.AddWithValue("?", "" & dokFF)
-            cmd.Parameters.AddWithValue("?", ntpnFF.Trim)
+            cmd.Parameters.AddWithValue("?", "" & tglDokF)
+            cmd.Parameters.AddWithValue("?", ketF.Trim)
             cmd.Parameters.AddWithValue("?", "" & V_U_NAME_LOGIN)
             cmd.Parameters.AddWithValue("?", "" & V_U_NAME_LOGIN)
             For Each footerValue As Object In footerValues
@@ -1390,8 +1390,8 @@ Partial Public Class csvFaktur
                 cmd.ExecuteNonQuery()
             End If
 
-            Dim arrPK() As String = Split(dokFF, "/")
-            If Not revFix = "0" And dokF = "5" And (Not msBlnF = arrPK(1) Or Not pjkF = arrPK(2)) And CDate(dokFF) < CDate("01/04/2013") Then
+            Dim arrPK() As String = Split(tglDokF, "/")
+            If Not revFix = "0" And dokF = "5" And (Not msBlnF = arrPK(1) Or Not pjkF = arrPK(2)) And CDate(tglDokF) < CDate("01/04/2013") Then
                 cmd.CommandText = "INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, date_created, user_created, date_update, user_update, npwp_or_tin, jns_dok2, jns_dok_pengganti, fg_posting) VALUES ("
                 cmd.CommandText = cmd.CommandText & "" & Double.Parse(arrPK(1)) & ", " & Double.Parse(arrPK(1)) & ", " & Double.Parse(arrPK(2)) & ", 0, "
                 cmd.CommandText = cmd.CommandText & "'PK', " & dt.Cells(3).Value & ", " & status & ", " & dokF & ", "
@@ -1402,11 +1402,11 @@ Partial Public Class csvFaktur
                 cmd.CommandText = cmd.CommandText & "" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, "
                 cmd.CommandText = cmd.CommandText & "" & npwpOrTin & ", ?, ?, 0)"
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("?", ntpnF.Trim)
+                cmd.Parameters.AddWithValue("?", npwpF.Trim)
                 cmd.Parameters.AddWithValue("?", namaF.Trim.ToUpper)
                 cmd.Parameters.AddWithValue("?", ("" & dt.Cells(13).Value).ToUpper)
-                cmd.Parameters.AddWithValue("?", "" & dokFF)
-                cmd.Parameters.AddWithValue("?", "" & ntpnFF)
+                cmd.Parameters.AddWithValue("?", "" & tglDokF)
+                cmd.Parameters.AddWithValue("?", "" & ketF)
                 cmd.Parameters.AddWithValue("?", "" & V_U_NAME_LOGIN)
                 cmd.Parameters.AddWithValue("?", "" & V_U_NAME_LOGIN)
                 cmd.Parameters.AddWithValue("?", "" & dt.Cells(14).Value)
@@ -1426,15 +1426,15 @@ Partial Public Class csvFaktur
         Try
             Dim addSQL As String = ""
             Dim status As String
-            Dim ntpnF, dokF As String
+            Dim npwpF, dokF As String
             Dim namaF As String
             Dim insRow As Integer
-            Dim dokFF, ketF As String
+            Dim tglDokF, ketF As String
             Dim npwpOrTin As String
             Dim addHeader As String = ""
             Dim addFooter As String = ""
             Dim msBlnF As String
-            Dim msThnF As String
+            Dim msBln2F As String
             Dim pjkF As String
             Dim revFix As String
             Dim footerValues As New System.Collections.Generic.List(Of Object)
@@ -1444,14 +1444,14 @@ Partial Public Class csvFaktur
             dokF = dt.Cells(7).Value
             namaF = dt.Cells(11).Value
             msBlnF = Mid(dt.Cells(18).Value, 1, 2)
-            msThnF = Mid(dt.Cells(18).Value, 3, 2)
+            msBln2F = Mid(dt.Cells(18).Value, 3, 2)
             pjkF = dt.Cells(19).Value
             revFix = dt.Cells(21).Value
             status = dt.Cells(5).Value
             If dokF = "3" Then
-                dokFF = dt.Cells(17).Value
+                tglDokF = dt.Cells(17).Value
             Else
-                dokFF = dt.Cells(16).Value
+                tglDokF = dt.Cells(16).Value
             End If
 
 
@@ -1471,10 +1471,10 @@ Partial Public Class csvFaktur
 
             namaF = dt.Cells(11).Value
             If dokF = "2" Or dokF = "3" Then
-                ntpnF = ""
+                npwpF = ""
                 npwpOrTin = "1"
             Else
-                ntpnF = Replace(Replace(dt.Cells(10).Value, ".", ""), "-", "").Trim
+                npwpF = Replace(Replace(dt.Cells(10).Value, ".", ""), "-", "").Trim
                 npwpOrTin = "0"
             End If
 
@@ -1504,7 +1504,7 @@ Partial Public Class csvFaktur
             End If
 
             addSQL = "INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, date_created, user_created, date_update, user_update, npwp_or_tin, fg_posting" & addHeader & ") VALUES ("
-            addSQL = addSQL & "" & msBlnF & ", " & msThnF & ", " & pjkF & ", " & revFix & ", "
+            addSQL = addSQL & "" & msBlnF & ", " & msBln2F & ", " & pjkF & ", " & revFix & ", "
             addSQL = addSQL & "'PM', " & dt.Cells(3).Value & ", " & status & ", " & dokF & ", "
             addSQL = addSQL & "?, ?, "
             addSQL = addSQL & "?, ?, "
@@ -1514,10 +1514,10 @@ Partial Public Class csvFaktur
             addSQL = addSQL & "" & npwpOrTin & ", 0" & addFooter & ")"
 
             cmd.CommandText = addSQL
-            cmd.Parameters.AddWithValue("?", ntpnF.Trim)
+            cmd.Parameters.AddWithValue("?", npwpF.Trim)
             cmd.Parameters.AddWithValue("?", Mid(namaF.Trim, 1, 50).ToUpper)
             cmd.Parameters.AddWithValue("?", Trim(dt.Cells(13).Value).ToUpper)
-            cmd.Parameters.AddWithValue("?", "" & dokFF)
+            cmd.Parameters.AddWithValue("?", "" & tglDokF)
             cmd.Parameters.AddWithValue("?", ketF.Trim)
             cmd.Parameters.AddWithValue("?", "" & V_U_NAME_LOGIN)
             cmd.Parameters.AddWithValue("?", "" & V_U_NAME_LOGIN)
