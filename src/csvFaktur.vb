@@ -970,7 +970,7 @@ Partial Public Class csvFaktur
             Dim revF As String = dt.Cells(21).Value
             Dim arrTgl() As String
             Dim flgCekExist As Boolean
-            Dim rev As String
+            Dim kdFk As String
             Dim flgCekExistByPass As Boolean = IIf(dt.Cells(12).Value = "0", True, False)
 
             If flgCekExistByPass Then
@@ -981,10 +981,10 @@ Partial Public Class csvFaktur
 
             If dt.Cells(1).Value = "PK" Then
                 flgCekExist = IIf(dt.Cells(3).Value = "5" And (dt.Cells(7).Value = "1" Or (dt.Cells(7).Value = "4" And dt.Cells(12).Value = "0") Or (dt.Cells(7).Value = "5" And dt.Cells(12).Value = "0")), True, False)
-                rev = IIf(dt.Cells(3).Value = "5" And dt.Cells(9).Value = "1", "06", "-1")
+                kdFk = IIf(dt.Cells(3).Value = "5" And dt.Cells(9).Value = "1", "06", "-1")
 
                 If flgCekExist Then
-                    If clsFaktur.noDokPKExist(arrValueExist, dt.Cells(13).Value, flgCekExist, False, rev, False) Then
+                    If clsFaktur.noDokPKExist(arrValueExist, dt.Cells(13).Value, flgCekExist, False, kdFk, False) Then
                         errMsg = "Nomor Dokumen PK : " & dt.Cells(13).Value & " telah terinput pada masa : " & arrValueExist(0) & "-" & arrValueExist(1) & " " & arrValueExist(2) & " rev " & arrValueExist(3)
                         Return False
                     End If
