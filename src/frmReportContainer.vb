@@ -93,11 +93,11 @@ Public Class frmReportContainer
             ' and proxy name and position.
             If cls.getInfo(errMsg, info) Then
                 'INFO HEADER 1
-                p1 = New ReportParameter("pNama", Mid(CType(info(2), String).ToString(), 1, 46))
-                p2 = New ReportParameter("pAlamat", Mid(CType(info(1), String).ToString(), 1, 48))
-                p3 = New ReportParameter("pTelp", CType(info(3), String).ToString())
-                p4 = New ReportParameter("pHP", CType(info(5), String).ToString())
-                p5 = New ReportParameter("pKLU", CType(info(4), String).ToString())
+                p1 = New ReportParameter("pNama", Mid(info(2), 1, 46))
+                p2 = New ReportParameter("pAlamat", Mid(info(1), 1, 48))
+                p3 = New ReportParameter("pTelp", info(3))
+                p4 = New ReportParameter("pHP", info(5))
+                p5 = New ReportParameter("pKLU", info(4))
 
                 ' info npwp
                 p6 = New ReportParameter("pNPWP1", Mid(info(0), 1, 2) + "." + Mid(info(0), 3, 3) + "." + Mid(info(0), 6, 3) + "." + Mid(info(0), 9, 1))
@@ -138,9 +138,8 @@ Public Class frmReportContainer
     ''' Turns a revision number "0" to "10" into its Indonesian word for pRevTeks. The match is on
     ''' the exact string, so "01" or "11" gives " - ".
     ''' </summary>
-    Private Function int_to_str(ByVal Str As String) As String
-        Dim bulan As String = Str
-        Select Case bulan
+    Private Function int_to_str(ByVal rev As String) As String
+        Select Case rev
             Case "0"
                 Return "NOL"
             Case "1"
@@ -181,13 +180,13 @@ Public Class frmReportContainer
                 ms2 = h_trans(1)
                 msTh = h_trans(2)
                 rev = h_trans(5)
-                p9 = New ReportParameter("pMs1", CType(h_trans(0), String).ToString())
-                p10 = New ReportParameter("pMs2", CType(h_trans(1), String).ToString())
-                p11 = New ReportParameter("pThn", CType(h_trans(2), String).ToString())
+                p9 = New ReportParameter("pMs1", h_trans(0))
+                p10 = New ReportParameter("pMs2", h_trans(1))
+                p11 = New ReportParameter("pThn", h_trans(2))
                 ' pBk1 and pBk2 come from the globals V_BK1 and V_BK2, not from the saved return.
-                p12 = New ReportParameter("pBk1", CType(V_BK1, String).ToString())
-                p13 = New ReportParameter("pBk2", CType(V_BK2, String).ToString())
-                p14 = New ReportParameter("pRev", CType(h_trans(5), String).ToString())
+                p12 = New ReportParameter("pBk1", V_BK1.ToString())
+                p13 = New ReportParameter("pBk2", V_BK2.ToString())
+                p14 = New ReportParameter("pRev", h_trans(5))
                 p15 = New ReportParameter("pRevTeks", int_to_str(h_trans(5)))
                 Return True
             Else
@@ -213,7 +212,7 @@ Public Class frmReportContainer
 
     Private Sub showReportInduk()
         Dim jenis_lampiran(1) As String
-        Dim tglLahir() As String
+        Dim arrTgl() As String
         Dim comm As OleDbCommand
         Dim dr As OleDbDataReader = Nothing
         Dim idx As Integer = 1
@@ -315,10 +314,10 @@ Public Class frmReportContainer
                     piiGTgl2.Values.Add("")
                     piiGTgl3.Values.Add("")
                 Else
-                    tglLahir = Split(Format(dr("IITGLG"), "dd-MM-yyyy"), "-")
-                    piiGTgl1.Values.Add(tglLahir(0))
-                    piiGTgl2.Values.Add(tglLahir(1))
-                    piiGTgl3.Values.Add(tglLahir(2))
+                    arrTgl = Split(Format(dr("IITGLG"), "dd-MM-yyyy"), "-")
+                    piiGTgl1.Values.Add(arrTgl(0))
+                    piiGTgl2.Values.Add(arrTgl(1))
+                    piiGTgl3.Values.Add(arrTgl(2))
                 End If
 
                 piiG.Values.Add(IIf(IsDBNull(dr("IINTPNG")), "", dr("IINTPNG")).ToString())
@@ -390,12 +389,12 @@ Public Class frmReportContainer
                         pH31a.Values.Add("")
                         pH31b.Values.Add("X")
                         ' The stored value must contain a "-". Its first and second parts go to
-                        ' the two boxes; without a second part, tmpHijriah(1) throws and the catch
+                        ' the two boxes; without a second part, arrMasa(1) throws and the catch
                         ' below reports it.
-                        Dim tmpHijriah() As String = Split(dr("iihmspjk"), "-")
+                        Dim arrMasa() As String = Split(dr("iihmspjk"), "-")
 
-                        pHMs1.Values.Add(tmpHijriah(0))
-                        pHMs2.Values.Add(tmpHijriah(1))
+                        pHMs1.Values.Add(arrMasa(0))
+                        pHMs2.Values.Add(arrMasa(1))
                     End If
 
                     If dr("iiopth32") = "0" Then
@@ -474,10 +473,10 @@ Public Class frmReportContainer
                     piiiCTgl2.Values.Add("")
                     piiiCTgl3.Values.Add("")
                 Else
-                    tglLahir = Split(Format(dr("IIICTGL"), "dd-MM-yyyy"), "-")
-                    piiiCTgl1.Values.Add(tglLahir(0))
-                    piiiCTgl2.Values.Add(tglLahir(1))
-                    piiiCTgl3.Values.Add(tglLahir(2))
+                    arrTgl = Split(Format(dr("IIICTGL"), "dd-MM-yyyy"), "-")
+                    piiiCTgl1.Values.Add(arrTgl(0))
+                    piiiCTgl2.Values.Add(arrTgl(1))
+                    piiiCTgl3.Values.Add(arrTgl(2))
                 End If
                 piiiC = New ReportParameter("piiiC", IIf(IsDBNull(dr("IIICNTPN")), "", dr("IIICNTPN")).ToString())
 
@@ -493,10 +492,10 @@ Public Class frmReportContainer
                     pivBTgl2.Values.Add("")
                     pivBTgl3.Values.Add("")
                 Else
-                    tglLahir = Split(Format(dr("IVBTGL"), "dd-MM-yyyy"), "-")
-                    pivBTgl1.Values.Add(tglLahir(0))
-                    pivBTgl2.Values.Add(tglLahir(1))
-                    pivBTgl3.Values.Add(tglLahir(2))
+                    arrTgl = Split(Format(dr("IVBTGL"), "dd-MM-yyyy"), "-")
+                    pivBTgl1.Values.Add(arrTgl(0))
+                    pivBTgl2.Values.Add(arrTgl(1))
+                    pivBTgl3.Values.Add(arrTgl(2))
                 End If
                 pivB = New ReportParameter("pivB", IIf(IsDBNull(dr("IVBNTPN")), "", dr("IVBNTPN")).ToString())
 
@@ -514,10 +513,10 @@ Public Class frmReportContainer
                     pvFTgl2.Values.Add("")
                     pvFTgl3.Values.Add("")
                 Else
-                    tglLahir = Split(Format(dr("VFTGL"), "dd-MM-yyyy"), "-")
-                    pvFTgl1.Values.Add(tglLahir(0))
-                    pvFTgl2.Values.Add(tglLahir(1))
-                    pvFTgl3.Values.Add(tglLahir(2))
+                    arrTgl = Split(Format(dr("VFTGL"), "dd-MM-yyyy"), "-")
+                    pvFTgl1.Values.Add(arrTgl(0))
+                    pvFTgl2.Values.Add(arrTgl(1))
+                    pvFTgl3.Values.Add(arrTgl(2))
                 End If
                 pvF = New ReportParameter("pvF", IIf(IsDBNull(dr("VFNTPN")), "", dr("VFNTPN")).ToString())
 
@@ -531,13 +530,13 @@ Public Class frmReportContainer
                 ' than blank boxes. The day, month and year go into separate boxes.
                 If dr("TGLSPT") = "01/01/1990" Then
                     Dim d As Date = Date.Now
-                    tglLahir = Split(d.ToString("dd-MM-yyyy"), "-")
+                    arrTgl = Split(d.ToString("dd-MM-yyyy"), "-")
                 Else
-                    tglLahir = Split(Format(dr("TGLSPT"), "dd-MM-yyyy"), "-")
+                    arrTgl = Split(Format(dr("TGLSPT"), "dd-MM-yyyy"), "-")
                 End If
-                pTgl1.Values.Add(tglLahir(0))
-                pTgl2.Values.Add(tglLahir(1))
-                pTgl3.Values.Add(tglLahir(2))
+                pTgl1.Values.Add(arrTgl(0))
+                pTgl2.Values.Add(arrTgl(1))
+                pTgl3.Values.Add(arrTgl(2))
 
                 'PENANDATANGAN
                 Dim pOptPKP, pOptKuasa, pNamaSPT, pJabSPT As ReportParameter
@@ -736,9 +735,9 @@ Public Class frmReportContainer
                     piiiMs1.Values.Add("")
                     piiiMs2.Values.Add("")
                 Else
-                    Dim tmpHijriah() As String = Split(dr("IIIBTgl2"), "-")
-                    piiiMs1.Values.Add(tmpHijriah(0))
-                    piiiMs2.Values.Add(tmpHijriah(1))
+                    Dim arrMasa() As String = Split(dr("IIIBTgl2"), "-")
+                    piiiMs1.Values.Add(arrMasa(0))
+                    piiiMs2.Values.Add(arrMasa(1))
                 End If
 
                 dr.Close()
