@@ -50,22 +50,20 @@ Partial Class frmInputPk
 
     Private Sub getDppRefPengganti()
         Try
-            Dim id() As String
-            Dim underBracket As String
-            Dim upperBracket As String
+            Dim openBracket As String
+            Dim closeBracket As String
             Dim sqlSelect As String
             Dim sqlParams As New List(Of Object)
 
             ' This compares text with the number 2, so non-numeric text throws and lands in the
             ' Catch below. Code 2 wraps the amounts in brackets.
             If txtDok.Text = 2 Then
-                underBracket = "("
-                upperBracket = ")"
+                openBracket = "("
+                closeBracket = ")"
             Else
-                underBracket = ""
-                upperBracket = ""
+                openBracket = ""
+                closeBracket = ""
             End If
-            id = Split(dtDok.Text, "/")
             ' OleDb matches ? placeholders by position, so parameters must be added in the same
             ' order as the placeholders appear.
             sqlSelect = "SELECT dpp, ppn, ppnbm, id FROM trx_bukti_potong WHERE jns_trans = 'PK' AND no_dok = ? AND id_trans = ?"
@@ -82,17 +80,17 @@ Partial Class frmInputPk
                 sqlParams.Add(CDbl(lbThMasa.Text))
                 sqlParams.Add(CDbl(lbRev.Text))
             End If
-            Dim cmls = New OleDbCommand(sqlSelect, V_CONN)
+            Dim cmd = New OleDbCommand(sqlSelect, V_CONN)
             For Each sqlParam As Object In sqlParams
-                cmls.Parameters.AddWithValue("?", sqlParam)
+                cmd.Parameters.AddWithValue("?", sqlParam)
             Next
-            Using dtr = cmls.ExecuteReader
+            Using dtr = cmd.ExecuteReader
             ' Only the first matching row is used.
             If dtr.HasRows Then
                 dtr.Read()
-                txtDPP.Text = underBracket & FORMAT_RUPIAH(dtr!dpp) & upperBracket
-                txtPPN.Text = underBracket & FORMAT_RUPIAH(dtr!ppn) & upperBracket
-                txtPPnBM.Text = underBracket & FORMAT_RUPIAH(dtr!ppnbm) & upperBracket
+                txtDPP.Text = openBracket & FORMAT_RUPIAH(dtr!dpp) & closeBracket
+                txtPPN.Text = openBracket & FORMAT_RUPIAH(dtr!ppn) & closeBracket
+                txtPPnBM.Text = openBracket & FORMAT_RUPIAH(dtr!ppnbm) & closeBracket
             Else
                 SHOW_INFO("Faktur Pengganti / Faktur yang Diretur Tidak Ditemukan.")
                 ' When no invoice is found, the amounts are reset to 0 and focus returns to the

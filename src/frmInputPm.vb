@@ -13,7 +13,7 @@ Public Class frmInputPm
             lbBln2.Text = ms2
             lbThMasa.Text = msTh
             lbRev.Text = rev
-            editMode = isEdit.ToString
+            editMode = isEdit
             idFK = idEdit
 
             Return MyBase.ShowDialog()
@@ -1272,22 +1272,22 @@ Public Class frmInputPm
             Dim inpCmd As New OleDb.OleDbCommand
             inpCmd.Connection = V_CONN
 
-            Dim dtlTrx, dok As String, tgl_dok As String, jnsTrx As String, nama_wp As String, _
+            Dim dtlTrx, dok As String, tgl_dok As String, ket As String, nama_wp As String, _
                 tin_wp As String
             dtlTrx = txtDtlTrans.Text
             dok = txtDok.Text
 
             tgl_dok = If(txtDok.Text = "3" Or txtDok.Text = "2", dtSSP.Text, dtDok.Text)
 
-            jnsTrx = ""
+            ket = ""
             If txtJnsTrans.Text = "1" Then
                 Select Case cbDtlTrans.SelectedIndex
                     Case 0
-                        jnsTrx = "BKP"
+                        ket = "BKP"
                     Case 1
-                        jnsTrx = "BKP TB"
+                        ket = "BKP TB"
                     Case 2
-                        jnsTrx = "JKP"
+                        ket = "JKP"
                 End Select
             End If
 
@@ -1304,14 +1304,14 @@ Public Class frmInputPm
             End If
 
             If txtDok.Text = "4" Or txtDok.Text = "7" Then
-                jnsTrx = noDokC
+                ket = noDokC
             End If
 
             Dim SQL As String = ""
             If editMode Then
-                SQL = sqlUpdatePm(idFK, dtlTrx, dok, tgl_dok, jnsTrx, tin_wp, nama_wp, isTIN, idPengganti)
+                SQL = sqlUpdatePm(idFK, dtlTrx, dok, tgl_dok, ket, tin_wp, nama_wp, isTIN, idPengganti)
             Else
-                SQL = sqlInsertPm(noDok, dtlTrx, dok, tgl_dok, jnsTrx, tin_wp, nama_wp, isTIN, idPengganti)
+                SQL = sqlInsertPm(noDok, dtlTrx, dok, tgl_dok, ket, tin_wp, nama_wp, isTIN, idPengganti)
             End If
 
             inpCmd.CommandText = SQL
@@ -1333,7 +1333,7 @@ Public Class frmInputPm
 
             If inpSplitB2B3 And Not editMode Then
                 If txtJnsTrans.Text = "1" Then dtlTrx = "1"
-                SQL = sqlInsertPm(noDok, dtlTrx, dok, tgl_dok, jnsTrx, tin_wp, nama_wp, isTIN, idPengganti, True)
+                SQL = sqlInsertPm(noDok, dtlTrx, dok, tgl_dok, ket, tin_wp, nama_wp, isTIN, idPengganti, True)
                 inpCmd.CommandText = SQL
                 cid = inpCmd.ExecuteNonQuery
             End If
@@ -1777,20 +1777,19 @@ Public Class frmInputPm
     End Sub
 
     Private Sub getDppRefPengganti()
-        Dim arrDate As String(), cmd As OleDb.OleDbCommand, rdr As OleDb.OleDbDataReader, sql As String, _
-            kdlg As String, kdlg2 As String
+        Dim cmd As OleDb.OleDbCommand, rdr As OleDb.OleDbDataReader, sql As String, _
+            closeBracket As String, openBracket As String
         Dim docSearch As String()
 
         Try
             If CDbl(txtDok.Text) = 4 Then
-                kdlg2 = "("
-                kdlg = ")"
+                openBracket = "("
+                closeBracket = ")"
             Else
-                kdlg2 = ""
-                kdlg = ""
+                openBracket = ""
+                closeBracket = ""
             End If
 
-            arrDate = Split(dtDok.Text, "/")
 
             sql = "SELECT dpp, ppn, ppnbm, id FROM trx_bukti_potong WHERE jns_trans = 'PM' AND (id_trans = 2 OR id_trans = 3)"
 
@@ -1815,9 +1814,9 @@ Public Class frmInputPm
             If rdr.HasRows Then
                 rdr.Read()
 
-                txtDPP.Text = kdlg2 + FORMAT_RUPIAH(rdr.Item("dpp")) + kdlg
-                txtPPN.Text = kdlg2 + FORMAT_RUPIAH(rdr.Item("ppn")) + kdlg
-                txtPPnBM.Text = kdlg2 + FORMAT_RUPIAH(rdr.Item("ppnbm")) + kdlg
+                txtDPP.Text = openBracket + FORMAT_RUPIAH(rdr.Item("dpp")) + closeBracket
+                txtPPN.Text = openBracket + FORMAT_RUPIAH(rdr.Item("ppn")) + closeBracket
+                txtPPnBM.Text = openBracket + FORMAT_RUPIAH(rdr.Item("ppnbm")) + closeBracket
 
             Else
                 SHOW_INFO("Faktur Pengganti / Faktur yang Diretur Tidak Ditemukan.")
