@@ -85,8 +85,8 @@ Partial Public Class frmInputPk
     End Function
 
     Private Sub inpPk()
-        Dim id_created As String = ""
-        Dim jnsTrans, dok, tglDok, pjbdn, isTin, tin, nama As String
+        Dim sql As String = ""
+        Dim dtlTrans, dok, tglDok, ket, isTin, tin, nama As String
         Dim trans As OleDbTransaction = Nothing
         Try
             Dim pk As New faktur
@@ -95,13 +95,13 @@ Partial Public Class frmInputPk
             Cmd.Connection = V_CONN
 
             If txtJnsTrans.Text = "4" Then
-                jnsTrans = txtDtlTransEks.Text
+                dtlTrans = txtDtlTransEks.Text
                 dok = txtDokEks.Text
                 tglDok = dtPEB.Text
                 Select Case cbKetEks.SelectedIndex
-                    Case 0 : pjbdn = "BKP"
-                    Case 1 : pjbdn = "BKP TB"
-                    Case Else : pjbdn = "JKP"
+                    Case 0 : ket = "BKP"
+                    Case 1 : ket = "BKP TB"
+                    Case Else : ket = "JKP"
                 End Select
 
                 tin = ""
@@ -109,11 +109,11 @@ Partial Public Class frmInputPk
                 isTin = "0"
 
             Else
-                jnsTrans = txtDtlTrans.Text
+                dtlTrans = txtDtlTrans.Text
                 dok = txtDok.Text
                 tglDok = dtDok.Text
 
-                pjbdn = ""
+                ket = ""
 
                 nama = txtNamaWP.Text
                 If chkTin.Checked = True Then
@@ -124,47 +124,47 @@ Partial Public Class frmInputPk
                     isTin = "0"
                 End If
 
-                If txtDok.Text = "2" Or txtDok.Text = "5" Then pjbdn = getNoDok(True)
+                If txtDok.Text = "2" Or txtDok.Text = "5" Then ket = getNoDok(True)
 
             End If
 
             If editMode = True Then
-                id_created = sqlUpdatePk(idFK, jnsTrans, dok, tglDok, pjbdn, tin, nama, isTin, idPengganti)
+                sql = sqlUpdatePk(idFK, dtlTrans, dok, tglDok, ket, tin, nama, isTin, idPengganti)
             Else
-                id_created = sqlInsertPk(jnsTrans, dok, tglDok, pjbdn, tin, nama, isTin, idPengganti)
+                sql = sqlInsertPk(dtlTrans, dok, tglDok, ket, tin, nama, isTin, idPengganti)
             End If
 
             trans = V_CONN.BeginTransaction()
             Cmd.Transaction = trans
-            Cmd.CommandText = id_created
-            Dim insertBp As Integer = Cmd.ExecuteNonQuery()
+            Cmd.CommandText = sql
+            Cmd.ExecuteNonQuery()
 
 
             'UPDATE BP PENGGANTI HARUS DAPAT UBAH AWAL DARI BUKAN PENGGANTI
             If txtDok.Text = "5" And Not idPengganti Is Nothing Then
                 If (MONTH_TO_INT(lbBln1.Text, "short") > 3 And MONTH_TO_INT(lbBln2.Text, "short") > 3 And CInt(lbThMasa.Text) = 2013) Or (CInt(lbThMasa.Text) > 2013) Then
                     '1 April 2013 pengembalian ke master data bukan penghapusan aktifkan pk
-                    id_created = "UPDATE trx_bukti_potong SET dpp=0, ppn=0, ppnbm=0, fg_aktif=1 " & _
+                    sql = "UPDATE trx_bukti_potong SET dpp=0, ppn=0, ppnbm=0, fg_aktif=1 " & _
                                 "WHERE id=" & idPengganti
-                    Cmd.CommandText = id_created
+                    Cmd.CommandText = sql
                     Cmd.ExecuteNonQuery()
                 Else
                     '1 April 2013 (hapus) pk
-                    id_created = "UPDATE trx_bukti_potong SET dpp=0, ppn=0, ppnbm=0, fg_aktif=" & _
+                    sql = "UPDATE trx_bukti_potong SET dpp=0, ppn=0, ppnbm=0, fg_aktif=" & _
                                     IIf(lbRev.Text = "0", "0", "1") & " " & _
                                     "WHERE id=" & idPengganti
-                    Cmd.CommandText = id_created
+                    Cmd.CommandText = sql
                     Cmd.ExecuteNonQuery()
 
-                    Dim e_masa_pkp() As String = Split(tglDok, "/")
+                    Dim arrTglDok() As String = Split(tglDok, "/")
 
                     'cek apakah masa PK yang digantikan ada, jika tidak buatkan
                     If Not editMode And _
-                        (Double.Parse(CStr(MONTH_TO_INT(lbBln1.Text, "short"))) <> Double.Parse(e_masa_pkp(1)) Or lbThMasa.Text <> e_masa_pkp(2)) And _
+                        (Double.Parse(CStr(MONTH_TO_INT(lbBln1.Text, "short"))) <> Double.Parse(arrTglDok(1)) Or lbThMasa.Text <> arrTglDok(2)) And _
                         CDate(tglDok) < CDate("01/04/2013") Then
 
                         'buatkan masa cadangan PK pengganti
-                        Cmd.CommandText = sqlInsertPkPengganti(pjbdn, jnsTrans, dok, tglDok, tin, _
+                        Cmd.CommandText = sqlInsertPkPengganti(ket, dtlTrans, dok, tglDok, tin, _
                                                                nama, isTin, idPengganti)
                         Cmd.ExecuteNonQuery()
                     End If
@@ -172,9 +172,9 @@ Partial Public Class frmInputPk
             End If
             'UPDATE PK YANG DIGANTIKAN JADI TIDAK AKTIF KARENA PENGGANTI DIHAPUS
             If editMode And dokEditAwal <> txtDok.Text And dokEditAwal = "5" And Not idPengganti Is Nothing Then
-                id_created = "UPDATE trx_bukti_potong SET fg_aktif=0 " & _
+                sql = "UPDATE trx_bukti_potong SET fg_aktif=0 " & _
                             "WHERE id=" & idPengganti
-                Cmd.CommandText = id_created
+                Cmd.CommandText = sql
                 Cmd.ExecuteNonQuery()
             End If
 
