@@ -18,12 +18,10 @@ Partial Public Class frmInputPk
     ''' </summary>
     Private Function valInpPk(ByVal isFPS As Boolean, ByVal noDok As String) As Boolean
         Dim errMsg As String = ""
-        Dim arrTgl() As String
         ' Slots 0 to 3 carry month 1, month 2, year and revision to noDokPKExist. Slot 4 is read
         ' back into idPengganti after that call.
         Dim bln(5) As String
         Dim f As faktur
-        Dim idPK As String = ""
         Try
             f = New faktur
             If txtJnsTrans.Text.Trim = "" Then
@@ -61,8 +59,8 @@ Partial Public Class frmInputPk
                     dtPEB.Focus()
                     Return False
                 ElseIf errMsg = C_TGL_PK_MUNDUR Then
-                    Dim i As Integer = MessageBox.Show("Tanggal Dokumen (" & dtPEB.Text & ") tidak sesuai dengan Masa Pajak" & vbNewLine & "Anda yakin akan menyimpan dokumen ini ?", "Konfirmasi", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-                    If i = 2 Then
+                    Dim jawab As Integer = MessageBox.Show("Tanggal Dokumen (" & dtPEB.Text & ") tidak sesuai dengan Masa Pajak" & vbNewLine & "Anda yakin akan menyimpan dokumen ini ?", "Konfirmasi", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+                    If jawab = DialogResult.Cancel Then
                         dtPEB.Focus()
                         Return False
                     End If
@@ -99,18 +97,18 @@ Partial Public Class frmInputPk
 
                 ' no dok
                 If txtDok1.Visible Then
-                    Dim th2d As String = lbThMasa.Text
+                    Dim thPajak As String = lbThMasa.Text
                     ' Prefixes the two-digit year in txtDok2 with the century of the reporting
                     ' year. Example: period 2014 and txtDok2 "13" gives 2013, which passes; "15"
                     ' gives 2015 (too late) and "12" gives 2012 (two years back), and both are
                     ' rejected.
-                    Dim thFak2d As String = Mid(th2d, 1, 2)
+                    Dim abadTh As String = Mid(thPajak, 1, 2)
                     If txtDok1.Text.Trim = "" Or txtDok2.Text.Trim = "" Or txtDok3.Text.Trim = "" Then
                         SHOW_WARNING("Nomor Dokumen salah.")
                         txtDok1.Focus()
                         txtDok1.SelectAll()
                         Return False
-                    ElseIf Double.Parse(thFak2d + txtDok2.Text) > Double.Parse(th2d) Then
+                    ElseIf Double.Parse(abadTh + txtDok2.Text) > Double.Parse(thPajak) Then
                         '' validasi untuk pembetulan th. sebelumnya
                         If Double.Parse(lbRev.Text) > 0 And txtDok.Text = "5" Then
 
@@ -120,7 +118,7 @@ Partial Public Class frmInputPk
                             txtDok2.SelectAll()
                             Return False
                         End If
-                    ElseIf Double.Parse(th2d) - Double.Parse(thFak2d + txtDok2.Text) > 1 Then
+                    ElseIf Double.Parse(thPajak) - Double.Parse(abadTh + txtDok2.Text) > 1 Then
                         SHOW_WARNING("Digit Tahun Faktur tidak boleh lebih dari 1 tahun pelaporan.")
                         txtDok2.Focus()
                         txtDok2.SelectAll()
@@ -139,14 +137,13 @@ Partial Public Class frmInputPk
                 End If
 
                 ' validasi tgl dok
-                arrTgl = Split(dtDok.Text.Trim, "/")
                 If Not f.validasiTglPK(errMsg, dtDok.Text, MONTH_TO_INT(lbBln1.Text, "short"), MONTH_TO_INT(lbBln2.Text, "short"), lbThMasa.Text, txtDok.Text, lbRev.Text) Then
                     SHOW_WARNING(errMsg)
                     dtDok.Focus()
                     Return False
                 ElseIf errMsg = C_TGL_PK_MUNDUR Then
-                    Dim j As Integer = MessageBox.Show("Tanggal Dokumen (" & dtDok.Text & ") tidak sesuai dengan Masa Pajak" & vbNewLine & "Anda yakin akan menyimpan dokumen ini ?", "Konfirmasi", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-                    If j = 2 Then
+                    Dim jawab As Integer = MessageBox.Show("Tanggal Dokumen (" & dtDok.Text & ") tidak sesuai dengan Masa Pajak" & vbNewLine & "Anda yakin akan menyimpan dokumen ini ?", "Konfirmasi", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+                    If jawab = DialogResult.Cancel Then
                         dtDok.Focus()
                         Return False
                     End If
@@ -308,7 +305,7 @@ Partial Public Class frmInputPk
         Dim arrTgl() As String = Split(dtDok.Text, "/")
         ' Text values pass through ADD_QUOTE_ON_SQL. dtlTrx, dok and isTin are pasted in as they
         ' are, so they must already be numeric literals.
-        Dim sql As String = "INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, date_created, user_created, " & _
+        Return "INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, date_created, user_created, " & _
             "date_update, user_update, npwp_or_tin, jns_dok2, jns_dok_pengganti, fg_posting) VALUES (" & Double.Parse(arrTgl(1)) & ", " & Double.Parse(arrTgl(1)) & ", " & Double.Parse(arrTgl(2)) & ", 0, " & _
             "'PK', " & Double.Parse(txtJnsTrans.Text) & ", " & dtlTrx & ", " & dok & ", '" & ADD_QUOTE_ON_SQL(tin.Trim) & "', '" & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', " & _
             "'" & ADD_QUOTE_ON_SQL(getNoDok(False)).ToUpper & "', '" & ADD_QUOTE_ON_SQL(tglDok) & "', 0, " & _
@@ -316,7 +313,6 @@ Partial Public Class frmInputPk
             "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', '" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', " & _
             "" & isTin & ", " & Double.Parse(txtDokC.Text) & ", " & IIf(txtGantiDok.Visible, "2", "0") & ", " & _
             "0)"
-        Return sql
     End Function
 
     ''' <summary>
