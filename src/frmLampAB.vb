@@ -133,12 +133,12 @@ Public Class frmLampAB
         Dim cmd As OleDbCommand
         Dim sFilter() As String
         Dim dr As OleDbDataReader
-        Dim whr As String
+        Dim errMsg As String
         Dim nPrevRev As Integer
 
         Dim sqlstr As String
         sqlstr = ""
-        whr = ""
+        errMsg = ""
         ReDim sFilter(1)
         nPrevRev = 0
 
@@ -159,7 +159,7 @@ Public Class frmLampAB
                 dr.Read()
 
                 'GET PREVIOUS
-                oFaktur.getDetailPK(whr, ic11, ic12, ic13, "1,4,6,9", ms1, ms2, msTh, rev)
+                oFaktur.getDetailPK(errMsg, ic11, ic12, ic13, "1,4,6,9", ms1, ms2, msTh, rev)
 
                 txt1A1.Text = FORMAT_RUPIAH(dr("IA"))
 
