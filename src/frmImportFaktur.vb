@@ -146,7 +146,7 @@ Public Class frmImportFaktur
             ' There are 26 slots, one per dgLoad column in grid order. Slot 0 is overwritten with
             ' the running number of valid rows.
             Dim dataLine(25) As String
-            Dim stRead As String = ""
+            Dim errParsing As String = ""
             Dim valid As Boolean
 
             Dim row As Integer
@@ -187,9 +187,9 @@ Public Class frmImportFaktur
                     ' Blank lines are skipped silently. They count neither as valid nor as errors.
                     If Not lstDataLine(row).Trim = "" Then
                         If isImporPengganti Then
-                            valid = bacaCSV.pastingLineFPengganti(stError, lstDataLine(row), dataLine, stRead)
+                            valid = bacaCSV.pastingLineFPengganti(stError, lstDataLine(row), dataLine, errParsing)
                         Else
-                            valid = bacaCSV.pastingLine(stError, lstDataLine(row), dataLine, stRead)
+                            valid = bacaCSV.pastingLine(stError, lstDataLine(row), dataLine, errParsing)
                         End If
 
                         If valid Then
@@ -198,7 +198,7 @@ Public Class frmImportFaktur
                             ' the typed year. For example, choosing "Mar" 2013 accepts only "0303"
                             ' with "2013".
                             If Not CInt(Mid(dataLine(18), 1, 2)) = cbMsPjk1.SelectedIndex + 1 Or Not CInt(Mid(dataLine(18), 3, 2)) = cbMsPjk1.SelectedIndex + 1 Or Not dataLine(19) = txtThPjk.Text.Trim Then
-                                stRead = "Masa/Tahun Pajak pada CSV tidak sesuai."
+                                errParsing = "Masa/Tahun Pajak pada CSV tidak sesuai."
                                 valid = False
                             End If
                         End If
@@ -221,7 +221,7 @@ Public Class frmImportFaktur
                                     End If
                                 Next
                                 If Not isAda Then
-                                    stRead = "Nomor Seri Faktur " & dataLine(13) & " tidak sesuai dengan jatah."
+                                    errParsing = "Nomor Seri Faktur " & dataLine(13) & " tidak sesuai dengan jatah."
                                     valid = False
                                 End If
                                 '** NTPN --|12 cek jatah
@@ -239,7 +239,7 @@ Public Class frmImportFaktur
                                     satuBarisPK(indexPK) = dataLine(13)
                                     indexPK += 1
                                 Else
-                                    stRead = "Nomor Dokumen PK (" & dataLine(13) & ") Lebih Dari Satu pada satu file CSV."
+                                    errParsing = "Nomor Dokumen PK (" & dataLine(13) & ") Lebih Dari Satu pada satu file CSV."
                                     valid = False
                                 End If
                             Else   '-- cek PK dengan PM dan cek PM dengan PM
@@ -268,7 +268,7 @@ Public Class frmImportFaktur
                                         satuBarisPM(indexPM) = dataLine(13) & "|" & dataLine(10) & "|" & dataLine(3)
                                         indexPM += 1
                                     Else
-                                        stRead = "Nomor Dokumen PM (" & dataLine(13) & ") Lebih Dari Satu pada satu file CSV."
+                                        errParsing = "Nomor Dokumen PM (" & dataLine(13) & ") Lebih Dari Satu pada satu file CSV."
                                         valid = False
                                     End If
                                 End If
@@ -289,10 +289,10 @@ Public Class frmImportFaktur
                             countErr += 1
                             arrData(0) = CType(countErr, String)
                             arrData(1) = CType(row + 1, String)
-                            arrData(2) = stRead
+                            arrData(2) = errParsing
                             dgErr.Rows.Add(arrData)
 
-                            INSERT_LOG_TRACE("Baris ke " & row + 1 & " " & stRead & _
+                            INSERT_LOG_TRACE("Baris ke " & row + 1 & " " & errParsing & _
                                              vbCrLf & stError, IO.Path.GetFileName(stFilePath) & "_SCANCSV")
                         End If
                     End If

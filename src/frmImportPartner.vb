@@ -57,7 +57,7 @@ Public Class frmImportPartner
             If ComboBox1.SelectedIndex = 0 Then 'CSV
                 Dim lines As List(Of String) = New List(Of String)()
                 csv = New csvPartner
-                Dim result_proses As String = ""
+                Dim errParsing As String = ""
 
                 If csv.readCSVImport(strError, lines, stFilePath) Then
                     ' lines(0) is the header row, so the count and the 65,000-row limit cover data
@@ -75,7 +75,7 @@ Public Class frmImportPartner
                         ' Starts at 1 to skip the header; cnt is the file line number reported in
                         ' the error grid.
                         For cnt = 1 To lines.Count - 1
-                            If csv.pastingLine(strError, lines(cnt), row_data, result_proses) Then
+                            If csv.pastingLine(strError, lines(cnt), row_data, errParsing) Then
                                 jml_loaded = jml_loaded + 1
                                 ' Column 0 is overwritten with a running number of valid rows
                                 ' only, so rejected lines leave no gaps in it.
@@ -85,7 +85,7 @@ Public Class frmImportPartner
                                 tot_err = tot_err + 1
                                 head_err(0) = tot_err
                                 head_err(1) = cnt
-                                head_err(2) = result_proses
+                                head_err(2) = errParsing
 
                                 dgErr.Rows.Add(head_err)
                             End If

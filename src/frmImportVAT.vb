@@ -44,7 +44,7 @@ Public Class frmImportVAT
             Dim stMsg As String = ""
             Dim arr_err(3) As String
             Dim arr_ok(25) As String
-            Dim lastPeriod As String = ""
+            Dim errParsing As String = ""
 
             If objCSV.readCSVImport(stMsg, lstData, stFilePath) Then
                 ' Index 0 is the header row, so Count - 1 is the number of data rows. The limit is
@@ -66,7 +66,7 @@ Public Class frmImportVAT
                 ' Starting at 1 skips the header, and i is also the CSV data line number written
                 ' to the error list.
                 For i As Integer = 1 To lstData.Count - 1 'skip judul kolom
-                    If objCSV.pastingLine(stMsg, lstData.Item(i), arr_ok, lastPeriod) Then
+                    If objCSV.pastingLine(stMsg, lstData.Item(i), arr_ok, errParsing) Then
                         okCount = okCount + 1
 
                         ' Column 0 gets a running number. Rows.Add copies the array values into
@@ -79,7 +79,7 @@ Public Class frmImportVAT
 
                         arr_err(0) = errCount
                         arr_err(1) = i
-                        arr_err(2) = lastPeriod
+                        arr_err(2) = errParsing
 
                         dgErr.Rows.Add(arr_err)
 
@@ -119,7 +119,7 @@ Public Class frmImportVAT
                 Dim arr_err(3) As String
                 Dim objVAT As csvFaktur = New csvFaktur
                 Dim stMsg As String = ""
-                Dim lastPeriod As String = ""
+                Dim idPengganti As String = ""
                 Dim errCount As Integer = 0
                 Dim isOK As Boolean
 
@@ -147,7 +147,7 @@ Public Class frmImportVAT
                     dgLoad.Rows(i).Cells(21).Value = txtRev.Text
 
                     'VALIDASI
-                    If objVAT.validasiImportCSV(stMsg, dgLoad.Rows(i), lastPeriod) = False Then
+                    If objVAT.validasiImportCSV(stMsg, dgLoad.Rows(i), idPengganti) = False Then
                         'MASUKIN KE LIST ERROR
                         errCount = errCount + 1
 
@@ -166,7 +166,7 @@ Public Class frmImportVAT
                     Else
                         'PROSES
                         stMsg = ""
-                        isOK = objVAT.insertPKImporCSV(stMsg, dgLoad.Rows(i), lastPeriod)
+                        isOK = objVAT.insertPKImporCSV(stMsg, dgLoad.Rows(i), idPengganti)
                         If isOK = False Then
                             'MASUKIN KE LIST ERROR
                             errCount = errCount + 1
