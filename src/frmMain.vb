@@ -105,7 +105,7 @@ Public Class frmMain
         frm.Dispose()
         frm = Nothing
 
-        If out = 6 Then
+        If out = Windows.Forms.DialogResult.Yes Then
             enableMenu(True)
         End If
     End Sub
@@ -138,9 +138,9 @@ Public Class frmMain
         Dim out = frm.ShowDialog
         frm.Dispose()
         frm = Nothing
-        If out = 1 Then
+        If out = Windows.Forms.DialogResult.OK Then
             enableMenu(True)
-        ElseIf out = 6 Then
+        ElseIf out = Windows.Forms.DialogResult.Yes Then
             enableMenu(True, True)
             tampilkanFormProfile()
         Else
@@ -556,29 +556,29 @@ Public Class frmMain
                 Return
             End If
 
-            Dim V_ON_DAO As String
-            Dim V_ON_N4 As String
-            Dim V_NEW_FILE As String
+            Dim srcConnStr As String
+            Dim newConnStr As String
+            Dim newFile As String
             Dim mArray() As String = Split(dbFrom, ".")
             If mArray(mArray.Length - 1) = "accdb" Then
                 mArray = Split(dbFrom, "\")
-                V_NEW_FILE = Mid(dbFrom, 1, Len(dbFrom) - Len(mArray(mArray.Length - 1))) & "New_" & mArray(mArray.Length - 1)
+                newFile = Mid(dbFrom, 1, Len(dbFrom) - Len(mArray(mArray.Length - 1))) & "New_" & mArray(mArray.Length - 1)
 
                 Dim oDbEngine As New Microsoft.Office.Interop.Access.Dao.DBEngine()
-                oDbEngine.CompactDatabase(dbFrom, V_NEW_FILE, Reflection.Missing.Value, Reflection.Missing.Value, ";pwd=DB_PASSWORD_PLACEHOLDER")
+                oDbEngine.CompactDatabase(dbFrom, newFile, Reflection.Missing.Value, Reflection.Missing.Value, ";pwd=DB_PASSWORD_PLACEHOLDER")
             Else
                 Dim oJetEngine As New JRO.JetEngine()
-                V_ON_DAO = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source='" & dbFrom & "';Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
+                srcConnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source='" & dbFrom & "';Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
                 mArray = Split(dbFrom, "\")
-                V_NEW_FILE = Mid(dbFrom, 1, Len(dbFrom) - Len(mArray(mArray.Length - 1))) & "New_" & mArray(mArray.Length - 1)
-                V_ON_N4 = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source='" & V_NEW_FILE & "';Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
-                oJetEngine.CompactDatabase(V_ON_DAO, V_ON_N4 & "Jet OLEDB:Engine Type=5")
+                newFile = Mid(dbFrom, 1, Len(dbFrom) - Len(mArray(mArray.Length - 1))) & "New_" & mArray(mArray.Length - 1)
+                newConnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source='" & newFile & "';Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
+                oJetEngine.CompactDatabase(srcConnStr, newConnStr & "Jet OLEDB:Engine Type=5")
             End If
 
-            Dim V_OLD_FILE As String = Mid(dbFrom, 1, Len(dbFrom) - Len(mArray(mArray.Length - 1))) & "Old_" & mArray(mArray.Length - 1)
-            If File.Exists(V_OLD_FILE) Then File.Delete(V_OLD_FILE)
+            Dim oldFile As String = Mid(dbFrom, 1, Len(dbFrom) - Len(mArray(mArray.Length - 1))) & "Old_" & mArray(mArray.Length - 1)
+            If File.Exists(oldFile) Then File.Delete(oldFile)
             My.Computer.FileSystem.RenameFile(dbFrom, "Old_" & mArray(mArray.Length - 1))
-            My.Computer.FileSystem.RenameFile(V_NEW_FILE, mArray(mArray.Length - 1))
+            My.Computer.FileSystem.RenameFile(newFile, mArray(mArray.Length - 1))
             MessageBox.Show("Finished Compacting Database!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
             MessageBox.Show("Exception Raised : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
