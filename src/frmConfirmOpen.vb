@@ -81,37 +81,37 @@ Public Class frmConfirmOpen
                 Dim sptT As New spt
 
                 Dim msg As String = ""
-                Dim xsp As String = ""
+                Dim kblb As String = ""
                 Dim new_id As String = ""
-                Dim ooo As Boolean
+                Dim hasil As Boolean
 
                 ' rev is a string, so rev + 1 converts it to a number: "2" gives 3, the amended
                 ' revision. If that revision already exists, nothing is copied.
-                ooo = sptT.sptExist(msg, ms1, ms2, msTh, _
-                                    rev + 1, new_id, xsp)
+                hasil = sptT.sptExist(msg, ms1, ms2, msTh, _
+                                    rev + 1, new_id, kblb)
 
-                If ooo = True Then
+                If hasil = True Then
 
                     MdlCommon.SHOW_WARNING("SPT Pembetulan sudah pernah ada.")
 
                 Else
 
-                    ooo = sptT.duplicateFaktur(msg, temp_id)
+                    hasil = sptT.duplicateFaktur(msg, temp_id)
 
-                    If ooo = True Then
+                    If hasil = True Then
 
                         ' The fields of msg are read by position: 0, 1 and 2 are passed as the
                         ' period arguments, and 5 holds the revision. Fewer than six fields
                         ' throws, which the Catch below reports.
                         Dim temp() As String = Split(msg, ",")
 
-                        ooo = sptT.postingFaktur(msg, temp(0), temp(1), temp(2), temp(5) + 1)
+                        hasil = sptT.postingFaktur(msg, temp(0), temp(1), temp(2), temp(5) + 1)
 
-                        If ooo = True Then
+                        If hasil = True Then
 
                             ' Looked up again after posting to get new_id, which the copies below
                             ' need.
-                            If sptT.sptExist(msg, temp(0), temp(1), temp(2), temp(5) + 1, new_id, xsp) = False Then
+                            If sptT.sptExist(msg, temp(0), temp(1), temp(2), temp(5) + 1, new_id, kblb) = False Then
 
                                 MdlCommon.SHOW_ERROR(msg)
                                 ' Exit Sub skips Me.Close, so the dialog stays open after this

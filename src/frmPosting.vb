@@ -84,8 +84,8 @@ Public Class frmPosting
         Try
             Dim objSpt As New spt
             Dim msg1 As String = ""
-            Dim sptExist As String = ""
-            Dim oldTgl As String = ""
+            Dim prevId As String = ""
+            Dim prevKb As String = ""
             ' A parse or lookup error goes to onError, which disables posting again.
             btPosting.Enabled = True
 
@@ -94,7 +94,7 @@ Public Class frmPosting
 
             ' Posting is allowed for a year after 2010 with matching invoices, or for a revision
             ' above zero whose previous revision exists (revision 2 checks revision 1).
-            If (Double.Parse(th) > 2010 And lbJumPK.Text + lbJumPM.Text > 0) Or (Double.Parse(txtRev.Text) > 0 And objSpt.sptExist(msg1, ms1, ms2, th, Double.Parse(rev) - 1, sptExist, oldTgl)) Then
+            If (Double.Parse(th) > 2010 And lbJumPK.Text + lbJumPM.Text > 0) Or (Double.Parse(txtRev.Text) > 0 And objSpt.sptExist(msg1, ms1, ms2, th, Double.Parse(rev) - 1, prevId, prevKb)) Then
                 btPosting.Enabled = True
             Else
                 btPosting.Enabled = False

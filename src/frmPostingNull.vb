@@ -73,16 +73,16 @@ Public Class frmPostingNull
                     Dim spt As New spt
                     Dim errMsg As String = ""
                     Dim errCode As String = ""
-                    Dim outputMasaPajak As String = ""
-                    Dim outputTahunPajak As String = ""
+                    Dim idSPT As String = ""
+                    Dim kblb As String = ""
 
                     If spt.sptExist(errCode, _
                                     MONTH_TO_INT(cbMasa1.Text, "short"), _
                                     MONTH_TO_INT(cbMasa2.Text, "short"), _
                                     txtTh.Text, _
                                     txtRev.Text, _
-                                    outputMasaPajak, _
-                                    outputTahunPajak _
+                                    idSPT, _
+                                    kblb _
                                 ) = True Then
                         onError("SPT sudah pernah dibuat.", "info")
                         btCreate.Enabled = True
