@@ -31,7 +31,7 @@ Public Class frmCreateCSV
             Dim mFaktur As New faktur
             Dim cFaktur As New csvFaktur
             Dim errMsg As String
-            Dim fileDir, fileDirectory As String
+            Dim fileDir, filePath As String
 
             errMsg = ""
             fileDir = ""
@@ -54,7 +54,7 @@ Public Class frmCreateCSV
 
                         ' For months 1 and 3, year text Y and revision "1", the name is
                         ' DataFaktur_1111_0103 followed by Y, then 01.csv.
-                        fileDirectory = fileDir & "DataFaktur_1111_" & (cbMs1.SelectedIndex + 1).ToString.PadLeft(2, "0") & (cbMs2.SelectedIndex + 1).ToString.PadLeft(2, "0") & _
+                        filePath = fileDir & "DataFaktur_1111_" & (cbMs1.SelectedIndex + 1).ToString.PadLeft(2, "0") & (cbMs2.SelectedIndex + 1).ToString.PadLeft(2, "0") & _
                             txTh.Text & txRev.Text.PadLeft(2, "0") & ".csv"
 
                         pb1.Minimum = 0
@@ -66,7 +66,7 @@ Public Class frmCreateCSV
 
                         ' Range bounds are passed with thousand dots removed, since txR2 is filled
                         ' with FORMAT_RUPIAH text.
-                        If cFaktur.createCSVFaktur(errMsg, fileDirectory, cbMs1.SelectedIndex + 1, cbMs2.SelectedIndex + 1, _
+                        If cFaktur.createCSVFaktur(errMsg, filePath, cbMs1.SelectedIndex + 1, cbMs2.SelectedIndex + 1, _
                                             txTh.Text, txRev.Text, pb1, mdlString.PENGHILANG_TITIK(txR1.Text), mdlString.PENGHILANG_TITIK(txR2.Text)) Then
                             pb1.Value = pb1.Maximum
 
@@ -91,36 +91,36 @@ Public Class frmCreateCSV
             Dim mFaktur As New faktur
             Dim cSPT As New csv
             Dim mSPT As New spt
-            Dim errMsg, fileDir, fileDirectory, sptDir As String
+            Dim errMsg, fileDir, filePath, idSPT As String
             Dim kurangBayar, jmhPembayaran As String
             Dim kbSPT As String
             Dim kbSSP As Boolean = False
 
             errMsg = ""
-            sptDir = ""
+            idSPT = ""
             fileDir = ""
             kbSPT = ""
             kurangBayar = ""
             jmhPembayaran = ""
 
-            ' Fills sptDir and kbSPT by reference for the later calls.
+            ' Fills idSPT and kbSPT by reference for the later calls.
             If mSPT.sptExist(errMsg, cbMs1.SelectedIndex + 1, cbMs2.SelectedIndex + 1, _
-                                  txTh.Text, txRev.Text, sptDir, kbSPT) Then
+                                  txTh.Text, txRev.Text, idSPT, kbSPT) Then
 
                 ' Fills the payment total, the underpayment and the kbSSP flag by reference. A
                 ' False result is reported as an underpayment not yet covered, not as errMsg.
-                If mSPT.sptKbSSP(errMsg, sptDir, jmhPembayaran, kurangBayar, kbSSP) Then
+                If mSPT.sptKbSSP(errMsg, idSPT, jmhPembayaran, kurangBayar, kbSSP) Then
 
                     Dim jwb As Integer
-                    Dim msgBox As String
+                    Dim pesan As String
 
                     ' Confirmation is asked only when kbSSP is set; otherwise the export proceeds
                     ' as if Yes were chosen.
                     If kbSSP = True Then
-                        msgBox = "Jumlah Kurang Bayar : Rp. " & mdlString.FORMAT_RUPIAH(kurangBayar) & _
+                        pesan = "Jumlah Kurang Bayar : Rp. " & mdlString.FORMAT_RUPIAH(kurangBayar) & _
                                     vbNewLine & "Jumlah Bayar SSP : Rp. " & mdlString.FORMAT_RUPIAH(jmhPembayaran) & _
                                     vbNewLine & vbNewLine & "Apakah sudah benar ?"
-                        jwb = MessageBox.Show(msgBox, "Konfirmasi", _
+                        jwb = MessageBox.Show(pesan, "Konfirmasi", _
                                               MessageBoxButtons.YesNo, _
                                               MessageBoxIcon.Question, _
                                               MessageBoxDefaultButton.Button1)
@@ -140,7 +140,7 @@ Public Class frmCreateCSV
                                 fileDir = .SelectedPath
                                 If .SelectedPath.ToUpper <> "C:\" Then fileDir &= "\"
 
-                                fileDirectory = fileDir & V_NPWP & (cbMs1.SelectedIndex + 1).ToString.PadLeft(2, "0") & (cbMs2.SelectedIndex + 1).ToString.PadLeft(2, "0") & _
+                                filePath = fileDir & V_NPWP & (cbMs1.SelectedIndex + 1).ToString.PadLeft(2, "0") & (cbMs2.SelectedIndex + 1).ToString.PadLeft(2, "0") & _
                                                     txTh.Text & txRev.Text.PadLeft(2, "0") & "F1232040111.csv"
 
                                 pb1.Minimum = 0
@@ -150,14 +150,14 @@ Public Class frmCreateCSV
                                                                          txTh.Text, txRev.Text, True) + 18
                                 pb1.Value = 0
 
-                                If cSPT.createCSVLapor(errMsg, fileDirectory, sptDir, pb1) Then
+                                If cSPT.createCSVLapor(errMsg, filePath, idSPT, pb1) Then
                                     pb1.Value = pb1.Maximum
 
                                     SHOW_INFO("File CSV berhasil dibuat.")
                                 Else
                                     ' A failed export removes whatever was written, so no partial
                                     ' CSV is left in the chosen folder.
-                                    If File.Exists(fileDirectory) Then File.Delete(fileDirectory)
+                                    If File.Exists(filePath) Then File.Delete(filePath)
                                     SHOW_ERROR(errMsg)
                                 End If
                             End If
@@ -176,9 +176,9 @@ Public Class frmCreateCSV
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles the year box; Enter moves on to the revision.
+    ''' The year box: Enter moves on to the revision.
     ''' </summary>
-    Private Sub txtDok_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txTh.KeyPress
+    Private Sub txTh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txTh.KeyPress
         NUMBER_ONLY(e, False)
         If e.KeyChar = Chr(13) Then
             txRev.Focus()
