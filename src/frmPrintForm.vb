@@ -51,77 +51,77 @@ Public Class frmPrintForm
 
             ' Slots 0 to 9 line up with the grid columns in order: tick, form name, period,
             ' revision, id, ms1, ms2, bk1, bk2, form key.
-            Dim vRect(10) As String
-            Dim bukti_potong As String = ""
+            Dim rowValues(10) As String
+            Dim errMsg As String = ""
             dgSPT.Rows.Clear()
 
             While dbread.Read()
                 cntRow = cntRow + 1
 
-                vRect(0) = False
+                rowValues(0) = False
                 ' A single-month period shows the long month name. A range joins two short names,
                 ' for example months 1 and 3 of 2024 give "<short 1> - <short 3> - 2024".
                 If dbread!masa_bln1 = dbread!masa_bln2 Then
-                    vRect(2) = INT_TO_MONTH(dbread!masa_bln1.ToString, "long")
+                    rowValues(2) = INT_TO_MONTH(dbread!masa_bln1.ToString, "long")
                 Else
-                    vRect(2) = INT_TO_MONTH(dbread!masa_bln1.ToString, "short") & " - " & INT_TO_MONTH(dbread!masa_bln2.ToString, "short")
+                    rowValues(2) = INT_TO_MONTH(dbread!masa_bln1.ToString, "short") & " - " & INT_TO_MONTH(dbread!masa_bln2.ToString, "short")
                 End If
-                vRect(2) += " - " & dbread!masa_thn
-                vRect(3) = dbread!rev
-                vRect(4) = dbread!id
-                vRect(5) = dbread!masa_bln1
-                vRect(6) = dbread!masa_bln2
-                vRect(7) = ""
-                vRect(8) = ""
+                rowValues(2) += " - " & dbread!masa_thn
+                rowValues(3) = dbread!rev
+                rowValues(4) = dbread!id
+                rowValues(5) = dbread!masa_bln1
+                rowValues(6) = dbread!masa_bln2
+                rowValues(7) = ""
+                rowValues(8) = ""
 
-                bukti_potong = ""
+                errMsg = ""
 
-                ' vRect is reused for every row of this return. Only slots 1 and 9 change, so all
+                ' rowValues is reused for every row of this return. Only slots 1 and 9 change, so all
                 ' its rows share the same id, period and revision.
-                vRect(1) = "SPT Induk"
-                vRect(9) = "induk"
-                dgSPT.Rows.Add(vRect)
+                rowValues(1) = "SPT Induk"
+                rowValues(9) = "induk"
+                dgSPT.Rows.Add(rowValues)
 
-                vRect(1) = "Lampiran AB"
-                vRect(9) = "lamp_ab"
+                rowValues(1) = "Lampiran AB"
+                rowValues(9) = "lamp_ab"
 
-                dgSPT.Rows.Add(vRect)
+                dgSPT.Rows.Add(rowValues)
 
                 ' The main form and Lampiran AB are always listed. Each further attachment is
                 ' listed only when cekFaktur returns a count above zero for its code set.
-                If myFaktur.cekFaktur(bukti_potong, vRect(5), vRect(6), dbread!masa_thn, vRect(3), "PK", "4", "1", "0") > 0 Then
-                    vRect(1) = "Lampiran A1"
-                    vRect(9) = "A1"
+                If myFaktur.cekFaktur(errMsg, rowValues(5), rowValues(6), dbread!masa_thn, rowValues(3), "PK", "4", "1", "0") > 0 Then
+                    rowValues(1) = "Lampiran A1"
+                    rowValues(9) = "A1"
 
-                    dgSPT.Rows.Add(vRect)
+                    dgSPT.Rows.Add(rowValues)
                 End If
 
-                If myFaktur.cekFaktur(bukti_potong, vRect(5), vRect(6), dbread!masa_thn, vRect(3), "PK", "5", "1", "0") > 0 Then
-                    vRect(1) = "Lampiran A2"
-                    vRect(9) = "A2"
+                If myFaktur.cekFaktur(errMsg, rowValues(5), rowValues(6), dbread!masa_thn, rowValues(3), "PK", "5", "1", "0") > 0 Then
+                    rowValues(1) = "Lampiran A2"
+                    rowValues(9) = "A2"
 
-                    dgSPT.Rows.Add(vRect)
+                    dgSPT.Rows.Add(rowValues)
                 End If
 
-                If myFaktur.cekFaktur(bukti_potong, vRect(5), vRect(6), dbread!masa_thn, vRect(3), "PM", "1", "1", "0") > 0 Then
-                    vRect(1) = "Lampiran B1"
-                    vRect(9) = "B1"
+                If myFaktur.cekFaktur(errMsg, rowValues(5), rowValues(6), dbread!masa_thn, rowValues(3), "PM", "1", "1", "0") > 0 Then
+                    rowValues(1) = "Lampiran B1"
+                    rowValues(9) = "B1"
 
-                    dgSPT.Rows.Add(vRect)
+                    dgSPT.Rows.Add(rowValues)
                 End If
 
-                If myFaktur.cekFaktur(bukti_potong, vRect(5), vRect(6), dbread!masa_thn, vRect(3), "PM", "2", "1", "0") > 0 Then
-                    vRect(1) = "Lampiran B2"
-                    vRect(9) = "B2"
+                If myFaktur.cekFaktur(errMsg, rowValues(5), rowValues(6), dbread!masa_thn, rowValues(3), "PM", "2", "1", "0") > 0 Then
+                    rowValues(1) = "Lampiran B2"
+                    rowValues(9) = "B2"
 
-                    dgSPT.Rows.Add(vRect)
+                    dgSPT.Rows.Add(rowValues)
                 End If
 
-                If myFaktur.cekFaktur(bukti_potong, vRect(5), vRect(6), dbread!masa_thn, vRect(3), "PM", "3", "1", "0") > 0 Then
-                    vRect(1) = "Lampiran B3"
-                    vRect(9) = "B3"
+                If myFaktur.cekFaktur(errMsg, rowValues(5), rowValues(6), dbread!masa_thn, rowValues(3), "PM", "3", "1", "0") > 0 Then
+                    rowValues(1) = "Lampiran B3"
+                    rowValues(9) = "B3"
 
-                    dgSPT.Rows.Add(vRect)
+                    dgSPT.Rows.Add(rowValues)
                 End If
             End While
 
