@@ -1,6 +1,6 @@
 Public Class frmListPartner
 
-    Dim idFktrEdit As String
+    Dim npwpEdit As String
     Dim isTinEdit As String
 
     Private Sub btKeluar_Click(sender As Object, e As EventArgs) Handles btKeluar.Click
@@ -121,11 +121,10 @@ Public Class frmListPartner
         Try
 
             Dim numCheck As Integer = 0
-            Dim isFirst As String = ""
             For i As Integer = 0 To dgLoad.Rows.Count - 1
                 If dgLoad.Rows(i).Cells(0).Value Then
                     numCheck += 1
-                    idFktrEdit = dgLoad.Rows(i).Cells(2).Value
+                    npwpEdit = dgLoad.Rows(i).Cells(2).Value
                     isTinEdit = dgLoad.Rows(i).Cells(7).Value
                     If numCheck > 1 Then
                         Exit For
@@ -139,7 +138,7 @@ Public Class frmListPartner
                     btHapus.Enabled = False
 
                     ' "-1" marks that no single row is selected for editing.
-                    idFktrEdit = "-1"
+                    npwpEdit = "-1"
                     isTinEdit = "-1"
                 Case 1
                     btUbah.Enabled = True
@@ -148,7 +147,7 @@ Public Class frmListPartner
                     btUbah.Enabled = False
                     btHapus.Enabled = True
 
-                    idFktrEdit = "-1"
+                    npwpEdit = "-1"
                     isTinEdit = "-1"
             End Select
 
@@ -165,9 +164,9 @@ Public Class frmListPartner
         ' Matches the add dialog: False with the key in the second argument for a taxpayer, True
         ' with it in the third for a foreign tourist.
         If isTinEdit = "0" Then
-            frm.ShowDialog(False, idFktrEdit, "", True)
+            frm.ShowDialog(False, npwpEdit, "", True)
         Else
-            frm.ShowDialog(True, "", idFktrEdit, True)
+            frm.ShowDialog(True, "", npwpEdit, True)
         End If
         If Not frm Is Nothing Then
             frm.Dispose()
@@ -179,7 +178,7 @@ Public Class frmListPartner
 
         If MessageBox.Show("Anda yakin ?", "Konfirmasi Hapus", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
             Dim jum As Integer = 0
-            Dim idFaktur As String
+            Dim npwpPartner As String
 
             Try
                 Dim cmdDel As New OleDb.OleDbCommand
@@ -191,10 +190,10 @@ Public Class frmListPartner
                             ' The grid shows a taxpayer NPWP with dots and dashes, so only a flag
                             ' of "1" keeps the number as shown, and anything else has those marks
                             ' stripped to match the stored key.
-                            idFaktur = IIf(dgLoad.Rows(i).Cells(7).Value = "1", dgLoad.Rows(i).Cells(2).Value, Replace(Replace(dgLoad.Rows(i).Cells(2).Value, ".", ""), "-", ""))
+                            npwpPartner = IIf(dgLoad.Rows(i).Cells(7).Value = "1", dgLoad.Rows(i).Cells(2).Value, Replace(Replace(dgLoad.Rows(i).Cells(2).Value, ".", ""), "-", ""))
                             .CommandText = "DELETE FROM ref_partner WHERE npwp_partner = ?"
                             .Parameters.Clear()
-                            .Parameters.AddWithValue("@npwp_partner", idFaktur)
+                            .Parameters.AddWithValue("@npwp_partner", npwpPartner)
                             ' Counts the rows the database reports as deleted, not the rows
                             ' ticked. If one delete fails, the earlier deletes stay done and the
                             ' list is not reloaded.
