@@ -1,6 +1,5 @@
 Public Class frmListJatahFaktur
-    Dim idUserEdit As String
-    Dim jumRole As Integer = 9
+    Dim nomorEdit As String
 
     Private Sub btKeluar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btKeluar.Click
         Me.Close()
@@ -18,7 +17,6 @@ Public Class frmListJatahFaktur
 
             Dim objNSFP As New faktur
             Dim dtb As New DataTable
-            Dim filter As String = Nothing
             dtb = objNSFP.getListJatah("")
 
             ReDim rowArr(4)
@@ -61,14 +59,13 @@ Public Class frmListJatahFaktur
 
     Private Sub btnEditDeleteEnable()
         Dim iCountCheck As Integer = 0
-        Dim iIdUserEdit As String = ""
         Try
             btUbah.Enabled = False
             btHapus.Enabled = False
             For i As Integer = 0 To dgLoad.Rows.Count - 1
                 If dgLoad.Rows(i).Cells(0).Value Then
                     iCountCheck += 1
-                    idUserEdit = dgLoad.Rows(i).Cells(1).Value
+                    nomorEdit = dgLoad.Rows(i).Cells(1).Value
                     ' Two ticks already decide the button state, so there is no need to count
                     ' further.
                     If iCountCheck > 1 Then
@@ -78,20 +75,20 @@ Public Class frmListJatahFaktur
             Next
 
             ' Exactly one tick allows edit and delete. More than one allows only delete.
-            ' idUserEdit keeps a letter number only when exactly one row is ticked, and "-1"
+            ' nomorEdit keeps a letter number only when exactly one row is ticked, and "-1"
             ' otherwise.
             Select Case iCountCheck
                 Case 0
                     btUbah.Enabled = False
                     btHapus.Enabled = False
-                    idUserEdit = "-1"
+                    nomorEdit = "-1"
                 Case 1
                     btUbah.Enabled = True
                     btHapus.Enabled = True
                 Case Else
                     btUbah.Enabled = False
                     btHapus.Enabled = True
-                    idUserEdit = "-1"
+                    nomorEdit = "-1"
             End Select
 
         Catch ex As Exception
@@ -103,7 +100,7 @@ Public Class frmListJatahFaktur
     Private Sub btUbah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btUbah.Click
         Dim fInputJatah As New frmInputJatah
 
-        fInputJatah.ShowDialog(True, idUserEdit)
+        fInputJatah.ShowDialog(True, nomorEdit)
         fInputJatah.Dispose()
         fInputJatah = Nothing
 
