@@ -27,8 +27,8 @@ Public Class frmPickWP
         Try
             ' opt is appended right after the flag filter, so it must be empty or start with "
             ' AND".
-            Dim myTable As String = "SELECT npwp_partner, nama_wp_partner FROM ref_partner WHERE npwp_or_tin = " & IIf(isInputTin, "1", "0") & opt & " ORDER BY nama_wp_partner"
-            Using command As New OleDbCommand(myTable, V_CONN)
+            Dim sql As String = "SELECT npwp_partner, nama_wp_partner FROM ref_partner WHERE npwp_or_tin = " & IIf(isInputTin, "1", "0") & opt & " ORDER BY nama_wp_partner"
+            Using command As New OleDbCommand(sql, V_CONN)
             Using reader As OleDbDataReader = command.ExecuteReader()
             dgWP.Rows.Clear()
             Do While reader.Read()

@@ -43,15 +43,15 @@ Public Class frmRefVAT
 
     Private Sub btCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCreate.Click
         Try
-            Dim OleDb As New OleDbCommand
-            OleDb.Connection = V_CONN
+            Dim cmd As New OleDbCommand
+            cmd.Connection = V_CONN
             ' There is no WHERE clause, so every row of setting_tarif gets this value; an
             ' empty table updates nothing and reports failure.
             Dim sql As String = "UPDATE setting_tarif SET tarif_vat = ? "
-            OleDb.CommandText = sql
+            cmd.CommandText = sql
             ' OLE DB binds parameters by position, not by the "?" name.
-            OleDb.Parameters.AddWithValue("?", PENGHILANG_TITIK(txtTarif.Text))
-            If OleDb.ExecuteNonQuery > 0 Then
+            cmd.Parameters.AddWithValue("?", PENGHILANG_TITIK(txtTarif.Text))
+            If cmd.ExecuteNonQuery > 0 Then
                 onError("Data berhasil disimpan", "info")
                 ' The in-memory setting changes only after the database reports an updated
                 ' row, so a failed save keeps the old value.

@@ -14,19 +14,19 @@ Public Class frmSettingSPT
     Private Sub frmSettingSPT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Try
-                Dim extendText As String = My.Application.Info.DirectoryPath & "\icons\"
+                Dim iconPath As String = My.Application.Info.DirectoryPath & "\icons\"
                 Dim titleForm, textBtn As String
                 If isFormSetting Then
                     titleForm = "Setting SPT"
                     textBtn = "B&uka"
-                    extendText += "Properties.ico"
+                    iconPath += "Properties.ico"
                 Else
                     titleForm = "Hapus SPT"
                     textBtn = "H&apus"
-                    extendText += "Remove.ico"
+                    iconPath += "Remove.ico"
                 End If
 
-                Me.Icon = System.Drawing.Icon.ExtractAssociatedIcon(extendText)
+                Me.Icon = System.Drawing.Icon.ExtractAssociatedIcon(iconPath)
                 Me.Text = titleForm
                 Me.btnOpen.Text = textBtn
             Catch ex As Exception
@@ -94,7 +94,7 @@ Public Class frmSettingSPT
 
                 ' The order must match the grid columns: no, msPjk, thPjk, rev, id, ms1, ms2, bk1,
                 ' bk2. Open and delete read cells 2 to 8 by position.
-                tmpHead(0) = CInt(index)
+                tmpHead(0) = index
 
                 ' A one-month period shows the long month name. A range such as 1 to 3 shows two
                 ' short names joined by " - ".
