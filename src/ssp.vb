@@ -4,25 +4,24 @@ Public Class ssp
 
     Public Function duplicateSSP(ByRef errMsg As String, ByVal oldId As String, ByVal newId As String) As Boolean
         Try
-            Dim dsAset As New DataTable
-            Dim daAset As New OleDbDataAdapter("SELECT * FROM trx_ssp WHERE id_spt=" & oldId, V_CONN)
-            Dim dtAset As New DataTable
-            daAset.Fill(dtAset)
+            Dim daSSP As New OleDbDataAdapter("SELECT * FROM trx_ssp WHERE id_spt=" & oldId, V_CONN)
+            Dim dtSSP As New DataTable
+            daSSP.Fill(dtSSP)
             Dim cmd As New OleDbCommand
             cmd.Connection = V_CONN
             Dim sql As String
-            For i As Integer = 0 To dtAset.Rows.Count - 1
-                Dim rowAsets = dtAset.Rows(i)
+            For i As Integer = 0 To dtSSP.Rows.Count - 1
+                Dim rowSSP = dtSSP.Rows(i)
                 sql = "INSERT INTO trx_ssp (id_spt,jns_ssp,kdmap,kd_jns_byr,ntpn,jumbayar,tglsetor) VALUES (" & newId & ","
                 sql &= "?,?,?,?,?,?)"
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@jns_ssp", rowAsets("jns_ssp"))
-                cmd.Parameters.AddWithValue("@kdmap", rowAsets("kdmap"))
-                cmd.Parameters.AddWithValue("@kd_jns_byr", rowAsets("kd_jns_byr"))
-                cmd.Parameters.AddWithValue("@ntpn", rowAsets("ntpn"))
-                cmd.Parameters.AddWithValue("@jumbayar", rowAsets("jumbayar"))
-                cmd.Parameters.AddWithValue("@tglsetor", rowAsets("tglsetor"))
-                rowAsets = Nothing
+                cmd.Parameters.AddWithValue("@jns_ssp", rowSSP("jns_ssp"))
+                cmd.Parameters.AddWithValue("@kdmap", rowSSP("kdmap"))
+                cmd.Parameters.AddWithValue("@kd_jns_byr", rowSSP("kd_jns_byr"))
+                cmd.Parameters.AddWithValue("@ntpn", rowSSP("ntpn"))
+                cmd.Parameters.AddWithValue("@jumbayar", rowSSP("jumbayar"))
+                cmd.Parameters.AddWithValue("@tglsetor", rowSSP("tglsetor"))
+                rowSSP = Nothing
                 cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
             Next
