@@ -22,7 +22,7 @@ Public Class frmDaftarFaktur
         Me.Show()
     End Sub
 
-    Private Sub frmPk_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmDaftarFaktur_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         askNotPosting()
         Me.Dispose()
     End Sub
@@ -31,7 +31,7 @@ Public Class frmDaftarFaktur
     ''' filled before defaultValue selects index 0 in them, and the period is set before getFaktur
     ''' reads it.
     ''' </summary>
-    Private Sub frmPk_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmDaftarFaktur_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim errMsg As String = ""
 
         If jnsFktr = "PK" Then

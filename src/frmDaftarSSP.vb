@@ -34,7 +34,7 @@ Public Class frmDaftarSSP
     ''' <summary>
     ''' Fungsi yang dieksekusi sewaktu form ini dijalankan
     ''' </summary>
-    Private Sub frmInputSSP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDaftarSSP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim errMsg As String = ""
 
         ' If the header fails, the list is not loaded at all.

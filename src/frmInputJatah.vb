@@ -47,7 +47,7 @@ Public Class frmInputJatah
         Me.Close()
     End Sub
 
-    Private Sub frmTambahUserDetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmInputJatah_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If editMode Then
             nomor.ReadOnly = True
             Try

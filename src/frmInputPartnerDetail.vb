@@ -50,7 +50,7 @@ Public Class frmInputPartnerDetail
     ''' <summary>
     ''' The caller gets Yes only after a successful save and No for any other way of closing.
     ''' </summary>
-    Private Sub frmInputPartner_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmInputPartnerDetail_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If inputSukses Then
             DialogResult = Windows.Forms.DialogResult.Yes
         Else
@@ -151,7 +151,7 @@ Public Class frmInputPartnerDetail
         End Try
     End Sub
 
-    Private Sub frmInputPartner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmInputPartnerDetail_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The partner types must be loaded before the edit data, since setting SelectedIndex needs
         ' the list to be filled.
         getJnsWP()

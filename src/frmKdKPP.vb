@@ -13,7 +13,7 @@ Public Class frmKdKPP
         Return MyBase.ShowDialog()
     End Function
 
-    Private Sub frmPostingNull_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKdKPP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim npwp() As String = Split(npwpLama, "-")
             Dim kdKpp() As String = Split(npwp(1), ".")

@@ -8,7 +8,7 @@ Public Class frmListUser
         Me.Close()
     End Sub
 
-    Private Sub frmListPartner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmListUser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         ' Bounds 0 to jumRole give ten slots, and only 0 to 8 get a name. Column "r" & i takes
         ' role(i - 1).

@@ -4,7 +4,7 @@ Public Class frmRefFaktur
         Me.Close()
     End Sub
 
-    Private Sub frmPostingNull_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRefFaktur_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             chkNormal.Checked = True
             chkVAT.Checked = False
@@ -40,7 +40,7 @@ Public Class frmRefFaktur
         End Select
     End Sub
 
-    Private Sub txtTh_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNoSeri.KeyPress
+    Private Sub txtNoSeri_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNoSeri.KeyPress
         NUMBER_ONLY(e)
         If e.KeyChar = Chr(13) And txtNoSeri.Text.Trim <> "" Then btCreate.Focus()
     End Sub

@@ -4,7 +4,7 @@ Public Class frmRefPM
         Me.Close()
     End Sub
 
-    Private Sub frmPostingNull_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRefPM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             txtTarif.Text = V_MS_PM
         Catch ex As Exception
@@ -25,7 +25,7 @@ Public Class frmRefPM
         End Select
     End Sub
 
-    Private Sub txtTh_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTarif.KeyPress
+    Private Sub txtTarif_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTarif.KeyPress
         NUMBER_ONLY(e)
         If e.KeyChar = Chr(13) And txtTarif.Text.Trim <> "" Then btCreate.Focus()
     End Sub
@@ -59,7 +59,7 @@ Public Class frmRefPM
         End Try
     End Sub
 
-    Private Sub txtNoSeri_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTarif.Leave
+    Private Sub txtTarif_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTarif.Leave
         txtTarif.Text = FORMAT_RUPIAH(txtTarif.Text)
     End Sub
 End Class

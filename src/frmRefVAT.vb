@@ -5,7 +5,7 @@ Public Class frmRefVAT
         Me.Close()
     End Sub
 
-    Private Sub frmPostingNull_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRefVAT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             getTarifVAT()
 
@@ -35,7 +35,7 @@ Public Class frmRefVAT
         End Select
     End Sub
 
-    Private Sub txtTh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTarif.KeyPress
+    Private Sub txtTarif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTarif.KeyPress
         NUMBER_ONLY(e, False)
         ' Enter only moves focus to the save button; it does not save.
         If (e.KeyChar = ChrW(Keys.Enter) And (txtTarif.Text.Trim() <> "")) Then btCreate.Focus()
@@ -69,7 +69,7 @@ Public Class frmRefVAT
 
     End Sub
 
-    Private Sub txtNoSeri_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTarif.Leave
+    Private Sub txtTarif_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTarif.Leave
         txtTarif.Text = FORMAT_RUPIAH(txtTarif.Text)
     End Sub
 

@@ -44,7 +44,7 @@ Public Class frmReportContainerCry
         MyBase.Show()
     End Sub
 
-    Private Sub frmReportContainer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportContainerCry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim errMsg As String = ""
 

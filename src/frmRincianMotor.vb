@@ -6,13 +6,13 @@ Public Class frmRincianMotor
     ''' </summary>
     Dim idFktrEdit As String = "-1", fgLockedEdit As String = "-1"
     Public hasPosting As Boolean = True
-    Private Sub frmPk_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmRincianMotor_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The form disposes itself once closed, so an instance cannot be shown again.
         Me.Dispose()
     End Sub
 
 #Region "Load Process"
-    Private Sub frmPk_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRincianMotor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim errMsg As String = ""
         If Not getInfo(errMsg) Then
             onError(errMsg)

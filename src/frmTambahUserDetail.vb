@@ -67,7 +67,7 @@ Public Class frmTambahUserDetail
         Me.Close()
     End Sub
 
-    Private Sub pwdLama_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles usrName.KeyPress
+    Private Sub usrName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles usrName.KeyPress
         If e.KeyChar = Chr(13) Then
             pwdBaru.Focus()
             pwdBaru.SelectAll()
