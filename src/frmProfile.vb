@@ -35,7 +35,6 @@ Public Class frmProfile
     Private Function loadProfile() As Boolean
         Try
             Dim v_command As New OleDbCommand
-            Dim v_retval As Boolean
             v_command.Connection = V_CONN
             v_command.CommandText = "SELECT * FROM ref_profile"
             Dim v_datareader As OleDbDataReader = v_command.ExecuteReader()
@@ -77,8 +76,7 @@ Public Class frmProfile
             End If
 
             v_datareader.Close()
-            v_retval = True
-            Return v_retval
+            Return True
         Catch ex As Exception
             MessageBox.Show("DB command failed (load_profile). Message : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             INSERT_LOG_TRACE("DB command failed (load_profile). Message : " & ex.Message, "")
@@ -167,8 +165,7 @@ Public Class frmProfile
     End Sub
 
     Private Sub simpenDtPrf()
-        Dim v_valb As Boolean = valPrf()
-        If v_valb = True Then
+        If valPrf() Then
             savePrfToDb()
         Else
             Exit Sub
@@ -208,7 +205,7 @@ Public Class frmProfile
                 Return False
             End If
 
-            If npwp.Length <> 20 Or npwp.ToString.Trim = "" Or Not IsNumeric(Replace(Replace(npwp.Trim, ".", ""), "-", "")) Then
+            If npwp.Length <> 20 Or npwp.Trim = "" Or Not IsNumeric(Replace(Replace(npwp.Trim, ".", ""), "-", "")) Then
                 TabControl1.SelectedIndex = 0
                 MessageBox.Show("NPWP salah.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 txtNPWP.Focus()
@@ -220,7 +217,7 @@ Public Class frmProfile
         End If
 
         nmwp = txtNMWP.Text
-        If nmwp.ToString.Trim = "" Then
+        If nmwp.Trim = "" Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Kolom Nama WP belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtNMWP.Focus()
@@ -239,7 +236,7 @@ Public Class frmProfile
                 Return False
             End If
 
-            If nppkp.ToString.Trim = "" Or nppkp.Length <> 20 Or Not IsNumeric(Replace(Replace(nppkp.Trim, ".", ""), "-", "")) Then
+            If nppkp.Trim = "" Or nppkp.Length <> 20 Or Not IsNumeric(Replace(Replace(nppkp.Trim, ".", ""), "-", "")) Then
                 TabControl1.SelectedIndex = 0
                 MessageBox.Show("Nomor Pengukuhan Pengusaha Kena Pajak salah.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 txtNPKP.Focus()
@@ -251,7 +248,7 @@ Public Class frmProfile
         End If
 
         almt = txtAlamat.Text
-        If almt.ToString.Trim = "" Then
+        If almt.Trim = "" Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Kolom Alamat belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtAlamat.Focus()
@@ -261,7 +258,7 @@ Public Class frmProfile
         almt = Nothing
 
         telp = txtTelp.Text
-        If telp.ToString.Trim = "" Then
+        If telp.Trim = "" Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Kolom Telepon belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtTelp.Focus()
@@ -271,7 +268,7 @@ Public Class frmProfile
         telp = Nothing
 
         kot = txtKota.Text
-        If kot.ToString.Trim = "" Then
+        If kot.Trim = "" Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Kolom Kota belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtKota.Focus()
@@ -281,7 +278,7 @@ Public Class frmProfile
         kot = Nothing
 
         usaha = txtUsaha.Text
-        If usaha.ToString.Trim = "" Then
+        If usaha.Trim = "" Then
             MessageBox.Show("Kolom Usaha belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             TabControl1.SelectedIndex = 0
             txtUsaha.Focus()
@@ -291,7 +288,7 @@ Public Class frmProfile
         usaha = Nothing
 
         klu = txtKLU.Text
-        If klu.ToString.Trim = "" Or Not IsNumeric(klu.Trim) Then
+        If klu.Trim = "" Or Not IsNumeric(klu.Trim) Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Kolom KLU belum diisi / harus angka.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtKLU.Focus()
@@ -301,7 +298,7 @@ Public Class frmProfile
         klu = Nothing
 
         ttd = txtNmTTD.Text
-        If ttd.ToString.Trim = "" Then
+        If ttd.Trim = "" Then
             MessageBox.Show("Kolom Nama Penanda Tangan  belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             TabControl1.SelectedIndex = 1
             txtNmTTD.Focus()
@@ -311,7 +308,7 @@ Public Class frmProfile
         ttd = Nothing
 
         ttd = txtJabTTD.Text
-        If ttd.ToString.Trim = "" Then
+        If ttd.Trim = "" Then
             MessageBox.Show("Kolom Jabatan Penanda Tangan belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             TabControl1.SelectedIndex = 1
             txtJabTTD.Focus()
@@ -321,13 +318,13 @@ Public Class frmProfile
         ttd = Nothing
 
         th1 = txtTh1.Text
-        If th1.ToString.Trim = "" Then
+        If th1.Trim = "" Then
             MessageBox.Show("Kolom Tahun Buku 1 belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             TabControl1.SelectedIndex = 0
             txtTh1.Focus()
             txtTh1.SelectAll()
             Return False
-        ElseIf Not (Double.Parse(th1.ToString.Trim) > 0 And Double.Parse(th1.ToString.Trim) < 13) Then
+        ElseIf Not (Double.Parse(th1.Trim) > 0 And Double.Parse(th1.Trim) < 13) Then
             MessageBox.Show("Kolom Tahun Buku 1 Harus Diisi 1 s.d. 12.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             TabControl1.SelectedIndex = 0
             txtTh1.Focus()
@@ -337,13 +334,13 @@ Public Class frmProfile
         th1 = Nothing
 
         th2 = txtTh2.Text
-        If th2.ToString.Trim = "" Then
+        If th2.Trim = "" Then
             MessageBox.Show("Kolom Tahun Buku 2 belum diisi.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             TabControl1.SelectedIndex = 0
             txtTh2.Focus()
             txtTh2.SelectAll()
             Return False
-        ElseIf Not (Double.Parse(th2.ToString.Trim) > 0 And Double.Parse(th2.ToString.Trim) < 13) Then
+        ElseIf Not (Double.Parse(th2.Trim) > 0 And Double.Parse(th2.Trim) < 13) Then
             MessageBox.Show("Kolom Tahun Buku 2 Harus Diisi 1 s.d. 12.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             TabControl1.SelectedIndex = 0
             txtTh2.Focus()
@@ -359,15 +356,15 @@ Public Class frmProfile
         Dim v_command As OleDbCommand
         Dim v_str_sSql As String = ""
         Dim v_recAffectedrow As Integer
-        Dim v_param1 As Integer
+        Dim wajibPPnBM As Integer
         Dim v_retval As Boolean
         Dim v_errmessage As String
         Dim v_user As String = ""
 
         If chkPPnBM.Checked = True Then
-            v_param1 = 1
+            wajibPPnBM = 1
         Else
-            v_param1 = 0
+            wajibPPnBM = 0
         End If
 
         ' The stored flagfaktur is this index, so an empty selection is saved as Auto (0).
@@ -407,7 +404,7 @@ Public Class frmProfile
                 v_command.Parameters.AddWithValue("?", txtFax.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtJabTTD.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtJabKuasa.Text.Trim)
-                v_command.Parameters.AddWithValue("?", v_param1)
+                v_command.Parameters.AddWithValue("?", wajibPPnBM)
                 v_command.Parameters.AddWithValue("?", Double.Parse(txtTh1.Text.Trim))
                 v_command.Parameters.AddWithValue("?", Double.Parse(txtTh2.Text.Trim))
                 v_command.Parameters.AddWithValue("?", txtPenomoran.SelectedIndex)
@@ -448,7 +445,7 @@ Public Class frmProfile
                 v_command.Parameters.AddWithValue("?", txtFax.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtJabTTD.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtJabKuasa.Text.Trim)
-                v_command.Parameters.AddWithValue("?", v_param1)
+                v_command.Parameters.AddWithValue("?", wajibPPnBM)
                 v_command.Parameters.AddWithValue("?", Double.Parse(txtTh1.Text.Trim))
                 v_command.Parameters.AddWithValue("?", Double.Parse(txtTh2.Text.Trim))
                 v_command.Parameters.AddWithValue("?", txtPenomoran.SelectedIndex)
