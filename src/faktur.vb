@@ -793,10 +793,10 @@ Public Class faktur
         End Try
     End Sub
 
-    Public Function duplicateFaktur(ByRef errMsg As String, ByVal temp_id As String) As Boolean
+    Public Function duplicateFaktur(ByRef errMsg As String, ByVal idSpt As String) As Boolean
         Dim c As OleDbCommand
         Dim da As OleDbDataAdapter
-        Dim temp_DT As New DataTable
+        Dim dtHeaderSpt As New DataTable
         Dim faktur_DT As New DataTable
         Dim faktur_Old As New DataTable
 
@@ -807,14 +807,14 @@ Public Class faktur
 
         Dim i As Integer
         Try
-            da = New OleDbDataAdapter("SELECT * FROM trx_header_spt WHERE id=" & temp_id, V_CONN)
-            da.Fill(temp_DT)
-            If temp_DT.Rows.Count > 0 Then
+            da = New OleDbDataAdapter("SELECT * FROM trx_header_spt WHERE id=" & idSpt, V_CONN)
+            da.Fill(dtHeaderSpt)
+            If dtHeaderSpt.Rows.Count > 0 Then
                 da.SelectCommand.CommandText = "SELECT * FROM trx_bukti_potong WHERE masa_bln1=" & _
-                                                temp_DT.Rows(0).Item("masa_bln1") & " AND masa_bln2=" & _
-                                                temp_DT.Rows(0).Item("masa_bln2") & " AND masa_thn=" & _
-                                                temp_DT.Rows(0).Item("masa_thn") & " AND rev=" & _
-                                                temp_DT.Rows(0).Item("rev") & " ORDER BY id"
+                                                dtHeaderSpt.Rows(0).Item("masa_bln1") & " AND masa_bln2=" & _
+                                                dtHeaderSpt.Rows(0).Item("masa_bln2") & " AND masa_thn=" & _
+                                                dtHeaderSpt.Rows(0).Item("masa_thn") & " AND rev=" & _
+                                                dtHeaderSpt.Rows(0).Item("rev") & " ORDER BY id"
 
                 faktur_Old = New DataTable
                 faktur_DT = New DataTable
@@ -877,10 +877,10 @@ Public Class faktur
                     c.ExecuteNonQuery()
                 Next
                 c.Parameters.Clear()
-                c.CommandText = "UPDATE trx_bukti_potong SET fg_locked = 1 WHERE masa_bln1=" & temp_DT.Rows(0).Item("masa_bln1") & " AND masa_bln2=" & temp_DT.Rows(0).Item("masa_bln2") & " AND masa_thn=" & temp_DT.Rows(0).Item("masa_thn") & " AND rev<=" & temp_DT.Rows(0).Item("rev")
+                c.CommandText = "UPDATE trx_bukti_potong SET fg_locked = 1 WHERE masa_bln1=" & dtHeaderSpt.Rows(0).Item("masa_bln1") & " AND masa_bln2=" & dtHeaderSpt.Rows(0).Item("masa_bln2") & " AND masa_thn=" & dtHeaderSpt.Rows(0).Item("masa_thn") & " AND rev<=" & dtHeaderSpt.Rows(0).Item("rev")
                 c.ExecuteNonQuery()
 
-                Dim row As DataRow = temp_DT.Rows(0)
+                Dim row As DataRow = dtHeaderSpt.Rows(0)
                 errMsg = row.Item("masa_bln1") & "," & row.Item("masa_bln2") & "," & row.Item("masa_thn") & ",th_bk1,th_bk2," & row.Item("rev")
                 row = Nothing
 

@@ -429,11 +429,11 @@ Public Class frmDaftarFaktur
                                 MessageBoxDefaultButton.Button1)
                 Exit Sub
             Else
-                Dim days() As String = Split(txtFTglDok.Text.Trim, "/")
+                Dim arrTgl() As String = Split(txtFTglDok.Text.Trim, "/")
 
                 ' The date is typed day first and is written month first into the #...# literal.
                 ' For example, 25/03/2012 becomes #03/25/2012#.
-                str = str + " AND tr.tgl_dok = #" + days(1) + "/" + days(0) + "/" + days(2) + "#"
+                str = str + " AND tr.tgl_dok = #" + arrTgl(1) + "/" + arrTgl(0) + "/" + arrTgl(2) + "#"
             End If
         End If
         If txtFNPWP.Text.Trim <> "" Then
