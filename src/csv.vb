@@ -275,10 +275,10 @@ Public Class csv : Implements IDisposable
             End With
 
             ad.SelectCommand.CommandText = "SELECT * FROM trx_induk_lamp WHERE id_spt = " & id
-            Dim dtHeaderInduk As New DataTable
-            ad.Fill(dtHeaderInduk)
+            Dim dtIndukLamp As New DataTable
+            ad.Fill(dtIndukLamp)
 
-            With dtHeaderInduk.Rows(0)
+            With dtIndukLamp.Rows(0)
                 ' Each opsi field holds comma-separated text, and only the first item is written.
                 ' opsi7 and opsi8 write two items, so they must hold at least two.
                 arr = Split(.Item("opsi1"), ",")
@@ -345,10 +345,10 @@ Public Class csv : Implements IDisposable
             ' The query passed to the constructor is replaced before Fill, so only trx_l1111ab is
             ' read.
             ad.SelectCommand.CommandText = "SELECT * FROM trx_l1111ab WHERE id_spt = " & id
-            Dim dtProfile As New DataTable
-            ad.Fill(dtProfile)
+            Dim dtAB As New DataTable
+            ad.Fill(dtAB)
 
-            With dtProfile.Rows(0)
+            With dtAB.Rows(0)
                 generateCSVAB = beginLine & "131;D-1111-AB;"
                 ' Columns 1 to 31 are written by position, followed by named columns. iiibtgl2 is
                 ' left empty when iiib2 is "0".
