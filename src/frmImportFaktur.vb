@@ -69,13 +69,13 @@ Public Class frmImportFaktur
         If dgLoad.Rows.Count = 0 Then
             Return Windows.Forms.DialogResult.No
         End If
-        Dim msTh_bk1 As String = dgLoad.Rows(0).Cells(18).Value
+        Dim masaPajak As String = dgLoad.Rows(0).Cells(18).Value
         Dim thPjk1 As String = dgLoad.Rows(0).Cells(19).Value
         tahunBuku = dgLoad.Rows(0).Cells(21).Value
 
         Dim f1111 As New frmPosting
         ' Each 2-digit month becomes a zero-based index. For example, "0303" gives 2 and 2.
-        result = f1111.ShowDialog(msTh_bk1.Substring(0, 2) - 1, msTh_bk1.Substring(2, 2) - 1, thPjk1, tahunBuku)
+        result = f1111.ShowDialog(masaPajak.Substring(0, 2) - 1, masaPajak.Substring(2, 2) - 1, thPjk1, tahunBuku)
         f1111.Dispose()
         f1111 = Nothing
         Return result
@@ -89,7 +89,7 @@ Public Class frmImportFaktur
         Else
             Dim open_file As OpenFileDialog
             Dim LocFile As String = ""
-            Dim LocFileTemp As String = ""
+            Dim namaFile As String = ""
 
             Dim fi As IO.FileInfo
 
@@ -104,7 +104,7 @@ Public Class frmImportFaktur
 
                     LocFile = open_file.FileName
                     fi = New IO.FileInfo(LocFile)
-                    LocFileTemp = fi.Name
+                    namaFile = fi.Name
                 End If
                 ' If the dialog is cancelled, LocFile stays empty, which clears the shown path and
                 ' skips the load.
@@ -125,7 +125,7 @@ Public Class frmImportFaktur
                     Else
                         ' The file name is stored only after a clean load. It prefixes the import
                         ' log names.
-                        fileNameImport = LocFileTemp
+                        fileNameImport = namaFile
                     End If
                 End If
 
@@ -334,7 +334,7 @@ Public Class frmImportFaktur
         Dim cekBarisDokPrnh As String
         Dim namaTabel As String
         Dim ntpk As String
-        Dim sPksplSplit() As String
+        Dim noDokParts() As String
 
         Try
             Dim arrData(3) As String
@@ -386,13 +386,13 @@ Public Class frmImportFaktur
                             ' The document number must contain at least two dots. The ntpk is
                             ' parts 2 and 3 rejoined, so "010.000-13.00000001" gives
                             ' "000-13.00000001", or "06000-13.00000001" with the prefix.
-                            sPksplSplit = Split(ADD_QUOTE_ON_SQL(valueLoadCSV.Cells(13).Value), ".")
+                            noDokParts = Split(ADD_QUOTE_ON_SQL(valueLoadCSV.Cells(13).Value), ".")
 
                             ntpk = ""
                             If prefixNtpk <> "-1" Then
                                 ntpk &= prefixNtpk
                             End If
-                            ntpk &= sPksplSplit(1) & "." & sPksplSplit(2)
+                            ntpk &= noDokParts(1) & "." & noDokParts(2)
                         Else
                             namaTabel = "NFPS"
                             ntpk = ""
@@ -476,7 +476,7 @@ Public Class frmImportFaktur
         Dim idBaris As String
         Dim namaTabel As String
         Dim ntpk As String
-        Dim sPksplSplit() As String
+        Dim noDokParts() As String
 
         Try
             Dim arrData(3) As String
@@ -557,12 +557,12 @@ Public Class frmImportFaktur
                                 (valueLoadCSV.Cells(7).Value = "4" And valueLoadCSV.Cells(12).Value = "0") Or _
                                 (valueLoadCSV.Cells(7).Value = "5" And valueLoadCSV.Cells(12).Value = "0")), True, False) Then
                                 namaTabel = "FPS"
-                                sPksplSplit = Split(ADD_QUOTE_ON_SQL(valueLoadCSV.Cells(13).Value), ".")
+                                noDokParts = Split(ADD_QUOTE_ON_SQL(valueLoadCSV.Cells(13).Value), ".")
 
                                 ntpk = ""
                                 ' Unlike the replacement import, this path never adds the "06"
                                 ' prefix.
-                                ntpk &= sPksplSplit(1) & "." & sPksplSplit(2)
+                                ntpk &= noDokParts(1) & "." & noDokParts(2)
                             Else
                                 namaTabel = "NFPS"
                                 ntpk = ""

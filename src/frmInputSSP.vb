@@ -343,7 +343,7 @@ Public Class frmInputSSP
     ''' </summary>
     Private Sub valJnsStor()
         Dim existKode As Boolean = False
-        Dim kodeSTR As Integer
+        Dim idxKode As Integer
 
         Try
             btnSimpan.Enabled = True
@@ -352,7 +352,7 @@ Public Class frmInputSSP
 
                 If kodeNama(0) = txtJnsStor.Text Then
                     existKode = True
-                    kodeSTR = i
+                    idxKode = i
                     Exit For
                 End If
             Next
@@ -368,10 +368,10 @@ Public Class frmInputSSP
                 ' Setting SelectedIndex to the value it already has raises no
                 ' SelectedIndexChanged, so the handler is called directly to refill txtJnsStor and
                 ' txtUraian from the matched item.
-                If cbJnsStor.SelectedIndex = kodeSTR Then
+                If cbJnsStor.SelectedIndex = idxKode Then
                     cbJnsStor_SelectedIndexChanged(cbJnsStor, EventArgs.Empty)
                 Else
-                    cbJnsStor.SelectedIndex = kodeSTR
+                    cbJnsStor.SelectedIndex = idxKode
                 End If
             End If
 
@@ -475,7 +475,7 @@ Public Class frmInputSSP
             ' The amount is put into the SQL unquoted, so after PENGHILANG_TITIK only a string of
             ' ASCII digits is accepted; a sign, decimal part or leftover separator is rejected
             ' here.
-            Dim jumByr As String = CStr(PENGHILANG_TITIK(txtJumByr.Text)).Trim
+            Dim jumByr As String = PENGHILANG_TITIK(txtJumByr.Text).Trim
             If Not isDigits(jumByr) Then
                 onError("Jumlah Bayar salah.", "warn")
                 txtJumByr.Focus()
