@@ -145,7 +145,7 @@ Public Class frmDaftarSSP
             Dim row(9) As String
 
             Do While dr.Read
-                row(0) = CBool(False)
+                row(0) = False
                 row(1) = CStr(dr("tglsetor"))
                 ' The period text comes from the header fields, so getHeader has to run before the
                 ' first load.

@@ -87,8 +87,6 @@ Partial Public Class frmInputPk
                     txtNamaWP.Text = dr("nama")
                     noDokAwal = dr("no_dok")
                     Dim sp(), tmpDok2() As String
-                    Dim tmp As String
-                    tmp = ""
                     ' This is the same document test isFaktur uses. Such numbers are split as
                     ' "A.B-C.D", so "010.123-45.67890123" fills "010", "123", "45" and "67890123".
                     ' A number without "-" or "." throws here, and the outer Catch logs it.
