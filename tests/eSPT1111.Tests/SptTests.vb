@@ -56,6 +56,34 @@ Public Class SptTests
     End Sub
 
     <Fact>
+    Public Sub BukaOpensTheSptButNotACorrectionThatExists()
+        Dim id As String = TestDb.PostMarch()
+        Dim f As frmConfirmOpen = Nothing, correction As Boolean
+        ' The choice is made and Buka clicked once the dialog shows.
+        Dim buka As New Timer With {.Interval = 50}
+        AddHandler buka.Tick, Sub()
+                                  If f Is Nothing OrElse Not f.Visible Then Return
+                                  f.rb2.Checked = correction
+                                  f.btKonfirmBuka.PerformClick()
+                              End Sub
+        buka.Start()
+        V_ID_SPT_OPEN = ""
+        f = New frmConfirmOpen
+        Assert.Equal(DialogResult.Yes, f.ShowDialog(id, "3", "3", "2013", "0", "1", "12"))
+        Assert.Equal(id, V_ID_SPT_OPEN)
+
+        TestDb.Exec("INSERT INTO trx_header_spt (masa_bln1, masa_bln2, masa_thn, rev) VALUES (3, 3, 2013, 1)")
+        V_ID_SPT_OPEN = ""
+        correction = True
+        f = New frmConfirmOpen
+        Dim res As DialogResult
+        Assert.Equal({"Perhatian: SPT Pembetulan sudah pernah ada."}, Dialogs.Answer(Sub() res = f.ShowDialog(id, "3", "3", "2013", "0", "1", "12")))
+        buka.Stop()
+        Assert.NotEqual(DialogResult.Yes, res)
+        Assert.Equal("", V_ID_SPT_OPEN)
+    End Sub
+
+    <Fact>
     Public Sub HapusSptDeletesTheSptAndOnRequestItsInvoices()
         Dim id As String = TestDb.PostMarch()
         Dim s As New spt, res As String = ""
