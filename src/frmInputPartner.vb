@@ -145,6 +145,7 @@ Public Class frmInputPartner
                 onError("Missing data on DB (get_jns_wp).", "err")
 
             End If
+            rstTmp.Close()
 
         Catch ex As Exception
             onError("Failed (get_jns_wp). Message : " & ex.Message, "err")
@@ -188,6 +189,7 @@ Public Class frmInputPartner
                     onError("Missing data on DB (get_jns_wp).", "err")
 
                 End If
+                rstTmp.Close()
 
             Catch ex As Exception
                 onError("Failed (get_jns_wp). Message : " & ex.Message, "err")

@@ -204,9 +204,11 @@ Public Class frmInputPm
                 While reader.Read
                     cbJnsTrans.Items.Add(reader.Item("id_transaksi") & " - " & Replace(reader.Item("nm_transaksi"), "Yang Tidak Dapat", "Yang Tidak"))
                 End While
+                reader.Close()
 
                 cbJnsTrans.SelectedIndex = 1
             Else
+                reader.Close()
                 onError("Missing data on DB (get_trans).", "err")
             End If
 
@@ -645,10 +647,12 @@ Public Class frmInputPm
                 While reader.Read
                     cbDokC.Items.Add(reader.Item("id") & " - " & reader.Item("nm_dok"))
                 End While
+                reader.Close()
 
                 cbDokC.SelectedIndex = 0
 
             Else
+                reader.Close()
                 onError("Missing data on DB (get_docs_change).", "err")
             End If
 
