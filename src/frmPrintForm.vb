@@ -179,7 +179,7 @@ Public Class frmPrintForm
     End Sub
 
     Private Sub dgSPT_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgSPT.CellClick
-        If dgSPT.CurrentRow Is Nothing Then Exit Sub
+        If dgSPT.CurrentRow Is Nothing OrElse e.RowIndex < 0 Then Exit Sub
 
         dgSPT.Rows(dgSPT.CurrentRow.Index).Selected = True
 

@@ -244,6 +244,7 @@ Public Class frmSettingSPT
     Private Sub dgSPT_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgSPT.CellClick
         ' The whole row is highlighted so the selection matches the row that Buka or Hapus acts
         ' on.
+        If Me.dgSPT.CurrentRow Is Nothing Then Exit Sub
         Me.dgSPT.Rows(Me.dgSPT.CurrentRow.Index).Selected = True
     End Sub
 
