@@ -25,7 +25,7 @@ Public Class frmInputJatah
             ElseIf noSeri1.Text.Trim = "-  ." Or noSeri2.Text.Trim = "-  ." Then
                 noSeri1.Text = "000-00.00000000"
                 noSeri2.Text = "000-00.00000000"
-            ElseIf CType(Replace(Replace(noSeri1.Text, "-", ""), ".", ""), Decimal) >= CType(Replace(Replace(noSeri2.Text, "-", ""), ".", ""), Decimal) Then
+            ElseIf CType(Replace(Replace(Replace(noSeri1.Text, "-", ""), ".", ""), ",", ""), Decimal) >= CType(Replace(Replace(Replace(noSeri2.Text, "-", ""), ".", ""), ",", ""), Decimal) Then
                 SHOW_INFO("Nomor Seri Awal Harus lebih rendah dari Nomor Seri Akhir")
                 noSeri1.Focus()
                 noSeri1.SelectAll()

@@ -67,7 +67,7 @@ Public Class frmInputPartner
             ' the culture's group separator, so stripping "." and "-" leaves exactly 15 characters
             ' only when that separator is ".". Any other separator, or an unfilled position, fails
             ' this length check.
-            Dim cNPWP As String = Replace(Replace(txtNPWP.Text, ".", ""), "-", "")
+            Dim cNPWP As String = Replace(Replace(Replace(txtNPWP.Text, ".", ""), ",", ""), "-", "")
             If cNPWP.Length <> 15 Then
                 onError("NPWP tidak valid.", "info")
                 txtNPWP.Focus()
@@ -109,7 +109,7 @@ Public Class frmInputPartner
 
             ' The key is built exactly as in the Load query, so both must stay in step. "1" marks
             ' a passport number and "0" a tax ID.
-            If obj.insertLawanTransaksi(If(isInputTin, txtTin.Text.Trim(), Replace(Replace(txtNPWP.Text.Trim(), ".", ""), "-", "").Trim()), txtNMWP.Text.Trim(), txtAlamat.Text.Trim(), "", "", If(isInputTin, "1", "0"), editMode, "KOSONG", False) Then
+            If obj.insertLawanTransaksi(If(isInputTin, txtTin.Text.Trim(), Replace(Replace(Replace(txtNPWP.Text.Trim(), ".", ""), ",", ""), "-", "").Trim()), txtNMWP.Text.Trim(), txtAlamat.Text.Trim(), "", "", If(isInputTin, "1", "0"), editMode, "KOSONG", False) Then
                 SHOW_INFO("Data berhasil disimpan.")
                 ' Set before Close so that FormClosed already sees the success.
                 inputSukses = True
@@ -171,7 +171,7 @@ Public Class frmInputPartner
                 cmd.Parameters.AddWithValue("@npwp_partner",
                     If(isInputTin,
                        txtTin.Text.Trim(),
-                       Replace(Replace(txtNPWP.Text.Trim(), ".", ""), "-", "").Trim()
+                       Replace(Replace(Replace(txtNPWP.Text.Trim(), ".", ""), ",", ""), "-", "").Trim()
                        ))
                 rstTmp = cmd.ExecuteReader()
 

@@ -69,7 +69,7 @@ Public Class frmInputPartnerDetail
             Dim co As New common
             ' The masks hold 9 + 6 digits, so after the "." and "-" separators are removed, a
             ' complete NPWP is exactly 15 characters.
-            Dim _npwp As String = Replace(Replace(txtNPWP1.Text + txtNPWP2.Text, ".", ""), "-", "")
+            Dim _npwp As String = Replace(Replace(Replace(txtNPWP1.Text + txtNPWP2.Text, ".", ""), ",", ""), "-", "")
             If _npwp.Length <> 15 Then
                 onError("NPWP tidak valid.", "info")
                 txtNPWP1.Focus() : txtNPWP1.SelectAll() : Return False
@@ -104,7 +104,7 @@ Public Class frmInputPartnerDetail
                                                    txtAlamat.Text.Trim(), txtKdPos.Text.Trim(), _
                                                    txtTelp.Text.Trim(), "1", editMode, txtTin.Text.Trim(), False)
             Else
-                Dim npwp As String = Replace(Replace(txtNPWP1.Text + txtNPWP2.Text, ".", ""), "-", "")
+                Dim npwp As String = Replace(Replace(Replace(txtNPWP1.Text + txtNPWP2.Text, ".", ""), ",", ""), "-", "")
                 ' The old NPWP is passed so that an edit can find the record under its earlier
                 ' key, even if the number was changed.
                 insDB = cp.insertLawanTransaksi(npwp, txtNMWP.Text.Trim(), _
@@ -164,7 +164,7 @@ Public Class frmInputPartnerDetail
                 Dim cmd As New OleDbCommand(q, V_CONN)
                 ' The lookup key is built from the boxes that ShowDialog filled, using the same
                 ' separator removal that is used when saving.
-                cmd.Parameters.AddWithValue("@npwp", IIf(isInputTin, txtTin.Text.Trim(), Replace(Replace(txtNPWP1.Text.Trim() + txtNPWP2.Text.Trim, ".", ""), "-", "").Trim()))
+                cmd.Parameters.AddWithValue("@npwp", IIf(isInputTin, txtTin.Text.Trim(), Replace(Replace(Replace(txtNPWP1.Text.Trim() + txtNPWP2.Text.Trim, ".", ""), ",", ""), "-", "").Trim()))
                 Using dr As OleDbDataReader = cmd.ExecuteReader
                 If dr.HasRows Then
                     Dim idx As Integer = -1

@@ -411,7 +411,7 @@ Partial Public Class frmInputPk
         txtNamaWP.ReadOnly = True
         ' Removing the mask's dots and dashes shows whether anything was typed. An empty mask
         ' clears the name without a lookup.
-        If Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", "").Trim = "" Then
+        If Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", "").Trim = "" Then
             txtNamaWP.Text = ""
         Else
             getNamaWPTrx()
@@ -431,7 +431,7 @@ Partial Public Class frmInputPk
     ''' after a save, looks up again.
     ''' </summary>
     Private Sub getNamaWPTrx()
-        Dim npwpNoTIN As String = IIf(chkTin.Checked, ADD_QUOTE_ON_SQL(txtTin.Text.Trim), Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", "").Trim)
+        Dim npwpNoTIN As String = IIf(chkTin.Checked, ADD_QUOTE_ON_SQL(txtTin.Text.Trim), Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", "").Trim)
 
         Try
             Dim objC As New common

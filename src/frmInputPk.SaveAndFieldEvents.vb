@@ -120,7 +120,7 @@ Partial Public Class frmInputPk
                     tin = txtTin.Text.Trim
                     isTin = "1"
                 Else
-                    tin = Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", "").Trim
+                    tin = Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", "").Trim
                     isTin = "0"
                 End If
 

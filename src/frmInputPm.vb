@@ -882,7 +882,7 @@ Public Class frmInputPm
     End Sub
 
     Private Sub txtNPWP_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNPWP.Leave
-        If Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", "").Trim = "" Then
+        If Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", "").Trim = "" Then
             If Not txtJnsTrans.Text = "1" Then
                 txtNamaWP.Text = ""
             End If
@@ -894,7 +894,7 @@ Public Class frmInputPm
 
     Private Sub getNamaWPTrx()
 
-        Dim nptn As String = Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", "").Trim
+        Dim nptn As String = Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", "").Trim
         Dim sql As String
 
         Try
@@ -1082,7 +1082,7 @@ Public Class frmInputPm
                     param(2) = lbThMasa.Text
                     param(3) = lbRev.Text
                     If txtDok.Text = "7" And txtDokC.Text = "1" And Double.Parse(lbRev.Text) > 0 _
-                       And Not fk.noDokPMExist(param, noDokC, True, Replace(Replace(txtNPWP.Text, ".", ""), "-", ""), True, txtJnsTrans.Text, True) Then
+                       And Not fk.noDokPMExist(param, noDokC, True, Replace(Replace(Replace(txtNPWP.Text, ".", ""), ",", ""), "-", ""), True, txtJnsTrans.Text, True) Then
                         If Double.Parse(dokC2.Text) >= 11 Then
                             SHOW_WARNING("Nomor Dokumen yang diganti tidak terdaftar.")
                             dokC0.Focus()
@@ -1095,7 +1095,7 @@ Public Class frmInputPm
                     If txtDok.Text = "4" And txtDokC.Text = "1" _
                        And Not fk.getValNR(errmsg, noDokC, "PM", txtJnsTrans.Text, _
                                            Double.Parse(PENGHILANG_TITIK(txtDPP.Text)), Double.Parse(PENGHILANG_TITIK(txtPPN.Text)), Double.Parse(PENGHILANG_TITIK(txtPPnBM.Text)), _
-                                           Replace(Replace(txtNPWP.Text, ".", ""), "-", ""), editMode, dppEdit, ppnEdit, ppnbmEdit) Then
+                                           Replace(Replace(Replace(txtNPWP.Text, ".", ""), ",", ""), "-", ""), editMode, dppEdit, ppnEdit, ppnbmEdit) Then
                         If Double.Parse(dokC2.Text) >= 11 Then
                             SHOW_WARNING(errmsg)
                             dokC0.Focus()
@@ -1111,7 +1111,7 @@ Public Class frmInputPm
             param(2) = lbThMasa.Text
             param(3) = lbRev.Text
 
-            If isFPS And fk.noDokPMExist(param, noDok, True, Replace(Replace(txtNPWP.Text, ".", ""), "-", ""), IIf(txtDok.Text = "7", True, False), txtJnsTrans.Text, editMode And (noDok = noDokAwal)) Then
+            If isFPS And fk.noDokPMExist(param, noDok, True, Replace(Replace(Replace(txtNPWP.Text, ".", ""), ",", ""), "-", ""), IIf(txtDok.Text = "7", True, False), txtJnsTrans.Text, editMode And (noDok = noDokAwal)) Then
                 SHOW_WARNING("Nomor Dokumen sudah pernah direkam pada masa " & INT_TO_MONTH(param(0), "short") & "-" & param(2) & " Pembetulan " & param(3) & ".")
                 txtDok3.Focus()
                 txtDok3.SelectAll()
@@ -1303,7 +1303,7 @@ Public Class frmInputPm
                 tin_wp = ""
                 isTIN = "1"
             Else
-                tin_wp = Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", "").Trim
+                tin_wp = Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", "").Trim
                 isTIN = "0"
             End If
 
@@ -1805,7 +1805,7 @@ Public Class frmInputPm
                 sql += " AND MID(no_dok,4,16) = " + "'." + docSearch(1) + "." + docSearch(2) + "' "
             End If
 
-            sql += " AND npwp='" + ADD_QUOTE_ON_SQL(Replace(Replace(txtNPWP.Text, ".", ""), "-", "")) + "'"
+            sql += " AND npwp='" + ADD_QUOTE_ON_SQL(Replace(Replace(Replace(txtNPWP.Text, ".", ""), ",", ""), "-", "")) + "'"
 
             If txtDok.Text = "7" Then
                 sql += " AND masa_bln1 = " & MONTH_TO_INT(lbBln1.Text, "short") & " AND masa_bln2 = " & MONTH_TO_INT(lbBln2.Text, "short") _

@@ -197,7 +197,7 @@ Public Class frmProfile
 
             ' Only the first 9 of the 15 digits go to cekNPWP. The full-length and digits-only
             ' test follows separately.
-            If Not func.cekNPWP(Mid((Replace(Replace(txtNPWP.Text, ".", ""), "-", "")), 1, 9), "", "") Then
+            If Not func.cekNPWP(Mid((Replace(Replace(Replace(txtNPWP.Text, ".", ""), ",", ""), "-", "")), 1, 9), "", "") Then
                 TabControl1.SelectedIndex = 0
                 MessageBox.Show("NPWP salah.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 txtNPWP.Focus()
@@ -228,7 +228,7 @@ Public Class frmProfile
 
         If txtNPKP.Enabled = True Then
             nppkp = txtNPKP.Text
-            If Not func.cekNPWP(Mid((Replace(Replace(txtNPKP.Text, ".", ""), "-", "")), 1, 9), "", "") Then
+            If Not func.cekNPWP(Mid((Replace(Replace(Replace(txtNPKP.Text, ".", ""), ",", ""), "-", "")), 1, 9), "", "") Then
                 TabControl1.SelectedIndex = 0
                 MessageBox.Show("Nomor Pengukuhan Pengusaha Kena Pajak salah.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 txtNPKP.Focus()
@@ -389,8 +389,8 @@ Public Class frmProfile
                                 & "?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
                 ' NPWP and NPKP are stored as 15 bare digits. Assigning them back to the masked
                 ' boxes at load puts the separators back.
-                v_command.Parameters.AddWithValue("?", Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", ""))
-                v_command.Parameters.AddWithValue("?", Replace(Replace(txtNPKP.Text.Trim, ".", ""), "-", ""))
+                v_command.Parameters.AddWithValue("?", Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", ""))
+                v_command.Parameters.AddWithValue("?", Replace(Replace(Replace(txtNPKP.Text.Trim, ".", ""), ",", ""), "-", ""))
                 v_command.Parameters.AddWithValue("?", txtNMWP.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtTglPengukuhan.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtAlamat.Text.Trim)
@@ -429,8 +429,8 @@ Public Class frmProfile
                                 & "jabpjspt = ?, flagppnbm = ?, th1 = ?, " _
                                 & "th2 = ?, flagfaktur = ?, user_update = ?, " _
                                 & "date_update = ?"
-                v_command.Parameters.AddWithValue("?", Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", ""))
-                v_command.Parameters.AddWithValue("?", Replace(Replace(txtNPKP.Text.Trim, ".", ""), "-", ""))
+                v_command.Parameters.AddWithValue("?", Replace(Replace(Replace(txtNPWP.Text.Trim, ".", ""), ",", ""), "-", ""))
+                v_command.Parameters.AddWithValue("?", Replace(Replace(Replace(txtNPKP.Text.Trim, ".", ""), ",", ""), "-", ""))
                 v_command.Parameters.AddWithValue("?", txtNMWP.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtTglPengukuhan.Text.Trim)
                 v_command.Parameters.AddWithValue("?", txtAlamat.Text.Trim)
