@@ -1214,8 +1214,8 @@ Public Class frmInputPm
                & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', " _
                & "'" & ADD_QUOTE_ON_SQL(getNoDok()).ToUpper & "', '" _
                & tglDok & "', " _
-               & dpp & ", " _
-               & ppn & ", " _
+               & dpp.ToString(Globalization.CultureInfo.InvariantCulture) & ", " _
+               & ppn.ToString(Globalization.CultureInfo.InvariantCulture) & ", " _
                & PENGHILANG_TITIK(txtPPnBM.Text) & ", '" _
                & ADD_QUOTE_ON_SQL(ket).ToUpper & "', " _
                & "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" _
