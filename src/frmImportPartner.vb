@@ -139,6 +139,7 @@ Public Class frmImportPartner
                 End Using
             End If
         Catch ex As Exception
+            btImport.Enabled = False
             SHOW_ERROR("Failed (load_file). Message : " + ex.Message)
             INSERT_LOG_TRACE("Failed (load_file). Message : " + ex.Message, "")
         End Try
