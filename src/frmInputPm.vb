@@ -1092,8 +1092,8 @@ Public Class frmInputPm
                     End If
                     idPengganti = param(4)
 
-                    If txtDok.Text = "4" And txtDokC.Text = "1" _
-                       And Not fk.getValNR(errmsg, noDokC, "PM", txtJnsTrans.Text, _
+                    If txtDok.Text = "4" AndAlso txtDokC.Text = "1" _
+                       AndAlso Not fk.getValNR(errmsg, noDokC, "PM", txtJnsTrans.Text, _
                                            Double.Parse(PENGHILANG_TITIK(txtDPP.Text)), Double.Parse(PENGHILANG_TITIK(txtPPN.Text)), Double.Parse(PENGHILANG_TITIK(txtPPnBM.Text)), _
                                            Replace(Replace(Replace(txtNPWP.Text, ".", ""), ",", ""), "-", ""), editMode, dppEdit, ppnEdit, ppnbmEdit) Then
                         If Double.Parse(dokC2.Text) >= 11 Then
