@@ -40,11 +40,11 @@ Public Class frmImportFaktur
             respon = MessageBox.Show("Ada perubahan data." & vbCrLf & "Apakah Anda akan lakukan Posting ulang ?", "Perhatian", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If respon = Windows.Forms.DialogResult.Yes Then
                 If tampilkanPosting() = Windows.Forms.DialogResult.Yes Then
-                    ' The flag is cleared only when the posting dialog returns Yes. If it does
-                    ' not, the FormClosed handler asks again as the form closes.
+                    ' The flag is cleared and the form closed only when the posting dialog returns
+                    ' Yes, so a cancelled posting does not make the FormClosed handler ask again.
                     hasPosting = True
+                    Me.Close()
                 End If
-                Me.Close()
             ElseIf respon = Windows.Forms.DialogResult.No Then ' No
                 ' The flag is set before Me.Close so that the FormClosed handler, which calls this
                 ' method again, does not ask a second time.
