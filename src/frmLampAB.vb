@@ -10,6 +10,7 @@ Public Class frmLampAB
     Dim jnsLamp As String
     Dim jnsTrans As String
     Dim pmpk, ms1, ms2, msTh, bk1, bk2, rev As String
+    Dim infoLoaded As Boolean = False
 
     Dim ic11, ic12, ic13 As Double
 #End Region
@@ -49,6 +50,7 @@ Public Class frmLampAB
             Exit Sub
         End If
 
+        infoLoaded = True
         getData()
 
         ' Setting index 1 and then 0 makes SelectedIndexChanged fire for the first tab, which puts
@@ -607,9 +609,10 @@ Public Class frmLampAB
                 txt3B1.Focus()
                 txt3B1.SelectAll()
                 ' Save and Print are enabled only here and after a successful save, so the user
-                ' must open the third tab before saving.
-                btSimpan.Enabled = True
-                btCetak.Enabled = True
+                ' must open the third tab before saving; never when the taxpayer info or header
+                ' failed to load.
+                btSimpan.Enabled = infoLoaded
+                btCetak.Enabled = infoLoaded
         End Select
     End Sub
 
