@@ -49,10 +49,7 @@ Public Class frmListJatahFaktur
     End Sub
 
     Private Sub dgLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgLoad.Click
-        ' A click that carries no mouse position counts as a click on a cell.
-        Dim m As MouseEventArgs = TryCast(e, MouseEventArgs)
-        Dim hit As DataGridViewHitTestType = If(m Is Nothing, DataGridViewHitTestType.Cell, dgLoad.HitTest(m.X, m.Y).Type)
-        If dgLoad.CurrentRow Is Nothing OrElse (hit <> DataGridViewHitTestType.Cell AndAlso hit <> DataGridViewHitTestType.RowHeader) Then Exit Sub
+        If dgLoad.CurrentRow Is Nothing OrElse Not IS_ROW_CLICK(dgLoad, e) Then Exit Sub
         dgLoad.Rows(dgLoad.CurrentRow.Index).Selected = True
         ' The grid and its columns are read-only, so a click does not tick the box by itself; this
         ' flips the tick by hand.

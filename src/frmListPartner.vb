@@ -101,10 +101,7 @@ Public Class frmListPartner
     ''' Every column is read-only, so ticking is done here by toggling the box of the clicked row.
     ''' </summary>
     Private Sub dgLoad_Click(sender As Object, e As EventArgs) Handles dgLoad.Click
-        ' A click that carries no mouse position counts as a click on a cell.
-        Dim m As MouseEventArgs = TryCast(e, MouseEventArgs)
-        Dim hit As DataGridViewHitTestType = If(m Is Nothing, DataGridViewHitTestType.Cell, dgLoad.HitTest(m.X, m.Y).Type)
-        If dgLoad.CurrentRow Is Nothing OrElse (hit <> DataGridViewHitTestType.Cell AndAlso hit <> DataGridViewHitTestType.RowHeader) Then
+        If dgLoad.CurrentRow Is Nothing OrElse Not IS_ROW_CLICK(dgLoad, e) Then
             Exit Sub
         End If
         dgLoad.Rows(dgLoad.CurrentRow.Index).Selected = True

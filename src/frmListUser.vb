@@ -119,10 +119,7 @@ Public Class frmListUser
     End Sub
 
     Private Sub dgLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgLoad.Click
-        ' A click that carries no mouse position counts as a click on a cell.
-        Dim m As MouseEventArgs = TryCast(e, MouseEventArgs)
-        Dim hit As DataGridViewHitTestType = If(m Is Nothing, DataGridViewHitTestType.Cell, Me.dgLoad.HitTest(m.X, m.Y).Type)
-        If Me.dgLoad.CurrentRow Is Nothing OrElse (hit <> DataGridViewHitTestType.Cell AndAlso hit <> DataGridViewHitTestType.RowHeader) Then
+        If Me.dgLoad.CurrentRow Is Nothing OrElse Not IS_ROW_CLICK(Me.dgLoad, e) Then
             Exit Sub
         End If
 

@@ -540,6 +540,17 @@ Module mdlCommon
 		MessageBox.Show(msg, "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
 	End Sub
 
+	''' <summary>
+	''' True when a grid's Click landed on a cell or a row header, not on a column header or the
+	''' empty area. A Click that carries no mouse position counts as one on a cell.
+	''' </summary>
+	Public Function IS_ROW_CLICK(ByVal grid As DataGridView, ByVal e As EventArgs) As Boolean
+		Dim m As MouseEventArgs = TryCast(e, MouseEventArgs)
+		If m Is Nothing Then Return True
+		Dim hit As DataGridViewHitTestType = grid.HitTest(m.X, m.Y).Type
+		Return hit = DataGridViewHitTestType.Cell OrElse hit = DataGridViewHitTestType.RowHeader
+	End Function
+
 
   Public Sub INSERT_LOG_TRACE(ByVal msg As String, Optional ByVal jnsLog As String = "")
     Try
