@@ -505,7 +505,7 @@ Public Class frmDaftarFaktur
     ''' A click on any cell toggles that row's check and re-evaluates Edit and Delete.
     ''' </summary>
     Private Sub dg_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg.CellClick
-        If e.RowIndex < 0 Or dg.CurrentRow Is Nothing Then Exit Sub
+        If e.RowIndex < 0 OrElse dg.CurrentRow Is Nothing Then Exit Sub
         dg.Rows(dg.CurrentRow.Index).Selected = True
         dg.CurrentRow.Cells(0).Value = IIf(dg.CurrentRow.Cells(0).Value, False, True)
 
