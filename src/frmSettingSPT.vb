@@ -258,12 +258,9 @@ Public Class frmSettingSPT
         If e.KeyChar = Chr(Keys.Enter) Then
             If Me.dgSPT.Rows.Count > 0 Then
                 Dim row As Integer = Me.dgSPT.CurrentRow.Index
-
-                If row > enterRowIndex Then
-                    ' By the time KeyPress fires, Enter has already moved the current row down
-                    ' one unless it was on the last row, so this steps back to the row the user was on.
-                    row -= 1
-                End If
+                ' By the time KeyPress fires, Enter may already have moved the current row, so the
+                ' row recorded before Enter was processed is reselected.
+                If enterRowIndex >= 0 AndAlso enterRowIndex < Me.dgSPT.Rows.Count Then row = enterRowIndex
 
                 Me.dgSPT.CurrentCell = Me.dgSPT(0, row)
                 Me.dgSPT.Rows(row).Selected = True
