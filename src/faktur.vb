@@ -476,6 +476,7 @@ Public Class faktur
                     Else                      ' TERUSAN PM DI ENTRY - BUAT PK USER MEM ENTRY BERURUTAN
                         ReDim masaRet(5)
                         If Not isPengganti Then
+                            rw = dt.Rows(0)
                             strSql = Mid(strSql, 1, strSql.Length - 2) & "1"
                             da.SelectCommand.CommandText = strSql
                             dt = New DataTable
@@ -483,7 +484,7 @@ Public Class faktur
                             If dt.Rows.Count > 0 Then
                                 ret = False
                             Else
-                                Dim rw1 As DataRow = dt.Rows(0)
+                                Dim rw1 As DataRow = rw
                                 masaRet(0) = rw1("masa_bln1")
                                 masaRet(1) = rw1("masa_bln2")
                                 masaRet(2) = rw1("masa_thn")

@@ -57,6 +57,20 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub AnOutputInvoiceNumberStillActiveIsFoundInACorrectionUnlessItWasReplaced()
+        TestDb.Open()
+        TestDb.AddInvoice("PK", 5, 1, 1, "010.000-13.00000001", 1000000, 100000)
+        TestDb.Exec("UPDATE trx_bukti_potong SET rev = 1")
+        Dim masa() As String = {"3", "3", "2013", "1"}
+        Assert.True(New faktur().noDokPKExist(masa, "010.000-13.00000001"))
+        Assert.Equal({"3", "3", "2013", "1"}, masa.Take(4))
+        TestDb.AddInvoice("PK", 5, 1, 1, "010.000-13.00000001", 1000000, 100000)
+        TestDb.Exec("UPDATE trx_bukti_potong SET rev = 1, fg_aktif = 1 WHERE rev = 0")
+        masa = {"3", "3", "2013", "1"}
+        Assert.False(New faktur().noDokPKExist(masa, "010.000-13.00000001"))
+    End Sub
+
+    <Fact>
     Public Sub LampiranA2ListsThePostedSptsInvoicesAndTotals()
         V_ID_SPT_OPEN = TestDb.PostMarch()
         Dim main As New frmMain
