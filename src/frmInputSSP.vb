@@ -91,7 +91,7 @@ Public Class frmInputSSP
 
             ' getMap must run before valJnsStor and initEditData below, because both look codes up
             ' in the list it fills.
-            If Not getMap(errMsg, IIf(txtMapPPN.Visible, txtMapPPN.Text, cbMapPPnBM.Text)) Then
+            If Not getMap(errMsg, IIf(jnsSSP = "2", cbMapPPnBM.Text, txtMapPPN.Text)) Then
                 onError(errMsg)
                 Exit Sub
             End If
@@ -360,7 +360,7 @@ Public Class frmInputSSP
             If Not existKode Then
                 If jnsSSP <> "4" Then
                     onError("Kode Jenis Setor tidak terdefinisi.", "warn")
-                    txtMapPPN.Text = ""
+                    txtJnsStor.Text = ""
                     cbJnsStor.Text = ""
                     txtUraian.Text = ""
                 End If

@@ -76,6 +76,9 @@ Public Class FormTests
         V_ID_SPT_OPEN = TestDb.PostMarch()
         Dim f As New frmInputSSP
         f.Show("1")
+        f.txtJnsStor.Text = "999"
+        Assert.Equal({"Perhatian: Kode Jenis Setor tidak terdefinisi."}, Dialogs.Answer(Sub() Dialogs.Raise(f, "txtJnsStor_Leave")))
+        Assert.Equal({"411211", ""}, {f.txtMapPPN.Text, f.txtJnsStor.Text})
         f.txtJnsStor.Text = "100"
         Dialogs.Raise(f, "txtJnsStor_Leave")
         f.txtNTPN.Text = "NTPN1"
